@@ -1,0 +1,52 @@
+Partial Class MDIParent
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents EXITToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExitShortToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SignalToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator12 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripDropDownButton3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuEllipse As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRectangle As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSolidRectangle As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator13 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuFibonacciRetracement As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFibonacciArc As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFibonacciFan As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFibonacciTimeZone As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator14 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuGannFan As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSpeedLines As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator15 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuTironeLevels As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuQuadrantLines As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator16 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuRaffRegressionChannels As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuStandardErrorChannels As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripDropDownButton4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDaily As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuWeekly As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMonthly As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuQuarterly As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuYearly As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripDropDownButton5 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCandle As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuBarOHLC As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuBarHLC As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuLine As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem32 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents CrossHairToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem24 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ZoomToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ZoomInToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ZoomOutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem11 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents InsertText As System.Windows.Forms.ToolStripButton
+    Friend WithEvents HorizontalLine As System.Windows.Forms.ToolStripButton
+    Friend WithEvents VerticalLine As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator17 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TrendLineToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HorizontalLineToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class

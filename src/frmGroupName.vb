@@ -1,0 +1,28 @@
+Option Explicit On
+Public Class frmGroupName
+    ''' <summary>
+    ''' "S" after Save, "C" after Cancel; closing the window another way leaves it unchanged.
+    ''' </summary>
+    Public SaveCancel As String
+    Private Sub frmGroupName_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.Owner = MDIParent
+        Me.BackColor = FormBackColorAsPerTheme
+    End Sub
+    Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
+        SaveCancel = "C"
+        Me.Hide()
+        My.Application.DoEvents()
+    End Sub
+
+    Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
+        ' Set before the check, so a rejected empty name still leaves "S".
+        SaveCancel = "S"
+        If txtGroupName.Text = "" Then
+            MsgBox(" Security Group Name Required     ", vbExclamation, "VelriVia®")
+            txtGroupName.Focus()
+            Exit Sub
+        End If
+        Me.Hide()
+        My.Application.DoEvents()
+    End Sub
+End Class

@@ -1,0 +1,326 @@
+Imports System.Math
+Imports System.IO
+Imports Microsoft.VisualBasic.FileIO
+Partial Public Class frmShowChart
+    Inherits System.Windows.Forms.Form
+
+#Region "Right-Click Chart Object Commands"
+    Private Sub ChangeColourToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ChangeColourToolStripMenuItem.Click
+        With Me.VelriVia
+            ColorDialog1.AnyColor = True
+            ColorDialog1.AllowFullOpen = True
+            ColorDialog1.Color = .ObjectColor(m_objectType, m_name)
+            ColorDialog1.ShowDialog()                                   ' Let User Choose New Colour
+            ' ObjectColor holds an OLE colour, so the chosen colour is converted with ToOle before
+            ' it is stored.
+            .ObjectColor(m_objectType, m_name) = ColorTranslator.ToOle(ColorDialog1.Color)
+            '// fibonacci   FELVL138.2% - FR1/1/2006 8:00:00.000 PM-1
+            If m_name.StartsWith("FR") Then
+                ' An extension line counts as present only when its weight is exactly 1, and a
+                ' label counts when its text is not empty. Each name joins a level, " - " and the
+                ' Fibonacci object's name, as in the example above.
+                If .ObjectWeight(604, "FELVL138.2% - " & m_name) = 1 Or .ObjectWeight(604, "FELVL150.0% - " & m_name) = 1 Or .ObjectWeight(604, "FELVL161.8% - " & m_name) = 1 Or .ObjectWeight(604, "FELVL231.8% - " & m_name) = 1 Or .ObjectWeight(604, "FELVL261.8% - " & m_name) = 1 Or .ObjectWeight(604, "FELVL361.8% - " & m_name) = 1 Or .ObjectWeight(604, "FELVL423.6% - " & m_name) = 1 Or (.ObjectText(504, "FETXT138.2% - " & m_name) <> "" Or .ObjectText(504, "FETXT150.0% - " & m_name) <> "" Or .ObjectText(504, "FETXT161.8% - " & m_name) <> "" Or .ObjectText(504, "FETXT231.8% - " & m_name) <> "" Or .ObjectText(504, "FETXT261.8% - " & m_name) <> "" Or .ObjectText(504, "FETXT361.8% - " & m_name) <> "" Or .ObjectText(504, "FETXT423.6% - " & m_name) <> "") Then
+                    If MsgBox(" Change Colour of Fibonacci Extensions also ?     ", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "VelriVia®") = MsgBoxResult.Yes Then
+                        .ObjectColor(604, "FELVL138.2% - " & m_name) = ColorTranslator.ToOle(ColorDialog1.Color)
+                        .ObjectColor(604, "FELVL150.0% - " & m_name) = ColorTranslator.ToOle(ColorDialog1.Color)
+                        .ObjectColor(604, "FELVL161.8% - " & m_name) = ColorTranslator.ToOle(ColorDialog1.Color)
+                        .ObjectColor(604, "FELVL231.8% - " & m_name) = ColorTranslator.ToOle(ColorDialog1.Color)
+                        .ObjectColor(604, "FELVL261.8% - " & m_name) = ColorTranslator.ToOle(ColorDialog1.Color)
+                        .ObjectColor(604, "FELVL361.8% - " & m_name) = ColorTranslator.ToOle(ColorDialog1.Color)
+                        .ObjectColor(604, "FELVL423.6% - " & m_name) = ColorTranslator.ToOle(ColorDialog1.Color)
+                        ' now for the Text
+                        .ObjectColor(504, "FETXT138.2% - " & m_name) = ColorTranslator.ToOle(ColorDialog1.Color)
+                        .ObjectColor(504, "FETXT150.0% - " & m_name) = ColorTranslator.ToOle(ColorDialog1.Color)
+                        .ObjectColor(504, "FETXT161.8% - " & m_name) = ColorTranslator.ToOle(ColorDialog1.Color)
+                        .ObjectColor(504, "FETXT231.8% - " & m_name) = ColorTranslator.ToOle(ColorDialog1.Color)
+                        .ObjectColor(504, "FETXT261.8% - " & m_name) = ColorTranslator.ToOle(ColorDialog1.Color)
+                        .ObjectColor(504, "FETXT361.8% - " & m_name) = ColorTranslator.ToOle(ColorDialog1.Color)
+                        .ObjectColor(504, "FETXT423.6% - " & m_name) = ColorTranslator.ToOle(ColorDialog1.Color)
+                    End If
+                End If
+            End If
+            '// fibonacci
+            '// line
+            If m_name.StartsWith("FELVL") Then
+                ' Mid from position 6 drops the five-character prefix. For "FELVL138.2% - FR1" the
+                ' rest is "138.2% - FR1", so sLabel equals m_name and sText is "FETXT138.2% -
+                ' FR1".
+                Dim sLabel As String = "FELVL" & Mid(m_name, 6, Len(m_name) - 5)
+                Dim sText As String = "FETXT" & Mid(m_name, 6, Len(m_name) - 5)
+                If .ObjectText(504, sText) <> "" Then
+                    If MsgBox(" Change Colour of Associated Text also ?     ", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "VelriVia®") = MsgBoxResult.Yes Then
+                        .ObjectColor(504, sText) = ColorTranslator.ToOle(ColorDialog1.Color)
+                    End If
+                End If
+                .ObjectColor(604, sLabel) = ColorTranslator.ToOle(ColorDialog1.Color)
+            End If
+            '// line
+            '// text
+            If m_name.StartsWith("FETXT") Then
+                Dim sLabel As String = "FELVL" & Mid(m_name, 6, Len(m_name) - 5)
+                Dim sText As String = "FETXT" & Mid(m_name, 6, Len(m_name) - 5)
+                ' This uses the same presence test as above, so only a line of weight 1 brings up
+                ' the prompt.
+                If .ObjectWeight(604, sLabel) = 1 Then
+                    If MsgBox(" Change Colour of Associated Line also ?     ", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "VelriVia®") = MsgBoxResult.Yes Then
+                        .ObjectColor(604, sLabel) = ColorTranslator.ToOle(ColorDialog1.Color)
+                    End If
+                End If
+                .ObjectColor(504, sText) = ColorTranslator.ToOle(ColorDialog1.Color)
+            End If
+            '// text
+            .Update()
+        End With
+    End Sub
+
+    Private Sub ChangeColourToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChangeColourToolStripMenuItem1.Click
+        With Me.VelriVia
+            ColorDialog1.AnyColor = True
+            ColorDialog1.AllowFullOpen = True
+            ColorDialog1.Color = .ObjectColor(m_objectType, m_name)
+            ColorDialog1.ShowDialog()                                   ' Let User Choose New Colour
+            .ObjectColor(m_objectType, m_name) = ColorTranslator.ToOle(ColorDialog1.Color)
+            .Update()
+        End With
+    End Sub
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    End Sub
+
+    Private Sub ExtendLeftToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExtendLeftToolStripMenuItem.Click
+        With Me.VelriVia
+            Dim x1 As Double = .GetObjectStartRecord(604, m_name)
+            Dim y1 As Double = .GetObjectStartValue(604, m_name)
+            Dim x2 As Double = .GetObjectEndRecord(604, m_name)
+            Dim y2 As Double = .GetObjectEndValue(604, m_name)
+            ' hyp is the segment's own length, dy / sin(atan(dy/dx)). With start (10, 100) and end
+            ' (20, 110), dy = dx = 10, the angle is 45 degrees and hyp is about 14.14.
+            Dim hyp As Double = (y2 - y1) / Sin(Atan((y2 - y1) / (x2 - x1)))
+            ' This works out to x2 - 2*dx whichever way the line runs, so the new start lies one
+            ' segment length beyond the old start. In the example x3 = 20 - 20 = 0.
+            Dim x3 As Double = x2 - Cos(Atan((y2 - y1) / (x2 - x1))) * hyp * 2
+            ' Likewise y2 - 2*dy. In the example y3 = 110 - 20 = 90, so the line now runs from
+            ' record 0 at 90 to record 20 at 110.
+            Dim y3 As Double = y2 - Sin(Atan((y2 - y1) / (x2 - x1))) * hyp * 2
+            Dim iLineWeight As Integer = .ObjectWeight(604, m_name)
+            ' DrawTrendLine takes its colour from LineColor, so the old object's colour is loaded
+            ' before redrawing and the default is put back afterwards.
+            .LineColor = (.ObjectColor(604, m_name))
+            ' The line is removed and drawn again under a new name. Its weight is read first
+            ' because it goes with the removed object and is reapplied at the end.
+            .RemoveObject(604, m_name)
+            Dim sName As String = "TL" & CStr(System.DateTime.Now)
+            ' With equal values dy is 0, so hyp above is 0/0 and gives NaN. A level line is
+            ' therefore extended with plain record arithmetic to the same x2 - 2*dx.
+            If y1 = y2 Then
+                ' CInt rounds the record positions to whole records, with halves going to even.
+                .DrawTrendLine(.GetPanelBySeriesName(sSymbol & ".close"), y1, CInt(x1 - (x2 - x1)), y2, CInt(x2), sName)
+            Else
+                .DrawTrendLine(.GetPanelBySeriesName(sSymbol & ".close"), y3, CInt(x3), y2, CInt(x2), sName)
+            End If
+            .LineColor = DefaultLineColour
+            .ObjectWeight(604, sName) = iLineWeight
+        End With
+    End Sub
+#End Region
+    Private Sub VelriVia_Zoom(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VelriVia.Zoom
+        Me.HSNoChange = True
+        Me.HScrollValue = HScrollBar1.Value
+        Me.HSNoChange = False
+        HScrollBar1.Enabled = True
+
+        ' The scrollbar's minimum is the number of visible records. When every record already
+        ' fits, the bar is disabled.
+        HScrollBar1.Minimum = Me.VelriVia.VisibleRecordCount
+        If Me.VelriVia.RecordCount <= Me.VelriVia.VisibleRecordCount Then HScrollBar1.Enabled = False
+        ResizeVolumeBars()
+    End Sub
+    Private Sub ResizeVolumeBars()
+
+        Dim iWidth As Integer
+        Dim iDTW As Double
+        iWidth = VelriVia.Width - 200
+        iDTW = iWidth / Me.VelriVia.VisibleRecordCount * 0.1
+        ' The volume colour and a fixed weight of 8 are reapplied on every zoom.
+        Me.VelriVia.SeriesColor(sSymbol & ".volume") = ColorTranslator.ToOle(cVolumeColour)
+        Me.VelriVia.SeriesWeight(sSymbol & ".volume") = 8
+    End Sub
+
+
+    Sub UpdateDataInWindow()
+        Application.DoEvents()
+        ' The file path comes from the active MDI child, which need not be this form. The no-data
+        ' title below uses this form's SecurityName.
+        Dim cdoc As frmShowChart = Me.MdiParent.ActiveMdiChild
+        Dim DecryptString As New Simple3Des("YOUR_DATA_KEY")
+        Dim sSerial As String = ""
+        Dim lInstalled As String = ""
+        Dim lExpiry As String = ""
+        Dim lNextUpdate As String = ""
+        Dim lLastUpdate As String = ""
+        Dim sAccessKey As String = ""
+        Dim val As String = ""
+        Dim val2 As String = ""
+        Dim val3 As String = ""
+        Dim sCl As String = ""
+
+        ' Without the file, the window shows only the no-data label and parsing is skipped.
+        If My.Computer.FileSystem.FileExists(cdoc.FileMCI2) = False Then
+            frmDataWindow.lblNoData.Visible = True
+            frmDataWindow.Panel1.Visible = False
+            frmDataWindow.Text = " " & SecurityName & " : Indicator Data Window"
+            Return
+        End If
+        Using MyReader As New Microsoft.VisualBasic.FileIO.TextFieldParser(cdoc.FileMCI2)
+            MyReader.TextFieldType = FileIO.FieldType.Delimited
+            MyReader.SetDelimiters(",")
+            Dim currentRow As String()
+            ' j is the next label row, and each file row adds one to three labels.
+            Dim j As Integer = 1
+            ' Loop through all fields in the file. 
+            ' If any lines are corrupt, skip them and continue parsing. 
+            Dim currentField As String
+            While Not MyReader.EndOfData
+                ' Only MalformedLineException is caught, and it skips just that row. Any other
+                ' exception leaves the method.
+                Try
+                    currentRow = MyReader.ReadFields()
+                    Application.DoEvents()
+                    Dim count As Integer = 1
+                    ' Field position picks the variable, and fields past the tenth are ignored.
+                    ' The variables live outside the row loop, so a row with fewer fields keeps
+                    ' the later values from the previous row.
+                    For Each currentField In currentRow
+                        currentField = AddCommaAndLF(DecryptString.DecryptData(currentField))
+                        Application.DoEvents()
+
+                        Select Case count
+                            Case 1
+                                sSerial = ""
+                                sSerial = currentField
+                            Case 2
+                                lInstalled = ""
+                                lInstalled = currentField
+                            Case 3
+                                lExpiry = ""
+                                lExpiry = currentField
+                            Case 4
+                                lNextUpdate = ""
+                                lNextUpdate = currentField
+                            Case 5
+                                lLastUpdate = ""
+                                lLastUpdate = currentField
+                            Case 6
+                                sAccessKey = ""
+                                sAccessKey = currentField
+                            Case 7
+                                val = ""
+                                val = currentField
+                            Case 8
+                                val2 = ""
+                                val2 = currentField
+                            Case 9
+                                val3 = ""
+                                val3 = currentField
+                            Case 10
+                                sCl = ""
+                                sCl = currentField
+                        End Select
+                        count += 1
+                    Next
+
+                    ' Checking the exact length as well as the prefix means only a name equal to
+                    ' "Aroon" takes this branch. Longer names starting with it fall through to the
+                    ' single label at the end. MACD below works the same way.
+                    If Len(sSerial) = Len("Aroon") Then
+                        If Mid(sSerial, 1, Len("Aroon")) = "Aroon" Then
+                            sSerial = "Aroon"
+                            AddLabel(j, sSerial, val2, "Aroon Up") : j = j + 1
+                            sSerial = "Aroon Down"
+                            AddLabel(j, sSerial, val3, sSerial) : j = j + 1
+                            ' Continue While skips the single-label fallback at the bottom of the
+                            ' loop.
+                            Continue While
+                        End If
+                    End If
+                    ' This is a plain prefix test, so any name starting with "Bollinger Bands"
+                    ' takes this branch. Mid on a shorter name returns fewer characters and simply
+                    ' fails to match.
+                    If Mid(sSerial, 1, Len("Bollinger Bands")) = "Bollinger Bands" Then
+                        sSerial = "Bollinger Bands Top"
+                        AddLabel(j, sSerial, val2, sSerial) : j = j + 1
+                        sSerial = "Bollinger Bands"
+                        AddLabel(j, sSerial, val2, sSerial) : j = j + 1
+                        sSerial = "Bollinger Bands Bottom"
+                        AddLabel(j, sSerial, val2, sSerial) : j = j + 1
+                        Continue While
+                    End If
+                    If Mid(sSerial, 1, Len("Directional Movement System")) = "Directional Movement System" Then
+                        sSerial = "Directional Movement System DI+"
+                        AddLabel(j, sSerial, val2, sSerial) : j = j + 1
+                        sSerial = "Directional Movement System"
+                        AddLabel(j, sSerial, val3, "Directional Movement System ADX") : j = j + 1
+                        sSerial = "Directional Movement System DI-"
+                        AddLabel(j, sSerial, sCl, sSerial) : j = j + 1
+                        Continue While
+                    End If
+                    If Mid(sSerial, 1, Len("Fractal Chaos Bands")) = "Fractal Chaos Bands" Then
+                        sSerial = "Fractal Chaos Bands High"
+                        AddLabel(j, sSerial, val2, sSerial) : j = j + 1
+                        sSerial = "Fractal Chaos Bands"
+                        AddLabel(j, sSerial, val2, "Fractal Chaos Bands Low") : j = j + 1
+                        Continue While
+                    End If
+                    If Mid(sSerial, 1, Len("High Low Bands")) = "High Low Bands" Then
+                        sSerial = "High Low Bands Top"
+                        AddLabel(j, sSerial, val2, sSerial) : j = j + 1
+                        sSerial = "High Low Bands"
+                        AddLabel(j, sSerial, val2, sSerial) : j = j + 1
+                        sSerial = "High Low Bands Bottom"
+                        AddLabel(j, sSerial, val2, sSerial) : j = j + 1
+                        Continue While
+                    End If
+                    If Len(sSerial) = Len("MACD") Then
+                        If Mid(sSerial, 1, Len("MACD")) = "MACD" Then
+                            sSerial = "MACD"
+                            AddLabel(j, sSerial, val2, sSerial) : j = j + 1
+                            sSerial = "MACD Signal"
+                            AddLabel(j, sSerial, val3, sSerial) : j = j + 1
+                            Continue While
+                        End If
+                    End If
+                    If Mid(sSerial, 1, Len("Moving Average Envelope")) = "Moving Average Envelope" Then
+                        sSerial = "Moving Average Envelope Top"
+                        AddLabel(j, sSerial, val2, sSerial) : j = j + 1
+                        sSerial = "Moving Average Envelope"
+                        AddLabel(j, sSerial, val2, "Moving Average Envelope Bottom") : j = j + 1
+                        Continue While
+                    End If
+                    If Mid(sSerial, 1, Len("Prime Numbers Bands")) = "Prime Numbers Bands" Then
+                        sSerial = "Prime Numbers Bands"
+                        AddLabel(j, sSerial, val2, "Prime Numbers Bands Top") : j = j + 1
+                        sSerial = "Prime Numbers Bands Bottom"
+                        AddLabel(j, sSerial, val2, sSerial) : j = j + 1
+                        Continue While
+                    End If
+                    If Mid(sSerial, 1, Len("Stochastic Momentum Index")) = "Stochastic Momentum Index" Then
+                        sSerial = "Stochastic Momentum Index"
+                        AddLabel(j, sSerial, val3, "Stochastic Momentum Index %D") : j = j + 1
+                        sSerial = "Stochastic Momentum Index %K"
+                        AddLabel(j, sSerial, val2, sSerial) : j = j + 1
+                        Continue While
+                    End If
+                    If Mid(sSerial, 1, Len("Stochastic Oscillator")) = "Stochastic Oscillator" Then
+                        sSerial = "Stochastic Oscillator"
+                        AddLabel(j, sSerial, val3, "Stochastic Oscillator %D") : j = j + 1
+                        sSerial = "Stochastic Oscillator %K"
+                        AddLabel(j, sSerial, val2, sSerial) : j = j + 1
+                        Continue While
+                    End If
+                    AddLabel(j, sSerial, val2, sSerial) : j = j + 1
+                    Application.DoEvents()
+                Catch ex As MalformedLineException
+                End Try
+            End While
+        End Using
+    End Sub
+End Class

@@ -1,0 +1,579 @@
+Partial Public Class frmShowChart
+    Inherits System.Windows.Forms.Form
+
+
+    Private Sub LineParametersToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LineParametersToolStripMenuItem.Click
+
+        Dim FirstDate, SDTDP1, LineEDate, EDTDP2 As Date
+        Dim StartDate, EndDate As Long
+        Dim TemporalLeft, TemporalRight As Long
+        Dim XD, ED As Date
+
+        With VelriVia
+            StartDate = .GetObjectStartRecord(STOCKCHARTXLib.ObjectType.ObjectType_Trendline, m_name)
+            EndDate = .GetObjectEndRecord(STOCKCHARTXLib.ObjectType.ObjectType_Trendline, m_name)
+
+
+            FirstDate = .FromJulianDate(.GetJDate(sSymbol & ".close", .GetObjectStartRecord(STOCKCHARTXLib.ObjectType.ObjectType_Trendline, m_name)))
+            ' Rebuilt from day, month and year only, so LineSDT carries no time of day.
+            LineSDT = Convert.ToDateTime(Format$(FirstDate.Day, "00") & "-" & MonthInWords(Format$(FirstDate.Month, "00")) & "-" & FirstDate.Year)
+
+
+            LineSVL = .GetObjectStartValue(STOCKCHARTXLib.ObjectType.ObjectType_Trendline, m_name)
+
+            LineEDate = .FromJulianDate(.GetJDate(sSymbol & ".close", .GetObjectEndRecord(STOCKCHARTXLib.ObjectType.ObjectType_Trendline, m_name)))
+            LineEDT = Convert.ToDateTime(Format$(LineEDate.Day, "00") & "-" & MonthInWords(Format$(LineEDate.Month, "00")) & "-" & LineEDate.Year)
+            LineEVL = .GetObjectEndValue(STOCKCHARTXLib.ObjectType.ObjectType_Trendline, m_name)
+
+            ' Cleared before the dialog so a value left from an earlier edit cannot apply changes;
+            ' only a True after ShowDialog moves the line.
+            LineUpdate = False
+
+            Dim frmLineParam As New frmLineParameters
+            With frmLineParam
+                ' The value limits span half the lowest low to twice the highest high, e.g. low 40
+                ' and high 120 give 20 to 240.
+                .NStartValue.Minimum = VelriVia.GetMinValue(sSymbol & ".Low") / 2
+                .NStartValue.Maximum = VelriVia.GetMaxValue(sSymbol & ".High") * 2
+                .NEndValue.Minimum = VelriVia.GetMinValue(sSymbol & ".Low") / 2
+                .NEndValue.Maximum = VelriVia.GetMaxValue(sSymbol & ".High") * 2
+
+                .dtStartDate.MinDate = Convert.ToDateTime("01/01/1990")
+                .dtStartDate.MaxDate = System.DateTime.Now.Date.AddDays(365)
+                .dtEndDate.MinDate = Convert.ToDateTime("01/01/1990")
+                .dtEndDate.MaxDate = System.DateTime.Now.Date.AddDays(365)
+
+                .dtStartDate.Value = LineSDT.Date
+                ' Values are rounded to 2 decimals before they go into the numeric box.
+                .NStartValue.Value = FormatNumber(LineSVL, 2, TriState.True, TriState.False, TriState.False)
+                .dtEndDate.Value = LineEDT.Date
+                .NEndValue.Value = FormatNumber(LineEVL, 2, TriState.True, TriState.False, TriState.False)
+                .ShowDialog()
+                Application.DoEvents()
+                If LineUpdate = True Then
+                    SDTDP1 = Convert.ToDateTime(.dtStartDate.Text)
+                    LineSVL = FormatNumber(.NStartValue.Value, 2, TriState.True, TriState.False, TriState.False)
+                    EDTDP2 = Convert.ToDateTime(.dtEndDate.Text)
+                    LineEVL = FormatNumber(.NEndValue.Value, 2, TriState.True, TriState.False, TriState.False)
+                End If
+            End With
+            frmLineParam = Nothing
+
+            If LineUpdate = True Then
+                TemporalLeft = StartDate : TemporalRight = EndDate
+                XD = LineSDT : ED = LineEDT
+                ' The record index is walked only when the chosen date differs from the current
+                ' one, so an unchanged date keeps its original record.
+                If DateDiff(DateInterval.Day, LineSDT, SDTDP1) < 0 Then
+                    ' Stepping left stops after reading the first date at or before the chosen
+                    ' one; the index has then moved one step too far, which the +1 below undoes.
+                    Do While SDTDP1 < XD
+                        XD = .FromJulianDate(.GetJDate(sSymbol & ".close", TemporalLeft))
+                        TemporalLeft = TemporalLeft - 1
+                    Loop
+                    TemporalLeft = TemporalLeft + 1
+                ElseIf DateDiff(DateInterval.Day, LineSDT, SDTDP1) > 0 Then
+                    ' The same walk to the right; the -1 below undoes the last extra step, so the
+                    ' line lands on the first record dated on or after the chosen date.
+                    Do While XD < SDTDP1
+                        XD = .FromJulianDate(.GetJDate(sSymbol & ".close", TemporalLeft))
+                        TemporalLeft = TemporalLeft + 1
+                    Loop
+                    TemporalLeft = TemporalLeft - 1
+                End If
+                If DateDiff(DateInterval.Day, LineEDT, EDTDP2) < 0 Then
+                    Do While EDTDP2 < ED
+                        ED = .FromJulianDate(.GetJDate(sSymbol & ".close", TemporalRight))
+                        TemporalRight = TemporalRight - 1
+                    Loop
+                    TemporalRight = TemporalRight + 1
+                ElseIf DateDiff(DateInterval.Day, LineEDT, EDTDP2) > 0 Then
+                    Do While ED < EDTDP2
+                        ED = .FromJulianDate(.GetJDate(sSymbol & ".close", TemporalRight))
+                        TemporalRight = TemporalRight + 1
+                    Loop
+                    TemporalRight = TemporalRight - 1
+                End If
+                Application.DoEvents()
+                .SetObjectPosition(STOCKCHARTXLib.ObjectType.ObjectType_Trendline, m_name, TemporalLeft, LineSVL, TemporalRight, LineEVL)
+
+                .Update()
+            End If
+        End With
+    End Sub
+
+    Public Sub SetChartTitle()
+        If GameMode = True Then
+            ' In game mode the title reuses TTLPeriodicity as stored; backticks in names are shown
+            ' as apostrophes.
+            Text = Replace(GameSecurityName, "`", "'") & " " & TTLPeriodicity
+        Else
+            If vMethod = "Standard" Then
+                TTLPeriodicity = "(" & vPeriodicity & ")"
+            Else
+                TTLPeriodicity = "(" & vPeriodicity & " : Heikin-Ashi)"
+            End If
+            Text = Replace(MFsSelectedName, "`", "'") & " " & TTLPeriodicity
+        End If
+    End Sub
+
+    Private Sub BarManager1_CommandClick(ByVal sender As Object, ByVal e As ActiproSoftware.UIStudio.Bar.BarCommandLinkEventArgs) Handles BarManager1.CommandClick
+        Application.DoEvents()
+        ' The handlers below are called with Nothing for sender and e.
+        Select Case e.Command.FullName
+            Case "PopupDeleteObject.Delete"
+                ctmDeleteObject_Click(Nothing, Nothing)
+            Case "PopupDeleteObject.ChangeColour"
+                ChangeColourToolStripMenuItem_Click(Nothing, Nothing)
+            Case "PopupDeleteObject.LineParameters"
+                LineParametersToolStripMenuItem_Click(Nothing, Nothing)
+            Case "PopupDeleteObject.CreateParallelLine"
+                mnuCreateParallelLine_Click(Nothing, Nothing)
+            Case "PopupDeleteObject.ExtendRight"
+                ExtendRightToolStripMenuItem_Click(Nothing, Nothing)
+            Case "PopupDeleteObject.ExtendLeft"
+                ExtendLeftToolStripMenuItem_Click(Nothing, Nothing)
+            Case "PopupAddToTemplateList.AddThisSecuritytoFavoriteSecuritiesList"
+                SaveMyFavorites(False, SecurityName, sSelectedSymbol, MFsSelectedSymbol, SecurityName)
+                ' The favorites list is reloaded right after saving so it shows the new entry.
+                LoadMyFavorites()
+            Case "PopupAddToTemplateList.AddtoTemplateList"
+                frmTemplateName.ShowDialog()
+            Case "PopupDeleteObject.nFibonacciExtentionToolStripMenuItem"
+                CalculateFibonacciExtentions()
+            Case "PopupDeleteObject.IncreaseWidth"
+                IncreaseDecreaseWidth("I")
+            Case "PopupDeleteObject.DecreaseWidth"
+                IncreaseDecreaseWidth("D")
+        End Select
+    End Sub
+
+    Sub AdjustScaleY()
+        Dim LowestValue, Distance As Double
+        Dim DefaultDiff As Integer
+
+        If UnableToLoadChart = True Then Exit Sub
+
+        With VelriVia
+
+            ' The scroll bar is only disabled here, never re-enabled.
+            If .RecordCount <= .VisibleRecordCount Then
+                HScrollBar1.Enabled = False
+            End If
+
+
+            ' The margin is one twentieth of the visible high-low range on each side. For example,
+            ' a high of 110 and a low of 90 give 1, so the scale runs 89 to 111 before
+            ' ScaleYDistUp and ScaleYDistDown are added.
+            Distance = (.GetVisibleMaxValue(sSymbol & ".high") - .GetVisibleMinValue(sSymbol & ".low")) / 10
+            Distance = Distance / 2
+
+            '******************************************************                    
+            DefaultDiff = 0
+
+            .SetYScale(.GetPanelBySeriesName(sSymbol & ".close"), .GetVisibleMaxValue(sSymbol & ".high") + Distance + _
+             ScaleYDistUp + DefaultDiff, .GetVisibleMinValue(sSymbol & ".low") - Distance - ScaleYDistDown)
+
+            '******************************************************
+
+            LowestValue = .GetVisibleMinValue(sSymbol & ".volume")
+            ' A negative volume minimum is clamped so the volume axis starts at 0.
+            If LowestValue < 0 Then LowestValue = 0
+            ' The top is padded by a fifth of the range, e.g. volumes 0 to 1000 give a scale of 0
+            ' to 1200.
+            Distance = (.GetVisibleMaxValue(sSymbol & ".volume") - LowestValue) / 5
+            .SetYScale(.GetPanelBySeriesName(sSymbol & ".volume"), .GetVisibleMaxValue(sSymbol & ".volume") + Distance, LowestValue)
+
+        End With
+    End Sub
+
+    Private Sub btnNextCandle_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNextCandle.Click
+        Dim ProfitLoss, CurrentDate As Double
+        Dim dtCurrDate As Date
+        Dim TemporalStopLoss, TemporalMaxValue, TemporalMinValue As Double
+
+        Application.DoEvents()
+        ' ToSecurities counts the records revealed so far; the game ends once it reaches the
+        ' database record count.
+        If (ToSecurities < TSDB.getRecordCount) Then
+            ToSecurities = ToSecurities + 1
+        Else
+            btnBuy.Visible = False
+            btnShort.Visible = False
+            btnExit.Visible = False
+            btnStopLoss.Visible = False
+            btnNextCandle.Visible = False
+            Application.DoEvents()
+
+            ' This must be set before btnExit_Click so the exit leaves the Buy and Short buttons
+            ' hidden once the data is used up.
+            GameLastRecord = True
+            btnExit_Click(Nothing, Nothing)
+            MsgBox(" Last Record Reached...          ", MsgBoxStyle.Information, "TRADE-SIMULATOR")
+            Exit Sub
+        End If
+
+        Application.DoEvents()
+        With VelriVia
+
+            '*** Add a new 'Candle'
+            dtCurrDate = TSrsOHLCV.getField("Date").getStrValue(ToSecurities)
+            ' Each appended candle is stamped at midnight of its date.
+            CurrentDate = .ToJulianDate(dtCurrDate.Year, dtCurrDate.Month, dtCurrDate.Day, 0, 0, 0)
+            Application.DoEvents()
+
+
+            .AppendValue(sSymbol & ".open", CurrentDate, TSrsOHLCV.getField("Open").getValue(ToSecurities))
+            .AppendValue(sSymbol & ".high", CurrentDate, TSrsOHLCV.getField("High").getValue(ToSecurities))
+            .AppendValue(sSymbol & ".low", CurrentDate, TSrsOHLCV.getField("Low").getValue(ToSecurities))
+            .AppendValue(sSymbol & ".close", CurrentDate, TSrsOHLCV.getField("Close").getValue(ToSecurities))
+            .AppendValue(sSymbol & ".volume", CurrentDate, TSrsOHLCV.getField("Volume").getValue(ToSecurities))
+            .Update()
+            '***
+
+            ProfitLoss = 0.0#
+            If GameStatus = "BUY" Then
+                ' Buy profit is close minus entry and short profit is entry minus close, e.g.
+                ' entry 100 and close 103 give +3.00 and -3.00.
+                ProfitLoss = .GetValue(sSymbol & ".close", .RecordCount) - GameStartValue
+                frmTradeSimulatorPanel.lblProfitLoss.Text = FormatNumber(ProfitLoss, 2, TriState.False, TriState.False, TriState.False)
+            End If
+            If GameStatus = "SHORT" Then
+                ProfitLoss = GameStartValue - .GetValue(sSymbol & ".close", .RecordCount)
+                frmTradeSimulatorPanel.lblProfitLoss.Text = FormatNumber(ProfitLoss, 2, TriState.False, TriState.False, TriState.False)
+            End If
+            Application.DoEvents()
+        End With
+
+        With HScrollBar1
+            Me.HSNoChange = False
+            HScrollValue = VelriVia.RecordCount
+
+            ' The scroll bar is pinned to the newest record after each new candle.
+            .Minimum = VelriVia.VisibleRecordCount
+            .Maximum = VelriVia.RecordCount
+            .LargeChange = 1
+            .SmallChange = 1
+            .Value = VelriVia.RecordCount
+            .Enabled = True
+            If VelriVia.RecordCount <= VelriVia.VisibleRecordCount Then
+                .Enabled = False
+            End If
+
+        End With
+
+        Application.DoEvents()
+        With VelriVia
+            '***** Stop-Loss test 
+            TemporalMaxValue = .GetValue(sSymbol & ".high", .RecordCount)
+            TemporalMinValue = .GetValue(sSymbol & ".low", .RecordCount)
+            TemporalStopLoss = .GetObjectEndValue(STOCKCHARTXLib.ObjectType.ObjectType_Trendline, "SLLvl")
+            Application.DoEvents()
+            ' The stop-loss fires only when its level lies strictly between the new candle's low
+            ' and high; a level exactly equal to the low or high does not trigger it.
+            If TemporalStopLoss > TemporalMinValue And TemporalStopLoss < TemporalMaxValue Then
+                ' The flag is True only for the duration of this exit call, so btnExit_Click
+                ' closes the trade at the stop-loss level instead of the typical price.
+                GameStopLossTriggered = True
+                btnExit_Click(Nothing, Nothing)
+                GameStopLossTriggered = False
+            End If
+            '*****
+        End With
+        Application.DoEvents()
+    End Sub
+
+    Private Sub btnBuy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBuy.Click
+        Application.DoEvents()
+        If GameLastRecord = False Then
+            ' A candle is revealed first, so the position opens on the new candle, not the one the
+            ' user saw.
+            btnNextCandle_Click(Nothing, Nothing)
+        End If
+
+        Dim ASL As String
+        Dim SDT, EDT As Long
+        Dim XPixel, YPixel As Single
+        Dim BULvl As Integer
+
+        With VelriVia
+            'Add buy indicator
+            SDT = 0 : EDT = .VisibleRecordCount
+            XPixel = .GetXPixel(EDT) 'Pixel values
+            YPixel = .GetYPixel(0, .GetValue(sSymbol & ".LOW", .RecordCount))
+
+
+            '************************************************
+            BULvl = Math.Round((.GetValue(sSymbol & ".high", .RecordCount) + .GetValue(sSymbol & ".low", _
+               .RecordCount) + .GetValue(sSymbol & ".close", .RecordCount)) / 3)
+
+            ASL = "BLvl" & System.DateTime.Now
+
+            ' The horizontal line runs from record -50 to RecordCount+500 so it stays across the
+            ' chart as new candles arrive.
+            .DrawTrendLine(SDT, BULvl, -50, BULvl, .RecordCount + 500, ASL)
+            .set_ObjectWeight(STOCKCHARTXLib.ObjectType.ObjectType_Trendline, ASL, _
+               2)
+            .set_ObjectStyle(STOCKCHARTXLib.ObjectType.ObjectType_Trendline, ASL, _
+               4)
+            .set_ObjectColor(STOCKCHARTXLib.ObjectType.ObjectType_Trendline, ASL, _
+               System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.Lime))
+            .set_ObjectSelectable(STOCKCHARTXLib.ObjectType.ObjectType_Trendline, ASL, _
+               False)
+            .set_ObjectZOrder(ASL, STOCKCHARTXLib.ObjectType.ObjectType_Trendline, _
+                STOCKCHARTXLib.ZOrder.ZTOPMOST)
+
+            ' Stored so the exit can remove this line and start the trade line from this record
+            ' and value.
+            GameLineName = ASL
+            GameStartRecord = .RecordCount
+            GameStartValue = BULvl
+            .Update()
+
+            GameStatus = "BUY"
+
+            btnBuy.Visible = False
+            btnShort.Visible = False
+            btnStopLoss.Visible = True
+            btnExit.Visible = True
+
+            ' The Sell caption is set while the button is hidden; every exit resets it to SHORT.
+            btnShort.Text = "SELL"
+
+            Application.DoEvents()
+
+        End With
+    End Sub
+
+    Private Sub btnShort_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnShort.Click
+        Dim ASL As String
+        Dim SDT, EDT As Long
+        Dim XPixel, YPixel As Single
+        Dim SHRlvl As Integer
+
+        Application.DoEvents()
+        If GameLastRecord = False Then
+            btnNextCandle_Click(Nothing, Nothing)
+        End If
+        ' At the last record btnNextCandle_Click has already closed the game, so no short is
+        ' opened.
+        If (ToSecurities < TSDB.getRecordCount) Then
+            With VelriVia
+
+                'Add buy indicator
+                SDT = 0 : EDT = .VisibleRecordCount
+                XPixel = .GetXPixel(EDT) 'Pixel values
+                YPixel = .GetYPixel(0, .GetValue(sSymbol & ".high", .RecordCount))
+                Application.DoEvents()
+
+                '***Sell arrows       
+                .DrawLineStudy(STOCKCHARTXLib.StudyType.StudyType_DOWNARROW, "AAA")
+                .set_LineStudyParam("AAA", 1, 180)
+                ASL = "SArrow" & System.DateTime.Now
+                ' The arrow sits 2 price units above the candle's high.
+                .AddSymbolObject(0, .GetValue(sSymbol & ".high", .RecordCount) + 2, .RecordCount, STOCKCHARTXLib.SymbolType.SymbolType_DOWNARROW, ASL, "")
+                .set_ObjectSelectable(CType(STOCKCHARTXLib.SymbolType.SymbolType_DOWNARROW, STOCKCHARTXLib.ObjectType), ASL, False)
+                .set_ObjectZOrder(ASL, CType(STOCKCHARTXLib.SymbolType.SymbolType_DOWNARROW, STOCKCHARTXLib.ObjectType), STOCKCHARTXLib.ZOrder.ZTOPMOST)
+
+
+                '****
+                SHRlvl = Math.Round((.GetValue(sSymbol & ".high", .RecordCount) + .GetValue(sSymbol & ".low", _
+                   .RecordCount) + .GetValue(sSymbol & ".close", .RecordCount)) / 3)
+                ASL = "SLvl" & System.DateTime.Now
+                Application.DoEvents()
+                .DrawTrendLine(SDT, SHRlvl, -50, SHRlvl, .RecordCount + 500, ASL)
+                .set_ObjectWeight(STOCKCHARTXLib.ObjectType.ObjectType_Trendline, ASL, _
+                   2)
+                .set_ObjectStyle(STOCKCHARTXLib.ObjectType.ObjectType_Trendline, ASL, _
+                  4)
+                .set_ObjectColor(STOCKCHARTXLib.ObjectType.ObjectType_Trendline, ASL, _
+                   System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.Red))
+                .set_ObjectSelectable(STOCKCHARTXLib.ObjectType.ObjectType_Trendline, ASL, _
+                    False)
+                .set_ObjectZOrder(ASL, STOCKCHARTXLib.ObjectType.ObjectType_Trendline, _
+                    STOCKCHARTXLib.ZOrder.ZTOPMOST)
+
+                GameLineName = ASL
+                GameStartRecord = .RecordCount
+                GameStartValue = SHRlvl
+                .Update()
+
+                GameStatus = "SHORT"
+
+                btnBuy.Visible = False
+                btnShort.Visible = False
+                btnStopLoss.Visible = True
+                btnExit.Visible = True
+
+                Application.DoEvents()
+
+            End With
+        End If
+    End Sub
+
+    Private Sub btnStopLoss_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStopLoss.Click
+        GameStopLossTriggered = False
+        Dim ASL As String
+        Dim SLvl As Double = 0.0#
+        If GameStatus = "BUY" Then
+            ' The stop-loss is placed 1% from entry: an entry of 100 gives 99 for a buy and 101
+            ' for a short.
+            SLvl = GameStartValue - (GameStartValue * 1.0 / 100.0)
+        End If
+        If GameStatus = "SHORT" Then
+            SLvl = GameStartValue + (GameStartValue * 1.0 / 100.0)
+        End If
+
+        ' The fixed name means there is only one stop-loss; the candle test, the timer and the
+        ' exit all find it by this name.
+        ASL = "SLLvl"
+        With VelriVia
+            .DrawTrendLine(0, SLvl, -50, SLvl, .RecordCount + 500, ASL)
+            .set_ObjectWeight(STOCKCHARTXLib.ObjectType.ObjectType_Trendline, ASL, _
+               2)
+            .set_ObjectStyle(STOCKCHARTXLib.ObjectType.ObjectType_Trendline, ASL, _
+               4)
+            .set_ObjectColor(STOCKCHARTXLib.ObjectType.ObjectType_Trendline, ASL, _
+               System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.Fuchsia))
+            .set_ObjectZOrder(ASL, STOCKCHARTXLib.ObjectType.ObjectType_Trendline, _
+                STOCKCHARTXLib.ZOrder.ZTOPMOST)
+        End With
+        ' Hidden so only one stop-loss is set per position; the exit hides it again.
+        btnStopLoss.Visible = False
+    End Sub
+
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+        Dim EndVal, SL As Double
+
+        With VelriVia
+
+            '******* Stop-Loss test
+            SL = .GetObjectEndValue(STOCKCHARTXLib.ObjectType.ObjectType_Trendline, "SLLvl")
+            EndVal = .GetObjectEndValue(STOCKCHARTXLib.ObjectType.ObjectType_Trendline, GameLineName)
+            ' Whenever the stop-loss is above the entry line's end value, it is moved 10% below
+            ' that value, e.g. entry 100 moves it to 90.
+            If SL > EndVal Then
+                MsgBox(" Stop-Loss should not be more than Buy price     ", MsgBoxStyle.Critical, "VelriVia®")
+                .SetObjectPosition(STOCKCHARTXLib.ObjectType.ObjectType_Trendline, "SLLvl", -50, (EndVal - ((EndVal * 10) / 100)), .RecordCount + 500, (EndVal - ((EndVal * 10) / 100)))
+            End If
+            '******
+        End With
+    End Sub
+
+    Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
+        Dim ASL, ExitLine As String
+        Dim StartValue As Double
+        Dim AExitLvl As Double
+
+        Application.DoEvents()
+
+        If GameStatus = "BUY" Then
+
+            With VelriVia
+
+                .RemoveObject(STOCKCHARTXLib.ObjectType.ObjectType_Trendline, GameLineName)
+
+                'Draw trendline
+                ASL = "TRADE" & System.DateTime.Now
+                StartValue = 0.0#
+                ' On a stop-loss exit the trade ends at the SLLvl level; otherwise it ends at the
+                ' unrounded typical price (H+L+C)/3 of the newest candle.
+                If GameStopLossTriggered = True Then
+                    StartValue = .GetObjectEndValue(STOCKCHARTXLib.ObjectType.ObjectType_Trendline, "SLLvl")
+                Else
+                    StartValue = ((.GetValue(sSymbol & ".high", .RecordCount) + .GetValue(sSymbol & ".low", .RecordCount) + .GetValue(sSymbol & ".close", .RecordCount)) / 3)
+                End If
+                .DrawTrendLine(.GetPanelBySeriesName(sSymbol & ".close"), GameStartValue, GameStartRecord, StartValue, .RecordCount, ASL)
+                .set_ObjectWeight(STOCKCHARTXLib.ObjectType.ObjectType_Trendline, ASL, _
+                   2)
+                .set_ObjectColor(STOCKCHARTXLib.ObjectType.ObjectType_Trendline, ASL, _
+                   System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.Lime))
+                .set_ObjectSelectable(STOCKCHARTXLib.ObjectType.ObjectType_Trendline, ASL, _
+                    False)
+                .set_ObjectZOrder(ASL, STOCKCHARTXLib.ObjectType.ObjectType_Trendline, _
+                    STOCKCHARTXLib.ZOrder.ZTOPMOST)
+
+                AExitLvl = .GetValue(sSymbol & ".low", .RecordCount)
+                ' The exit marker sits 2 below the low for prices up to 50 and 4 below otherwise,
+                ' e.g. a low of 45 gives 43 and a low of 120 gives 116.
+                AExitLvl = IIf(AExitLvl <= 50, AExitLvl - 2, AExitLvl - 4)
+                ExitLine = "SExit" & System.DateTime.Now
+                Application.DoEvents
+
+                .AddSymbolObject(0, AExitLvl, .RecordCount, _
+                STOCKCHARTXLib.SymbolType.SymbolType_SQUARE, ExitLine, "")
+                .set_ObjectSelectable(CType(STOCKCHARTXLib.SymbolType.SymbolType_SQUARE, STOCKCHARTXLib.ObjectType), ExitLine, False)
+                .set_ObjectZOrder(ExitLine, CType(STOCKCHARTXLib.SymbolType.SymbolType_SQUARE, STOCKCHARTXLib.ObjectType), STOCKCHARTXLib.ZOrder.ZTOPMOST)
+                ' Clearing GameStatus here is what keeps the SHORT block below from also running
+                ' in the same call, so exactly one of the two exit paths draws a trade line.
+                GameStatus = ""
+                btnStopLoss.Visible = False
+
+                btnBuy.Text = "BUY"
+                btnShort.Text = "SHORT"
+
+                Application.DoEvents
+            End With
+        End If
+
+        If GameStatus = "SHORT" Then
+
+            With VelriVia
+
+                .RemoveObject(STOCKCHARTXLib.ObjectType.ObjectType_Trendline, GameLineName)
+
+                'Draw trendline
+                ASL = "TRADE" & System.DateTime.Now
+                StartValue = 0.0#
+                If GameStopLossTriggered = True Then
+                    StartValue = .GetObjectEndValue(STOCKCHARTXLib.ObjectType.ObjectType_Trendline, "SLLvl")
+                Else
+                    StartValue = ((.GetValue(sSymbol & ".high", .RecordCount) + .GetValue(sSymbol & ".low", .RecordCount) + .GetValue(sSymbol & ".close", .RecordCount)) / 3)
+                End If
+                .DrawTrendLine(.GetPanelBySeriesName(sSymbol & ".close"), GameStartValue, GameStartRecord, StartValue, .RecordCount, ASL)
+                .set_ObjectWeight(STOCKCHARTXLib.ObjectType.ObjectType_Trendline, ASL, _
+                   2)
+                .set_ObjectColor(STOCKCHARTXLib.ObjectType.ObjectType_Trendline, ASL, _
+                   System.Drawing.ColorTranslator.ToOle(System.Drawing.Color.Red))
+                .set_ObjectSelectable(STOCKCHARTXLib.ObjectType.ObjectType_Trendline, ASL, _
+                    False)
+                .set_ObjectZOrder(ASL, STOCKCHARTXLib.ObjectType.ObjectType_Trendline, _
+                    STOCKCHARTXLib.ZOrder.ZTOPMOST)
+
+                AExitLvl = .GetValue(sSymbol & ".high", .RecordCount)
+                ' For shorts the marker goes above the high by the same 2 or 4.
+                AExitLvl = IIf(AExitLvl <= 50, AExitLvl + 2, AExitLvl + 4)
+                ExitLine = "SExit" & System.DateTime.Now
+                Application.DoEvents
+
+                .AddSymbolObject(0, AExitLvl, .RecordCount, _
+                STOCKCHARTXLib.SymbolType.SymbolType_SQUARE, ExitLine, "")
+                .set_ObjectSelectable(CType(STOCKCHARTXLib.SymbolType.SymbolType_SQUARE, STOCKCHARTXLib.ObjectType), ExitLine, False)
+                .set_ObjectSelectable(CType(STOCKCHARTXLib.SymbolType.SymbolType_SQUARE, STOCKCHARTXLib.ObjectType), ExitLine, False)
+                .set_ObjectZOrder(ExitLine, CType(STOCKCHARTXLib.SymbolType.SymbolType_SQUARE, STOCKCHARTXLib.ObjectType), STOCKCHARTXLib.ZOrder.ZTOPMOST)
+                GameStatus = ""
+                btnStopLoss.Visible = False
+
+                btnBuy.Text = "BUY"
+                btnShort.Text = "SHORT"
+
+                Application.DoEvents
+            End With
+
+        End If
+
+        ' The stop-loss line is removed on every exit, even when no position was open.
+        VelriVia.RemoveObject(STOCKCHARTXLib.ObjectType.ObjectType_Trendline, _
+           "SLLvl")
+
+        ' GameLastRecord is set before the end-of-data exit, so at the last record the Buy and
+        ' Short buttons stay hidden.
+        If GameLastRecord = False Then
+            btnBuy.Visible = True
+            btnShort.Visible = True
+            btnStopLoss.Visible = False
+            btnExit.Visible = False
+        End If
+    End Sub
+
+End Class
