@@ -324,7 +324,7 @@ OpenDatabase_Error:
                                 IsEndOfPeriod = True
                             End If
                         Case "M"
-                            If Mid$(OldDate.ToString, 5, 2) <> Mid$(MFSecurity.GetQuote(I).QDate, 5, 2) Then
+                            If OldDate.Month <> MFSecurity.GetQuote(I).QDate.Month Then
                                 If OldDate <> CDate("01/01/1800") Then
                                     IsEndOfPeriod = True
                                 End If
@@ -438,7 +438,7 @@ OpenDatabase_Error:
                                 IsEndOfPeriod = True
                             End If
                         Case "M"
-                            If Mid$(OldDate.ToString, 5, 2) <> Mid$(MFSecurity.GetQuote(I).QDate, 5, 2) Then
+                            If OldDate.Month <> MFSecurity.GetQuote(I).QDate.Month Then
                                 If OldDate <> CDate("01/01/1800") Then
                                     IsEndOfPeriod = True
                                 End If

@@ -95,9 +95,7 @@ Module TA_Modules
                             End If
 
                         Case "M"
-                            ' This compares characters 5 and 6 of the two dates' string forms, so
-                            ' what is compared depends on the current culture's date format.
-                            If Mid(SavedStartDate.ToString(), 5, 2) <> Mid(MFSecurity.GetQuote(ii1).QDate, 5, 2) And SavedStartDate <> "01/01/1800" Then
+                            If SavedStartDate.Month <> MFSecurity.GetQuote(ii1).QDate.Month And SavedStartDate <> "01/01/1800" Then
                                 NewYear = True
 
                             End If
@@ -196,7 +194,7 @@ Module TA_Modules
                             End If
 
                         Case "M"
-                            If Mid(SavedStartDate.ToString(), 5, 2) <> Mid(MFSecurity.GetQuote(ii1).QDate, 5, 2) And SavedStartDate <> "01/01/1800" Then
+                            If SavedStartDate.Month <> MFSecurity.GetQuote(ii1).QDate.Month And SavedStartDate <> "01/01/1800" Then
                                 NewYear = True
 
 

@@ -68,7 +68,7 @@ Public Class frmViewData
         ' "ABC" gets 11 trailing spaces. The trimmed symbol is tried if that lookup fails.
         SelectedPortfolioSymbol = frmActive.MFsSelectedSymbol.PadRight(14, Microsoft.VisualBasic.Chr(32))
 
-        ChartPortfolio = New VelriVia.Portfolio(SelectedPortfolioPath, True, False)
+        ChartPortfolio = New Portfolio(SelectedPortfolioPath, True, False)
 
 
         DataGridView1.Rows.Clear()
@@ -224,7 +224,7 @@ Public Class frmViewData
         SelectedPortfolioPath = ActiveChart.MFsSelectedPath
         SelectedPortfolioSymbol = ActiveChart.MFsSelectedSymbol.PadRight(14, Microsoft.VisualBasic.Chr(32))
 
-        ChartPortfolio = New VelriVia.Portfolio(SelectedPortfolioPath, True, False)
+        ChartPortfolio = New Portfolio(SelectedPortfolioPath, True, False)
 
         PfG.add(ChartPortfolio)
         Index = PfG.Portfolio(SelectedPortfolioPath).FindSecurityBySymbol(SelectedPortfolioSymbol)
