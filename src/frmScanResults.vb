@@ -608,7 +608,7 @@ Public Class frmScanResults
 
     Private Sub btnBackData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBackData.Click
 
-        Dim ofrmBackData As New frmBackData
+        Dim ofrmBackData As New frmApplyToChart
 
         With ofrmBackData
             .ScannerName = txtName.Text
