@@ -16,14 +16,6 @@ Imports ActiproSoftware.UIStudio.Bar
 
 Partial Module Module1
 
-    ''' <summary>
-    ''' This is the Unicode form, so the size is counted in characters. The Ansi declaration further
-    ''' down has the same name and is chosen only when a String is passed.
-    ''' </summary>
-    Public Declare Unicode Function GetSystemDirectory Lib "KERNEL32.DLL" Alias _
-      "GetSystemDirectoryW" (ByVal Buffer As System.Text.StringBuilder, _
-      ByVal Size As Int32) As Long
-
     Public Sub LoadViewStatus()
 
         Dim StatusStreamReader As TextFieldParser
@@ -274,8 +266,8 @@ Partial Module Module1
         'GETTING SYSTEM32 DIRECTORY
         Dim buffer As StringBuilder = New StringBuilder(MAX_PATH)
         Dim fSyste32 As String
-        ' This call binds to the Unicode declaration that takes a StringBuilder. The buffer holds
-        ' MAX_PATH characters, and the return value is ignored.
+        ' This call binds to the form that takes a StringBuilder. The buffer holds MAX_PATH
+        ' characters, and the return value is ignored.
         GetSystemDirectory(buffer, MAX_PATH)
         fSyste32 = buffer.ToString
 
@@ -803,17 +795,5 @@ ExitFalse:
         End Using
 
     End Sub
-
-#Region " Kernel32 dll: GetSystemDirectory "
-
-    ''' <summary>
-    ''' This Ansi form takes a String buffer and is overloaded with the Unicode declaration only by
-    ''' parameter type.
-    ''' </summary>
-    Private Declare Function GetSystemDirectory Lib "kernel32" Alias _
-    "GetSystemDirectoryA" (ByVal lpBuffer As String, ByVal nSize As Long) _
-    As Long
-
-#End Region
 
 End Module

@@ -83,7 +83,7 @@ Partial Module Module1
         LPPath = New Text.StringBuilder(MAX_PATH)
         ' The group files live in the "mcg" folder under the Windows system directory; the buffer
         ' holds MAX_PATH characters.
-        Call Module1.GetSystemDirectory(LPPath, MAX_PATH)
+        Call GetSystemDirectory(LPPath, MAX_PATH)
 
         With MDIParent
             If My.Computer.FileSystem.DirectoryExists(LPPath.ToString & "\mcg") Then

@@ -60,17 +60,7 @@ Partial Module Module1
 #End Region
 
 #Region "API DECLARATIONS"
-    Public Declare Unicode Function GetSystemDirectory& Lib "KERNEL32.DLL" _
-   Alias "GetSystemDirectoryW" (ByVal Buffer As System.Text.StringBuilder, ByVal Size As Integer)
-
-    Public Declare Unicode Function SetDllDirectory& Lib "KERNEL32.DLL" _
-   Alias "SetDllDirectoryW" (ByVal Buffer As System.Text.StringBuilder, ByVal Size As Integer)
-
-    Public Declare Sub Sleep Lib "kernel32" Alias "Sleep" (ByVal dwMilliseconds As Long)
     Public Const MAX_PATH As Integer = 256
-
-    Private Declare Function GetSystemDirectory& Lib "kernel32" Alias _
-        "GetSystemDirectoryA" (ByVal lpBuffer As String, ByVal nSize As Long)
 
 
 #End Region
