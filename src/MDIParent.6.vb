@@ -145,6 +145,11 @@ Partial Public Class MDIParent
 
     End Sub
 
+    Private Sub ThreadProc()
+        Call ScanSecuritiesForAlertAtStartup()
+        ThreadCompleted = True
+    End Sub
+
     Private Sub ThreadProcUnZipDatabase()
         My.Application.DoEvents()
         If My.Computer.FileSystem.FileExists(VelriViaProg) Then

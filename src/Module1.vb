@@ -758,7 +758,7 @@ SkipHere:
         End If
 
         Dim sw As StreamWriter
-        Dim x As New Simple3Des("<ENCRYPTION_KEY>")
+        Dim x As New Simple3Des("147852")
 
         Para1 = x.EncryptData(RemoveCommaAndLF(Para1))
         Para2 = x.EncryptData(RemoveCommaAndLF(Para2))

@@ -53,7 +53,7 @@ Module Module3
                 ' ActiveX control takes.
                 .SeriesColor(CStr(tmpStr)) = ColorTranslator.ToOle(INDColour1)
                 ' The series is made unselectable so the user cannot pick it on the chart.
-                .ObjectSelectable(STOCKCHARTXLib.ObjectType.OBJECT_SERIES, CStr(tmpStr), False)
+                .ObjectSelectable(STOCKCHARTXLib.ObjectType.OBJECT_SERIES, CStr(tmpStr)) = False
                 'draw lines
                 DrawHorizontalLine(CStr(tmpStr), 0, True)
                 .Update()
@@ -104,7 +104,7 @@ GenericErrorHandler:
                 End Select
                 .IndPropInt(CStr(tmpStr), 2) = INDParaInt1
                 .SeriesColor(CStr(tmpStr)) = ColorTranslator.ToOle(INDColour1)
-                .ObjectSelectable(STOCKCHARTXLib.ObjectType.OBJECT_SERIES, CStr(tmpStr), False)
+                .ObjectSelectable(STOCKCHARTXLib.ObjectType.OBJECT_SERIES, CStr(tmpStr)) = False
                 'draw lines
                 DrawHorizontalLine(CStr(tmpStr), 0, True)
                 .Update()
@@ -151,7 +151,7 @@ GenericErrorHandler:
                 End Select
                 .IndPropInt(CStr(tmpStr), 2) = INDParaInt1
                 .SeriesColor(CStr(tmpStr)) = ColorTranslator.ToOle(INDColour1)
-                .ObjectSelectable(STOCKCHARTXLib.ObjectType.OBJECT_SERIES, CStr(tmpStr), False)
+                .ObjectSelectable(STOCKCHARTXLib.ObjectType.OBJECT_SERIES, CStr(tmpStr)) = False
                 'draw lines
                 DrawHorizontalLine(CStr(tmpStr), 30, True)
                 DrawHorizontalLine(CStr(tmpStr), 70, True)
@@ -202,7 +202,7 @@ GenericErrorHandler:
                 End Select
                 .IndPropInt(CStr(tmpStr), 2) = INDParaInt1
                 .SeriesColor(CStr(tmpStr)) = ColorTranslator.ToOle(INDColour1)
-                .ObjectSelectable(STOCKCHARTXLib.ObjectType.OBJECT_SERIES, CStr(tmpStr), False)
+                .ObjectSelectable(STOCKCHARTXLib.ObjectType.OBJECT_SERIES, CStr(tmpStr)) = False
                 'draw lines
                 DrawHorizontalLine(CStr(tmpStr), 0, True)
                 .Update()
@@ -249,7 +249,7 @@ GenericErrorHandler:
                 End Select
                 .IndPropInt(CStr(tmpStr), 2) = INDParaInt1
                 .SeriesColor(CStr(tmpStr)) = ColorTranslator.ToOle(INDColour1)
-                .ObjectSelectable(STOCKCHARTXLib.ObjectType.OBJECT_SERIES, CStr(tmpStr), False)
+                .ObjectSelectable(STOCKCHARTXLib.ObjectType.OBJECT_SERIES, CStr(tmpStr)) = False
                 'draw lines
                 DrawHorizontalLine(CStr(tmpStr), 0, True)
                 .Update()
@@ -318,7 +318,7 @@ GenericErrorHandler:
                 End Select
                 .IndPropInt(CStr(tmpStr), 2) = INDParaInt1
                 .SeriesColor(CStr(tmpStr)) = ColorTranslator.ToOle(INDColour1)
-                .ObjectSelectable(STOCKCHARTXLib.ObjectType.OBJECT_SERIES, CStr(tmpStr), False)
+                .ObjectSelectable(STOCKCHARTXLib.ObjectType.OBJECT_SERIES, CStr(tmpStr)) = False
                 .Update()
             End With
         Next I
@@ -363,7 +363,7 @@ GenericErrorHandler:
                 End Select
                 .IndPropInt(CStr(tmpStr), 2) = INDParaInt1
                 .SeriesColor(CStr(tmpStr)) = ColorTranslator.ToOle(INDColour1)
-                .ObjectSelectable(STOCKCHARTXLib.ObjectType.OBJECT_SERIES, CStr(tmpStr), False)
+                .ObjectSelectable(STOCKCHARTXLib.ObjectType.OBJECT_SERIES, CStr(tmpStr)) = False
                 'draw lines
                 DrawHorizontalLine(CStr(tmpStr), 0, True)
                 ' Lines at 0 and 100 are the reference levels for this oscillator.
@@ -434,7 +434,7 @@ GenericErrorHandler:
                 End Select
                 .IndPropInt(CStr(tmpStr), 2) = INDParaInt1
                 .SeriesColor(CStr(tmpStr)) = ColorTranslator.ToOle(INDColour1)
-                .ObjectSelectable(STOCKCHARTXLib.ObjectType.OBJECT_SERIES, CStr(tmpStr), False)
+                .ObjectSelectable(STOCKCHARTXLib.ObjectType.OBJECT_SERIES, CStr(tmpStr)) = False
                 .Update()
             End With
         Next I
@@ -499,7 +499,7 @@ GenericErrorHandler:
                         .IndPropInt(CStr(tmpStr), 3) = 7
                 End Select
                 .SeriesColor(CStr(tmpStr)) = ColorTranslator.ToOle(INDColour1)
-                .ObjectSelectable(STOCKCHARTXLib.ObjectType.OBJECT_SERIES, CStr(tmpStr), False)
+                .ObjectSelectable(STOCKCHARTXLib.ObjectType.OBJECT_SERIES, CStr(tmpStr)) = False
                 'draw lines
                 DrawHorizontalLine(CStr(tmpStr), 0, True)
                 .Update()
@@ -577,9 +577,9 @@ GenericErrorHandler:
                 .SeriesColor(CStr(tmpStr & " TOP")) = ColorTranslator.ToOle(INDColour1)
                 .SeriesColor(CStr(tmpStr & " BOTTOM")) = ColorTranslator.ToOle(INDColour1)
 
-                .ObjectSelectable(STOCKCHARTXLib.ObjectType.OBJECT_SERIES, CStr(tmpStr), False)
-                .ObjectSelectable(STOCKCHARTXLib.ObjectType.OBJECT_SERIES, CStr(tmpStr & " TOP"), False)
-                .ObjectSelectable(STOCKCHARTXLib.ObjectType.OBJECT_SERIES, CStr(tmpStr & " BOTTOM"), False)
+                .ObjectSelectable(STOCKCHARTXLib.ObjectType.OBJECT_SERIES, CStr(tmpStr)) = False
+                .ObjectSelectable(STOCKCHARTXLib.ObjectType.OBJECT_SERIES, CStr(tmpStr & " TOP")) = False
+                .ObjectSelectable(STOCKCHARTXLib.ObjectType.OBJECT_SERIES, CStr(tmpStr & " BOTTOM")) = False
 
                 .Update()
             End With
@@ -648,9 +648,9 @@ GenericErrorHandler:
                 .SeriesColor(CStr(tmpStr & " TOP")) = ColorTranslator.ToOle(INDColour1)
                 .SeriesColor(CStr(tmpStr & " BOTTOM")) = ColorTranslator.ToOle(INDColour1)
 
-                .ObjectSelectable(STOCKCHARTXLib.ObjectType.OBJECT_SERIES, CStr(tmpStr), False)
-                .ObjectSelectable(STOCKCHARTXLib.ObjectType.OBJECT_SERIES, CStr(tmpStr & " TOP"), False)
-                .ObjectSelectable(STOCKCHARTXLib.ObjectType.OBJECT_SERIES, CStr(tmpStr & " BOTTOM"), False)
+                .ObjectSelectable(STOCKCHARTXLib.ObjectType.OBJECT_SERIES, CStr(tmpStr)) = False
+                .ObjectSelectable(STOCKCHARTXLib.ObjectType.OBJECT_SERIES, CStr(tmpStr & " TOP")) = False
+                .ObjectSelectable(STOCKCHARTXLib.ObjectType.OBJECT_SERIES, CStr(tmpStr & " BOTTOM")) = False
 
                 .Update()
             End With
@@ -724,9 +724,9 @@ GenericErrorHandler:
                 .SeriesColor(CStr(tmpStr & " TOP")) = ColorTranslator.ToOle(INDColour1)
                 .SeriesColor(CStr(tmpStr & " BOTTOM")) = ColorTranslator.ToOle(INDColour1)
 
-                .ObjectSelectable(STOCKCHARTXLib.ObjectType.OBJECT_SERIES, CStr(tmpStr), False)
-                .ObjectSelectable(STOCKCHARTXLib.ObjectType.OBJECT_SERIES, CStr(tmpStr & " TOP"), False)
-                .ObjectSelectable(STOCKCHARTXLib.ObjectType.OBJECT_SERIES, CStr(tmpStr & " BOTTOM"), False)
+                .ObjectSelectable(STOCKCHARTXLib.ObjectType.OBJECT_SERIES, CStr(tmpStr)) = False
+                .ObjectSelectable(STOCKCHARTXLib.ObjectType.OBJECT_SERIES, CStr(tmpStr & " TOP")) = False
+                .ObjectSelectable(STOCKCHARTXLib.ObjectType.OBJECT_SERIES, CStr(tmpStr & " BOTTOM")) = False
 
                 .Update()
             End With

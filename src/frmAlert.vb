@@ -158,7 +158,7 @@ Public Class frmAlert
 #Region "Load Event - frmAlert"
     Private Sub frmAlert_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Setting the owner keeps this window tied to the main MDI window.
-        Me.Owner = MDIParent
+        Me.Owner = My.Forms.MDIParent
         Me.BackColor = FormBackColorAsPerTheme
         My.Application.DoEvents()
         Me.DataGridView1.Rows.Clear()

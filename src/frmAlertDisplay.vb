@@ -5,7 +5,7 @@ Public Class frmAlertDisplay
         Me.Hide()
         My.Application.DoEvents()
         Dim frmShowChart As New frmShowChart()
-        frmShowChart.MdiParent = MDIParent
+        frmShowChart.MdiParent = My.Forms.MDIParent
         ' txtFileName is hidden and holds the security's file path.
         frmShowChart.sSelectedSymbol = txtFileName.Text
         ' A file path such as "C:\Data\X.dat" yields "C:\Data\", with the trailing separator.
@@ -29,7 +29,7 @@ Public Class frmAlertDisplay
         ResettingView = bResettingView
         My.Application.DoEvents()
 
-        mdiMain = MDIParent
+        mdiMain = My.Forms.MDIParent
         ' When the file named by FileMCI3 is missing, the two menus and the bar commands are all
         ' set to Daily so that they agree.
         If Not My.Computer.FileSystem.FileExists(frmShowChart.FileMCI3) Then
@@ -60,7 +60,7 @@ Public Class frmAlertDisplay
     End Sub
 
     Private Sub frmAlertDisplay_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.Owner = MDIParent
+        Me.Owner = My.Forms.MDIParent
         Me.BackColor = FormBackColorAsPerTheme
     End Sub
 End Class

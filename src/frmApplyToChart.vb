@@ -89,13 +89,13 @@ Public Class frmApplyToChart
             My.Application.DoEvents()
         End With
         FRMMSG.Close()
-        MDIParent.Focus()
+        My.Forms.MDIParent.Focus()
         Me.Close()
     End Sub
     Private Sub frmBackData_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Keeps the form off screen while it works, since it closes itself when done.
         Me.Left = -2000
-        Me.Owner = MDIParent
+        Me.Owner = My.Forms.MDIParent
         Me.BackColor = FormBackColorAsPerTheme
 
         With FRMMSG
@@ -117,7 +117,7 @@ Public Class frmApplyToChart
 
     End Sub
     Private Sub ProcessEachRow()
-        Dim DP As New Simple3Des("PASSPHRASE_PLACEHOLDER")
+        Dim DP As New Simple3Des("147852")
 
         Dim pth As New System.Text.StringBuilder(256)
         GetSystemDirectory(pth, 256)
@@ -296,7 +296,7 @@ Public Class frmApplyToChart
             End If
         Next
         FileToProcess = FLFLNMNM
-        Dim oDP As New Simple3Des("PASSPHRASE_PLACEHOLDER")
+        Dim oDP As New Simple3Des("147852")
 
         A = ""
         H = ""
@@ -530,7 +530,7 @@ L0:
     Private Sub btnApply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnApply.Click
         Dim ChartForm As VelriVia.frmShowChart
         Dim i As Integer = 1
-        ChartForm = CType(MDIParent.ActiveMdiChild, VelriVia.frmShowChart)
+        ChartForm = CType(My.Forms.MDIParent.ActiveMdiChild, VelriVia.frmShowChart)
         With ChartForm
             ' Dates are compared as formatted day-month-year text, so any time part is ignored.
             Dim DT As Date = CType(.VelriVia.FromJulianDate(.VelriVia.GetJDate(.sSymbol & ".close", 1)), Date)

@@ -2,7 +2,7 @@ Imports VB = Microsoft.VisualBasic
 Public Class frmColorSchemes
 
     Private Sub frmColorSchemes_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.Owner = MDIParent
+        Me.Owner = My.Forms.MDIParent
         Me.BackColor = FormBackColorAsPerTheme   'setting forms background color as per Theme
 
         LoadColorScheme()

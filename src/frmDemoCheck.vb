@@ -23,7 +23,7 @@ Public Class frmDemoCheck
 
     Private Sub frmDemoCheck_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         ShowRegistrationForm = False
-        Owner = MDIParent
+        Owner = My.Forms.MDIParent
         Me.BackColor = FormBackColorAsPerTheme
         lblNoOfTimes.Text = DEMOCOUNT()
         If DEMOCOUNT() = 1 Then

@@ -29,7 +29,7 @@ Public Class frmDownloadDatabase
 
 
     Private Sub frmDownloadDatabase_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
-        VelriViaUpdatesDownloadComplete = False
+        VelriViaProgDownloadComplete = False
         My.Application.DoEvents()
 
         My.Application.DoEvents()
@@ -43,7 +43,7 @@ Public Class frmDownloadDatabase
         VelriViaProgDownloadComplete = False
         My.Application.DoEvents()
         VelriViaProg = My.Computer.FileSystem.SpecialDirectories.Desktop & "\VelriVia_Pro_setup.exe"
-        If DNLD.DownloadFile(VelriViaProg, "http:\\www.downloads.example\download\VelriVia_Pro_setup.exe", _
+        If DNLD.DownloadFile(VelriViaProg, "http://www.downloads.example/download/VelriVia_Pro_setup.exe", _
         True, 100000, 0, "", "") = True Then
             My.Application.DoEvents()
             VelriViaProgDownloadComplete = True
@@ -54,7 +54,7 @@ Public Class frmDownloadDatabase
 
     Private Sub frmDownloadDatabase_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Set Owner
-        Me.Owner = MDIParent
+        Me.Owner = My.Forms.MDIParent
         My.Application.DoEvents()
     End Sub
 

@@ -5,7 +5,7 @@ Public Class frmGroupName
     ''' </summary>
     Public SaveCancel As String
     Private Sub frmGroupName_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.Owner = MDIParent
+        Me.Owner = My.Forms.MDIParent
         Me.BackColor = FormBackColorAsPerTheme
     End Sub
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click

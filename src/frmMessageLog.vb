@@ -7,7 +7,7 @@ Imports System.Text
 Public Class frmMessageLog
 
     Private Sub frmMessageLog_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.Owner = MDIParent
+        Me.Owner = My.Forms.MDIParent
         Me.BackColor = FormBackColorAsPerTheme
 
         ' Load is re-run after new messages arrive, so the empty-state layout is reset here first.

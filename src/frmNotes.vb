@@ -2,7 +2,7 @@ Public Class frmNotes
 
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
         Dim frmS As frmShowChart
-        frmS = MDIParent.ActiveMdiChild
+        frmS = My.Forms.MDIParent.ActiveMdiChild
         ' Plain text drops formatting; the file is that of the chart active when Save is pressed.
         RichTextBox1.SaveFile(frmS.FileMCI4, RichTextBoxStreamType.PlainText)
         Me.Close()
@@ -15,13 +15,13 @@ Public Class frmNotes
 
     Private Sub frmNotes_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
-        Me.Owner = MDIParent
+        Me.Owner = My.Forms.MDIParent
 
         Me.BackColor = FormBackColorAsPerTheme
 
         Dim frmS As frmShowChart
         ' The active MDI child must be a chart window.
-        frmS = MDIParent.ActiveMdiChild
+        frmS = My.Forms.MDIParent.ActiveMdiChild
         Me.Text = " Notes on " & frmS.SecurityName
         ' Cleared first so a chart without a notes file shows an empty box.
         RichTextBox1.Text = ""

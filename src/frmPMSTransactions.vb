@@ -184,7 +184,7 @@ Public Class frmPMSTransactions
 
     Private Sub frmPMSTransactions_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Me.Owner = MDIParent
+        Me.Owner = My.Forms.MDIParent
         Me.BackColor = FormBackColorAsPerTheme
 
         ' These fixed summary rows must be added before ManageDataGrid runs, because it writes to

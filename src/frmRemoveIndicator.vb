@@ -16,7 +16,7 @@ Public Class frmRemoveIndicator
         PopulateListBox()
         frmDataWindow.ResetAllLabels()
         ' The active MDI child must be a frmShowChart; CType throws for any other form type.
-        Dim f As frmShowChart = CType(MDIParent.ActiveMdiChild, frmShowChart)
+        Dim f As frmShowChart = CType(My.Forms.MDIParent.ActiveMdiChild, frmShowChart)
         f.UpdateDataInWindow()
 
         ' PopulateListBox must run first: it hides the list when the file is missing or no
@@ -31,7 +31,7 @@ Public Class frmRemoveIndicator
     End Sub
     Private Sub PopulateListBox()
 
-        Dim f1 As frmShowChart = CType(MDIParent.ActiveMdiChild, frmShowChart)
+        Dim f1 As frmShowChart = CType(My.Forms.MDIParent.ActiveMdiChild, frmShowChart)
 
         ' Start from the populated state; each early exit below switches to the "Nothing to
         ' Remove" panel.
@@ -158,7 +158,7 @@ Public Class frmRemoveIndicator
         Dim result As MsgBoxResult = MsgBox(str, MsgBoxStyle.Question + MsgBoxStyle.YesNo, "VelriVia®")
         If result = MsgBoxResult.Yes Then
 
-            Dim f1 As frmShowChart = CType(MDIParent.ActiveMdiChild, frmShowChart)
+            Dim f1 As frmShowChart = CType(My.Forms.MDIParent.ActiveMdiChild, frmShowChart)
             RemoveAllIndicators()
             My.Application.DoEvents()
             ' The file is deleted after RemoveAllIndicators, so the following PopulateListBox
@@ -175,7 +175,7 @@ Public Class frmRemoveIndicator
         My.Application.DoEvents()
     End Sub
     Private Sub frmRemoveIndicator_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
-        Owner = MDIParent
+        Owner = My.Forms.MDIParent
         BackColor = FormBackColorAsPerTheme
 
     End Sub

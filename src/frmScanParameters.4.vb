@@ -183,7 +183,7 @@ Partial Public Class frmScanParameters
 
         My.Application.DoEvents()
 
-        Dim Dencode As New Simple3Des("ENCRYPTION_KEY_PLACEHOLDER")
+        Dim Dencode As New Simple3Des("147852")
         'write 
 
         Dim ObjWriteN As StreamWriter

@@ -250,7 +250,7 @@ Public Class frmSearchSecurity
 
     Private Sub frmSearchSecurity_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Owning the window to the main form keeps it above that form.
-        Me.Owner = MDIParent
+        Me.Owner = My.Forms.MDIParent
 
         Me.BackColor = FormBackColorAsPerTheme
 
@@ -303,9 +303,8 @@ Public Class frmSearchSecurity
                     With frmScanSecuritiesSelected
                         FlagEntrynew = True
                         For k = 0 To .DataGridView1.Rows.Count - 1
-                            ' An entry is skipped when the target already holds this path with
-                            ' MSDirPath put in front.
-                            If .DataGridView1.Rows(k).Cells(2).Value = MSDirPath & DataGridView1.Rows(rowIndex).Cells("FileName").Value Then
+                            ' An entry is skipped when the target already holds this path.
+                            If .DataGridView1.Rows(k).Cells(2).Value = DataGridView1.Rows(rowIndex).Cells("FileName").Value Then
                                 FlagEntrynew = False
                                 Exit For
                             End If
@@ -333,7 +332,7 @@ Public Class frmSearchSecurity
                     With frmPMSScrips
                         FlagEntrynew = True
                         For k = 0 To .DataGridView1.Rows.Count - 1
-                            If .DataGridView1.Rows(k).Cells(2).Value = MSDirPath & DataGridView1.Rows(rowIndex).Cells("FileName").Value Then
+                            If .DataGridView1.Rows(k).Cells(2).Value = DataGridView1.Rows(rowIndex).Cells("FileName").Value Then
                                 FlagEntrynew = False
                                 Exit For
                             End If
@@ -366,7 +365,7 @@ Public Class frmSearchSecurity
                     With frmGroups
                         FlagEntrynew = True
                         For k = 0 To .DataGridView1.Rows.Count - 1
-                            If .DataGridView1.Rows(k).Cells(2).Value = MSDirPath & DataGridView1.Rows(rowIndex).Cells("FileName").Value Then
+                            If .DataGridView1.Rows(k).Cells(2).Value = DataGridView1.Rows(rowIndex).Cells("FileName").Value Then
                                 FlagEntrynew = False
                                 Exit For
                             End If
@@ -509,7 +508,7 @@ Public Class frmSearchSecurity
         ' way too.
         DataGridView1.Sort(DataGridView1.Columns(2), System.ComponentModel.ListSortDirection.Ascending)
         Application.DoEvents()
-        Dim s As New Simple3Des("YOUR_GROUP_FILE_KEY")
+        Dim s As New Simple3Des("147852")
         Dim i As Integer
         For i = 0 To DataGridView1.Rows.Count - 1
             c8 = ""

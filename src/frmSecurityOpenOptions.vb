@@ -11,7 +11,7 @@ Public Class frmSecurityOpenOptions
         My.Application.DoEvents()
     End Sub
     Private Sub frmSecurityOpenOptions_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.Owner = MDIParent
+        Me.Owner = My.Forms.MDIParent
         Me.BackColor = FormBackColorAsPerTheme
 
         Me.nudLoadDays.Minimum = 200
@@ -33,7 +33,7 @@ Public Class frmSecurityOpenOptions
         End If
 
         Dim i As Integer
-        With MDIParent
+        With My.Forms.MDIParent
             For i = 0 To .DGChartTemplates.RowCount - 1
                 Me.cmbChartTemplate.Items.Add(.DGChartTemplates.Rows(i).Cells(0).Value)
                 If .DGChartTemplates.Rows(i).Cells(0).Value = VelriVia.GetChartTemplate Then

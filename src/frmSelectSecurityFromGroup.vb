@@ -22,10 +22,10 @@ Public Class frmSelectSecurityFromGroup
 
     Private Sub frmSelectSecurityFromGroup_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         ' The owner is set so this dialog stays above the main window.
-        Me.Owner = MDIParent
+        Me.Owner = My.Forms.MDIParent
         Me.BackColor = FormBackColorAsPerTheme
         cmbGroup.Items.Clear()
-        With MDIParent
+        With My.Forms.MDIParent
             ' With no groups a placeholder item is listed. Its text is then used as the group
             ' name, so the grid shows nothing unless a file of that name exists.
             If .DGSecurityGroups.Rows.Count = 0 Then
@@ -163,7 +163,7 @@ Public Class frmSelectSecurityFromGroup
 
     Private Sub DataGridView1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridView1.DoubleClick
         If DataGridView1.SelectedRows.Count <> 1 Then Exit Sub
-        MDIParent.Focus()
+        My.Forms.MDIParent.Focus()
 
         ' The DoEvents calls below can process another double-click while a chart loads, and this
         ' flag stops a second load from starting.
@@ -181,7 +181,7 @@ Public Class frmSelectSecurityFromGroup
         FormOpening = True
         Dim newMDIChild As New frmShowChart
 
-        newMDIChild.MdiParent = MDIParent
+        newMDIChild.MdiParent = My.Forms.MDIParent
 
         ' The file path in cell 2 is passed as both the selected symbol and the selected file.
         newMDIChild.sSelectedSymbol = Trim(DataGridView1.Rows(DataGridView1.CurrentRow.Index).Cells(2).Value)
@@ -205,7 +205,7 @@ Public Class frmSelectSecurityFromGroup
         ResettingView = TmpResettingView
         My.Application.DoEvents()
 
-        With MDIParent
+        With My.Forms.MDIParent
             ' When FileMCI3 is absent, the periodicity shown falls back to Daily. The tool strip
             ' menu, the main menu and the bar commands all hold this state, so all three are set.
             If My.Computer.FileSystem.FileExists(newMDIChild.FileMCI3) = False Then
@@ -345,7 +345,7 @@ Public Class frmSelectSecurityFromGroup
 
         Dim newMDIChild As New frmShowChart
 
-        newMDIChild.MdiParent = MDIParent
+        newMDIChild.MdiParent = My.Forms.MDIParent
 
         newMDIChild.sSelectedSymbol = FLD2
         newMDIChild.MFsSelectedPath = My.Computer.FileSystem.GetParentPath(FLD2) & "\"
@@ -366,7 +366,7 @@ Public Class frmSelectSecurityFromGroup
         ResettingView = TmpResettingView
         My.Application.DoEvents()
 
-        With MDIParent
+        With My.Forms.MDIParent
             If My.Computer.FileSystem.FileExists(newMDIChild.FileMCI3) = False Then
                 .DailyToolStripMenuItem.Checked = True
                 .WeeklyToolStripMenuItem.Checked = False

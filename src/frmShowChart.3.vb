@@ -151,7 +151,7 @@ Partial Public Class frmShowChart
         ' The file path comes from the active MDI child, which need not be this form. The no-data
         ' title below uses this form's SecurityName.
         Dim cdoc As frmShowChart = Me.MdiParent.ActiveMdiChild
-        Dim DecryptString As New Simple3Des("YOUR_DATA_KEY")
+        Dim DecryptString As New Simple3Des("147852")
         Dim sSerial As String = ""
         Dim lInstalled As String = ""
         Dim lExpiry As String = ""

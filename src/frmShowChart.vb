@@ -146,6 +146,13 @@ Partial Public Class frmShowChart
     ''' time.
     ''' </summary>
     Public FormLoaded As Object = False
+    Public Enum CPeriodicity
+        ChartDaily
+        ChartWeekly
+        ChartMonthly
+        ChartQuarterly
+        ChartYearly
+    End Enum
     Public ChartPeriodicity As CPeriodicity
     Public ChartDisplayType As Double
     Private FirstTimeFormLoading As Boolean = True

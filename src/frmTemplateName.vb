@@ -44,7 +44,7 @@ Public Class frmTemplateName
 
             My.Application.DoEvents()
             ' This needs an active frmShowChart child; every setting below is read from it.
-            box4 = MDIParent.ActiveMdiChild
+            box4 = My.Forms.MDIParent.ActiveMdiChild
 
             ' A template is three files: "Name1.tf" holds indicators, "Name2.tf" colours,
             ' "Name3.tf" chart settings. For example, "Daily" gives Daily1.tf, Daily2.tf and
@@ -149,9 +149,9 @@ Public Class frmTemplateName
 
                 ' The count is read before Add, so it is the new row's index as long as the grid
                 ' has no placeholder new row.
-                Dim nCount As Integer = CType(MDIParent, MDIParent).DGChartTemplates.Rows.Count
-                CType(MDIParent, MDIParent).DGChartTemplates.Rows.Add()
-                CType(MDIParent, MDIParent).DGChartTemplates.Rows(nCount).Cells(0).Value = Trim(txtTemplateName.Text)
+                Dim nCount As Integer = My.Forms.MDIParent.DGChartTemplates.Rows.Count
+                My.Forms.MDIParent.DGChartTemplates.Rows.Add()
+                My.Forms.MDIParent.DGChartTemplates.Rows(nCount).Cells(0).Value = Trim(txtTemplateName.Text)
             End If
 
             ' The dialog is hidden so it does not sit behind the confirmation message.
@@ -166,7 +166,7 @@ Public Class frmTemplateName
 
     Private Sub frmTemplateName_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Making the main window the owner keeps this dialog above it.
-        Owner = MDIParent
+        Owner = My.Forms.MDIParent
         Me.BackColor = Module1.FormBackColorAsPerTheme
         txtTemplateName.Text = ""
         ' The parameter list is hidden, so the check marks set here decide what gets saved. Only

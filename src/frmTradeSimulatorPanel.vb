@@ -76,7 +76,7 @@ Public Class frmTradeSimulatorPanel
     End Sub
     Private Sub OpenSecurityForGame(ByVal value As Integer)
         Dim frm As New frmShowChart
-        frm.MdiParent = MDIParent
+        frm.MdiParent = My.Forms.MDIParent
         frm.GameMode = True
         frm.sSelectedSymbol = Trim(DataGridView1.Rows(value).Cells(2).Value)
         frm.MFsSelectedPath = My.Computer.FileSystem.GetParentPath(DataGridView1.Rows(value).Cells(2).Value) & "\"

@@ -395,7 +395,7 @@ Public Class frmUpdateSecurities
     Private Sub frmUpdateSecurities_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         My.Application.DoEvents()
         ' Owned by the main window so it stays in front of it.
-        Me.Owner = MDIParent
+        Me.Owner = My.Forms.MDIParent
         Me.BackColor = FormBackColorAsPerTheme
         lblTop.Visible = False
         lblBottom.Visible = False

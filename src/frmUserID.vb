@@ -117,7 +117,7 @@ L0:
     End Sub
     Private Sub frmUserID_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Owner = My.Forms.MDIParent
-        Me.BackColor = FormBackColorAsPerTheme()
+        Me.BackColor = FormBackColorAsPerTheme
         Me.Panel2.Location = New System.Drawing.Point(Me.Panel1.Location.X, Me.Panel1.Location.Y)
         DemoCheck()
         Me.lblEmail.Text = EncryptedEmailID

@@ -12,11 +12,11 @@ Public Class frmViewData
     Private Sub frmViewData_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' As an owned window, the form stays above the main window.
-        Me.Owner = MDIParent
+        Me.Owner = My.Forms.MDIParent
         Me.BackColor = FormBackColorAsPerTheme
 
         ' The active MDI child must be a frmShowChart, or CType throws.
-        Dim frmActive As frmShowChart = CType(MDIParent.ActiveMdiChild(), frmShowChart)
+        Dim frmActive As frmShowChart = CType(My.Forms.MDIParent.ActiveMdiChild(), frmShowChart)
 
 
         Me.Text = " Security Data : " & frmActive.MFsSelectedName
@@ -45,7 +45,7 @@ Public Class frmViewData
     Private Sub frmViewData_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
 
 
-        Dim frmActive As frmShowChart = CType(MDIParent.ActiveMdiChild(), frmShowChart)
+        Dim frmActive As frmShowChart = CType(My.Forms.MDIParent.ActiveMdiChild(), frmShowChart)
 
 
         Dim SelectedPortfolioPath As String
@@ -203,7 +203,7 @@ Public Class frmViewData
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
-        Dim ActiveChart As frmShowChart = CType(MDIParent.ActiveMdiChild(), frmShowChart)
+        Dim ActiveChart As frmShowChart = CType(My.Forms.MDIParent.ActiveMdiChild(), frmShowChart)
 
         Dim Security As Metafile
         Dim SelectedPortfolioPath As String

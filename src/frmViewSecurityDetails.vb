@@ -12,7 +12,7 @@ Public Class frmViewSecurityDetails
 
     Private Sub btnOpenSecurity_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpenSecurity.Click
         Me.Hide()
-        With MDIParent
+        With My.Forms.MDIParent
             If DataGridViewNumber = 1 Then
                 .DataGridView1_CellContentDoubleClick(Nothing, Nothing)
             Else
@@ -23,7 +23,7 @@ Public Class frmViewSecurityDetails
         cmdCancel_Click(Nothing, Nothing)
     End Sub
     Private Sub frmViewSecurityDetails_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
-        Me.Owner = MDIParent
+        Me.Owner = My.Forms.MDIParent
         Me.BackColor = FormBackColorAsPerTheme
     End Sub
 End Class
