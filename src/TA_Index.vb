@@ -906,7 +906,7 @@ ErrorHandler:
 
       Next
 
-      Dim m_Temp As Double = m_MoneyFlowVolume / m_SumVolume * (m_SumVolume ^ 2)
+      Dim m_Temp As Double = m_MoneyFlowVolume / m_SumVolume
       
       m_ChaikinMoneyFlow.setValue(iCounter, m_Temp)
 

@@ -61,9 +61,8 @@ Public Class TA_LinearRegression
             d3 = SumY2 - SumY * SumY / i
             ' With one period, d2 is 0, so the slope becomes NaN rather than raising an error.
             d = d1 / d2
-            ' Intercept is mean Y minus slope times CShort(i / 2), which rounds half to even: for
-            ' 5 periods, 2.5 becomes 2.
-            s1 = (1 / i) * SumY - CShort(i / 2) * d
+            ' Intercept is mean Y minus slope times mean X, (i + 1) / 2.
+            s1 = (1 / i) * SumY - ((i + 1) / 2) * d
             s2 = i * d + s1
             ' When a window gives a zero term, r2 keeps the previous window's value, or 0 before
             ' any is set.
@@ -106,10 +105,6 @@ Public Class TA_LinearRegression
 
         'We rename the field so that it no longer contains the word 'Forecast'.
         TimeSeriesForecast.renameField("Forecast", FieldAliasName)
-
-        TimeSeriesForecast.removeField("Slope")
-        TimeSeriesForecast.removeField("Intercept")
-        TimeSeriesForecast.removeField("RSquared")
 
         Data.MoveFirst()
 

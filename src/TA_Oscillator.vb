@@ -1433,7 +1433,7 @@ ErrorHandler:
         LMO.initialize(nRecordCount, FieldAlias)
         Dim Climo As TA_RecordSet
         Dim cmo As TA_RecordSet = ChandeMomentumOscillator(Data, Source, Periods, "CMO")
-        LMO = temp.Regression(Data, cmo.getField("CMO"), Periods).getField("RSquared")
+        LMO = temp.Regression(Data, cmo.getField("CMO"), Periods, "RSquared").getField("RSquared")
         LMO.setName(FieldAlias)
         ' The rescale is applied to every bar, warm-up bars included.
         For _finit = 1 To nRecordCount
