@@ -117,11 +117,11 @@ Public Class frmTradeSimulatorPanel
                 .mnuMonthly.Checked = False
                 .mnuQuarterly.Checked = False
                 .mnuYearly.Checked = False
-                CType(.BarManager1.Commands("ViewPeriodicity.Daily"), Bar.BarButtonCommand).Checked = True
-                CType(.BarManager1.Commands("ViewPeriodicity.Weekly"), Bar.BarButtonCommand).Checked = False
-                CType(.BarManager1.Commands("ViewPeriodicity.Monthly"), Bar.BarButtonCommand).Checked = False
-                CType(.BarManager1.Commands("ViewPeriodicity.Quarterly"), Bar.BarButtonCommand).Checked = False
-                CType(.BarManager1.Commands("ViewPeriodicity.Yearly"), Bar.BarButtonCommand).Checked = False
+                CType(.BarManager1.Commands("ViewPeriodicity.Daily"), ActiproSoftware.UIStudio.Bar.BarButtonCommand).Checked = True
+                CType(.BarManager1.Commands("ViewPeriodicity.Weekly"), ActiproSoftware.UIStudio.Bar.BarButtonCommand).Checked = False
+                CType(.BarManager1.Commands("ViewPeriodicity.Monthly"), ActiproSoftware.UIStudio.Bar.BarButtonCommand).Checked = False
+                CType(.BarManager1.Commands("ViewPeriodicity.Quarterly"), ActiproSoftware.UIStudio.Bar.BarButtonCommand).Checked = False
+                CType(.BarManager1.Commands("ViewPeriodicity.Yearly"), ActiproSoftware.UIStudio.Bar.BarButtonCommand).Checked = False
 
             End If
         End With
