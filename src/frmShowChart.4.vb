@@ -51,9 +51,10 @@ Partial Public Class frmShowChart
                 .ShowDialog()
                 Application.DoEvents()
                 If LineUpdate = True Then
-                    SDTDP1 = Convert.ToDateTime(.dtStartDate.Text)
+                    ' Read from Value: a picker's Text is empty once the closed dialog's window is gone.
+                    SDTDP1 = .dtStartDate.Value.Date
                     LineSVL = FormatNumber(.NStartValue.Value, 2, TriState.True, TriState.False, TriState.False)
-                    EDTDP2 = Convert.ToDateTime(.dtEndDate.Text)
+                    EDTDP2 = .dtEndDate.Value.Date
                     LineEVL = FormatNumber(.NEndValue.Value, 2, TriState.True, TriState.False, TriState.False)
                 End If
             End With

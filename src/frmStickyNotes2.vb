@@ -1,0 +1,28 @@
+''' <summary>
+''' A sticky note. The main window opens one for each file in the system folder's mcsn folder,
+''' names it "StickyNote#####" and deletes the file; the note writes itself back there under its
+''' name, with its size and position, when it closes. An emptied note is not written back.
+''' </summary>
+Public Class frmStickyNotes2
+
+    Private Sub frmStickyNotes2_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Notes still open when the program ends get no FormClosing, so they are written then.
+        AddHandler Application.ApplicationExit, AddressOf SaveNote
+    End Sub
+
+    Private Sub frmStickyNotes2_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        RemoveHandler Application.ApplicationExit, AddressOf SaveNote
+        SaveNote(Nothing, Nothing)
+    End Sub
+
+    Private Sub SaveNote(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim sb As New System.Text.StringBuilder(256)
+        GetSystemDirectory(sb, 256)
+        If Trim(RichTextBox1.Text) <> "" Then
+            My.Computer.FileSystem.CreateDirectory(sb.ToString & "\mcsn")
+            RichTextBox1.SaveFile(sb.ToString & "\mcsn\" & Me.Name, RichTextBoxStreamType.RichText)
+        End If
+        FormToRegistry.SetFormSize(Me)
+    End Sub
+
+End Class
