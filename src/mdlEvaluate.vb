@@ -12,6 +12,8 @@ Partial Module mdlEvaluate
     ''' again before a new formula is parsed.
     ''' </summary>
     Public FRSTTM As Boolean = True
+    Public ScanDB As TA_Database = New TA_Database
+    Public ScanrsOHLCV As New TA_RecordSet
     ''' <summary>
     ''' Slot 0 stays unused because ARRNumber is raised before each store. Each first-time Parse
     ''' call can use up to five slots.
