@@ -222,6 +222,26 @@ Partial Public Class MDIParent
         My.Application.DoEvents()
 
     End Sub
+    ''' <summary>
+    ''' Saves the active chart's drawings for the periodicity it still shows, into that
+    ''' periodicity's object template, before a periodicity handler rebuilds the chart.
+    ''' </summary>
+    Private Sub SavePreviousPeriodicityDetails()
+        Dim ChildChart As Global.VelriVia.frmShowChart = CType(Me.ActiveMdiChild, Global.VelriVia.frmShowChart)
+        Dim TemplateFile As String = ""
+        Select Case ChildChart.vPeriodicity
+            Case "Daily" : TemplateFile = ChildChart.FileMCI1D
+            Case "Weekly" : TemplateFile = ChildChart.FileMCI1W
+            Case "Monthly" : TemplateFile = ChildChart.FileMCI1M
+            Case "Quarterly" : TemplateFile = ChildChart.FileMCI1Q
+            Case "Yearly" : TemplateFile = ChildChart.FileMCI1Y
+        End Select
+        If TemplateFile = "" Then Exit Sub
+        If My.Computer.FileSystem.FileExists(TemplateFile) = True Then
+            My.Computer.FileSystem.DeleteFile(TemplateFile)
+        End If
+        ChildChart.VelriVia.SaveObjectTemplate(TemplateFile)
+    End Sub
     '********************PERIODICITY**************************************************************************************************
     Public Sub DailyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DailyToolStripMenuItem.Click
         Dim ChildChart As Global.VelriVia.frmShowChart = CType(Me.ActiveMdiChild, Global.VelriVia.frmShowChart)
