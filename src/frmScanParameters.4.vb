@@ -323,4 +323,27 @@ Partial Public Class frmScanParameters
 
     End Sub
 
+    ''' <summary>
+    ''' The formula text of one editor: 1 to 10 are the column boxes, 11 the filter condition.
+    ''' </summary>
+    Private Function SyntaxBoxToFLD(ByVal Index As Integer) As String
+        Dim Box() As Alsing.Windows.Forms.SyntaxBoxControl = {SyntaxBox1, SyntaxBox2, SyntaxBox3, SyntaxBox4, SyntaxBox5, SyntaxBox6, SyntaxBox7, SyntaxBox8, SyntaxBox9, SyntaxBox10, SyntaxBoxFilterCondition}
+        Return Box(Index - 1).Document.Text
+    End Function
+
+    ''' <summary>
+    ''' Evaluates a formula on the loaded scan data as frmApplyToChart does; on success the
+    ''' result is left in ReturnArray.
+    ''' </summary>
+    Private Function CheckColumnFormula(ByVal Formula As String) As Boolean
+        FRSTTM = True
+        ARR = Nothing
+        ARR = New TA_RecordSet(110) {}
+        ARRNumber = 0
+        ReturnArray = Nothing
+        ErrorFoundInExpression = False
+        Parse("°°ARR[" & Trim(Formula) & "]")
+        Return Not ErrorFoundInExpression
+    End Function
+
 End Class
