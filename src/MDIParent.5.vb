@@ -245,10 +245,11 @@ Partial Public Class MDIParent
                 ApplyingTemplate = True
                 ResettingView = False
 
-                ' The prefix "SBCM - " is seven characters, so Mid from position 8 drops it: "SBCM
-                ' - Trend" becomes "Trend", the name used for the files under mct.
-                If sSelectedTemplate.StartsWith("SBCM - ") Then
-                    sSelectedTemplate = Mid(sSelectedTemplate, 8)
+                ' The prefix "ELDELIN - " that LoadChartTemplates lists the shipped templates with is
+                ' ten characters, so Mid from position 11 drops it: "ELDELIN - MA-BB-PSAR" becomes
+                ' "MA-BB-PSAR", the name used for the files under mct.
+                If sSelectedTemplate.StartsWith("ELDELIN - ") Then
+                    sSelectedTemplate = Mid(sSelectedTemplate, 11)
                 End If
 
                 RemoveAllIndicators()

@@ -561,8 +561,10 @@ Namespace AxSTOCKCHARTXLib
             End Set
         End Property
 
+        ''' <summary>A whole-number parameter (a period) longer than the records loaded cannot be worked out: it is refused.</summary>
         Public WriteOnly Property IndPropInt(ByVal name As String, ByVal slot As Integer) As Integer
             Set(ByVal value As Integer)
+                If value > RecordCount Then Throw New ArgumentException("Invalid parameter " & slot & " for " & name & ": " & value & " is more than the " & RecordCount & " records")
                 SetIndProp(name, slot, value)
             End Set
         End Property
