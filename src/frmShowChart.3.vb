@@ -121,6 +121,205 @@ Partial Public Class frmShowChart
             .ObjectWeight(604, sName) = iLineWeight
         End With
     End Sub
+
+    Private Sub ExtendRightToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExtendRightToolStripMenuItem.Click
+        With Me.VelriVia
+            Dim x1 As Double = .GetObjectStartRecord(604, m_name)
+            Dim y1 As Double = .GetObjectStartValue(604, m_name)
+            Dim x2 As Double = .GetObjectEndRecord(604, m_name)
+            Dim y2 As Double = .GetObjectEndValue(604, m_name)
+            ' The mirror of Extend Left: the new end lies one segment length beyond the old end,
+            ' x1 + 2*dx and y1 + 2*dy, so (10, 100)-(20, 110) becomes (10, 100)-(30, 120).
+            Dim hyp As Double = (y2 - y1) / Sin(Atan((y2 - y1) / (x2 - x1)))
+            Dim x3 As Double = x1 + Cos(Atan((y2 - y1) / (x2 - x1))) * hyp * 2
+            Dim y3 As Double = y1 + Sin(Atan((y2 - y1) / (x2 - x1))) * hyp * 2
+            Dim iLineWeight As Integer = .ObjectWeight(604, m_name)
+            .LineColor = (.ObjectColor(604, m_name))
+            .RemoveObject(604, m_name)
+            Dim sName As String = "TL" & CStr(System.DateTime.Now)
+            If y1 = y2 Then
+                .DrawTrendLine(.GetPanelBySeriesName(sSymbol & ".close"), y1, CInt(x1), y2, CInt(x2 + (x2 - x1)), sName)
+            Else
+                .DrawTrendLine(.GetPanelBySeriesName(sSymbol & ".close"), y1, CInt(x1), y3, CInt(x3), sName)
+            End If
+            .LineColor = DefaultLineColour
+            .ObjectWeight(604, sName) = iLineWeight
+        End With
+    End Sub
+
+    Private Sub mnuCreateParallelLine_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCreateParallelLine.Click
+        With Me.VelriVia
+            ' The copy keeps the line's records, colour and weight, and lies a tenth of the visible
+            ' price range below it.
+            Dim Gap As Double = (.GetVisibleMaxValue(sSymbol & ".high") - .GetVisibleMinValue(sSymbol & ".low")) / 10
+            Dim iLineWeight As Integer = .ObjectWeight(604, m_name)
+            .LineColor = (.ObjectColor(604, m_name))
+            Dim sName As String = "TL" & CStr(System.DateTime.Now)
+            .DrawTrendLine(.GetPanelBySeriesName(sSymbol & ".close"), .GetObjectStartValue(604, m_name) - Gap, .GetObjectStartRecord(604, m_name), _
+                           .GetObjectEndValue(604, m_name) - Gap, .GetObjectEndRecord(604, m_name), sName)
+            .LineColor = DefaultLineColour
+            .ObjectWeight(604, sName) = iLineWeight
+            .Update()
+        End With
+    End Sub
+
+    Private Sub ctmDeleteObject_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDeleteObject.Click
+        With Me.VelriVia
+            .RemoveObject(m_objectType, m_name)
+            ' A Fibonacci retracement takes its extension lines and their labels with it.
+            If m_name.StartsWith("FR") Then
+                For Each sLevel As String In FibonacciExtensionLevels
+                    .RemoveObject(604, "FELVL" & sLevel & "% - " & m_name)
+                    .RemoveObject(504, "FETXT" & sLevel & "% - " & m_name)
+                Next
+            End If
+            .Update()
+        End With
+    End Sub
+
+    Private Sub mnuDeleteSeries_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDeleteSeries.Click
+        RemoveIndicaor(m_name)
+        VelriVia.Update()
+    End Sub
+
+    ''' <summary>The extension levels of frmFibonacciExtensions, in the order of its LVLArray slots 1 to 7.</summary>
+    Private ReadOnly FibonacciExtensionLevels() As String = {"138.2", "150.0", "161.8", "231.8", "261.8", "361.8", "423.6"}
+
+    ''' <summary>
+    ''' Asks which extension levels to add to the Fibonacci retracement m_name and draws each as a
+    ''' line across the retracement, "FELVL138.2% - " and the retracement's name, with its label
+    ''' "FETXT138.2% - " and the name, in the retracement's colour. The retracement's levels run
+    ''' from its end (0) to its start (1), so 1.382 lies beyond the start.
+    ''' </summary>
+    Private Sub CalculateFibonacciExtentions()
+        With Me.VelriVia
+            Dim x1 As Integer = .GetObjectStartRecord(m_objectType, m_name)
+            Dim y1 As Double = .GetObjectStartValue(m_objectType, m_name)
+            Dim x2 As Integer = .GetObjectEndRecord(m_objectType, m_name)
+            Dim y2 As Double = .GetObjectEndValue(m_objectType, m_name)
+            Dim frmFE As New frmFibonacciExtensions
+            ' Each panel lists the levels in the order they stand on the chart, highest first.
+            frmFE.pnlDown.Visible = (y1 > y2)
+            frmFE.pnlUp.Visible = Not (y1 > y2)
+            frmFE.ShowDialog()
+            If frmFE.LVLArray Is Nothing Then Exit Sub
+            Dim Colour As Color = .ObjectColor(m_objectType, m_name)
+            .LineColor = Colour
+            For i As Integer = 1 To 7
+                If frmFE.LVLArray(i) IsNot Nothing Then
+                    Dim Level As Double = y2 + (y1 - y2) * Val(frmFE.LVLArray(i))
+                    Dim sLevel As String = FibonacciExtensionLevels(i - 1) & "% - " & m_name
+                    .DrawTrendLine(.GetPanelBySeriesName(sSymbol & ".close"), Level, Math.Min(x1, x2), Level, Math.Max(x1, x2), "FELVL" & sLevel)
+                    .AddSymbolObject(.GetPanelBySeriesName(sSymbol & ".close"), Level, Math.Max(x1, x2), STOCKCHARTXLib.SymbolType.scUserDefined, "FETXT" & sLevel, FibonacciExtensionLevels(i - 1) & "%")
+                    .ObjectColor(504, "FETXT" & sLevel) = ColorTranslator.ToOle(Colour)
+                End If
+            Next
+            .LineColor = DefaultLineColour
+            frmFE.Close()
+            .Update()
+        End With
+    End Sub
+
+    Private Sub IncreaseDecreaseWidth(ByVal Mode As String)
+        With Me.VelriVia
+            ' "I" makes the object one step thicker, "D" one step thinner down to 1.
+            Dim iLineWeight As Integer = .ObjectWeight(m_objectType, m_name)
+            If Mode = "I" Then
+                iLineWeight = iLineWeight + 1
+            ElseIf iLineWeight > 1 Then
+                iLineWeight = iLineWeight - 1
+            End If
+            .ObjectWeight(m_objectType, m_name) = iLineWeight
+            .Update()
+        End With
+    End Sub
+
+    Private Sub VelriVia_ItemRightClick(ByVal sender As Object, ByVal e As AxSTOCKCHARTXLib.ChartItemEventArgs) Handles VelriVia.ItemRightClick
+        ' The object commands act on the object or series kept here.
+        m_name = e.Name
+        m_objectType = e.ObjectType
+        m_record = e.Record
+        m_X = e.X
+        m_Y = e.Y
+        ItemRightClick = True
+        Dim Popup As String
+        If m_objectType = STOCKCHARTXLib.ObjectType.OBJECT_SERIES Then
+            ' The price series offer the favourites and template lists; an indicator, its removal.
+            If m_name.StartsWith(sSymbol & ".") Or m_name = sSymbol & " " Then
+                Popup = "PopupMenuAddToTemplateList"
+            Else
+                ctmDeleteSeries.Show(VelriVia, CInt(e.X), CInt(e.Y))
+                Exit Sub
+            End If
+        ElseIf m_name.StartsWith("FR") Then
+            Popup = "PopupMenu_5_items"
+        ElseIf m_name.StartsWith("FELVL") Or m_name.StartsWith("FETXT") Then
+            Popup = "PopupMenu_2_items"
+        ElseIf m_name.StartsWith("HL") Then
+            ' A horizontal line already spans the chart, so it is not extended.
+            Popup = "PopupMenu_3_items"
+        ElseIf m_objectType = STOCKCHARTXLib.ObjectType.ObjectType_Trendline Then
+            Popup = "PopupMenu_4_items"
+        ElseIf m_objectType = 504 Or m_objectType = 605 Then
+            Popup = "PopupMenu_2_items"
+        Else
+            Popup = "PopupMenu_1_item"
+        End If
+        BarManager1.PopupMenus(Popup).Show(VelriVia, New Point(CInt(e.X), CInt(e.Y)))
+    End Sub
+
+    Private Sub VelriVia_UserDrawingComplete(ByVal sender As Object, ByVal e As AxSTOCKCHARTXLib.ChartItemEventArgs) Handles VelriVia.UserDrawingComplete
+        ' A text typed on the chart is finished, so the main window's key shortcuts work again.
+        TextWriteMode = False
+    End Sub
+#End Region
+
+#Region "Chart Colours"
+    ''' <summary>Puts the colours kept in the c...Colour fields on the chart, as LoadColourScheme does.</summary>
+    Public Sub SetChartColors()
+        With Me.VelriVia
+            .UpColor = cCandleUpColour
+            .DownColor = cCandleDownColour
+            .set_SeriesColor(sSymbol + ".close", ColorTranslator.ToOle(cCandleWickColour))
+            .set_SeriesColor(sSymbol + ".volume", ColorTranslator.ToOle(cVolumeColour))
+            .set_SeriesWeight(sSymbol + ".volume", 8)
+            .ChartForeColor = cForegroundColour
+            .ChartBackColor = cBackgroundColour
+            .BackGradientTop = cBackgroundColour
+            .BackGradientBottom = Color.White
+            .Gridcolor = cGridColour
+            .HorizontalSeparatorColor = cHorizontalSeparatorColour
+            If ChartDisplayType = 502 Then
+                .set_SeriesColor(sSymbol + " ", ColorTranslator.ToOle(cLineColour))
+            ElseIf ChartDisplayType = 500 Then
+                .UpColor = cBarUpColour
+                .DownColor = cBarDownColour
+            End If
+            .Update()
+        End With
+    End Sub
+
+    ''' <summary>
+    ''' Loads the chart's own colours (FileMCI5) or, without them, those of its colour scheme, and
+    ''' puts them on the chart. Skipped while the chart types are being switched.
+    ''' </summary>
+    Public Sub UpdateChartColours()
+        If DoNotUpdateChartColours = True Then Exit Sub
+        If My.Computer.FileSystem.FileExists(FileMCI5) = True Then
+            LoadColourScheme(FileMCI5)
+        Else
+            LoadColours()
+        End If
+        SetChartColors()
+    End Sub
+
+    ''' <summary>Keeps the chart's colours in FileMCI5, in the field order of a colour scheme file.</summary>
+    Private Sub SaveChartColours()
+        SaveColours(ColorTranslator.ToOle(cCandleUpColour), ColorTranslator.ToOle(cCandleDownColour), ColorTranslator.ToOle(cCandleWickColour), _
+                    ColorTranslator.ToOle(cVolumeColour), ColorTranslator.ToOle(cForegroundColour), ColorTranslator.ToOle(cBackgroundColour), _
+                    ColorTranslator.ToOle(cGridColour), ColorTranslator.ToOle(cHorizontalSeparatorColour), ColorTranslator.ToOle(cBarUpColour), _
+                    ColorTranslator.ToOle(cBarDownColour), ColorTranslator.ToOle(cLineColour))
+    End Sub
 #End Region
     Private Sub VelriVia_Zoom(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VelriVia.Zoom
         Me.HSNoChange = True
@@ -322,5 +521,18 @@ Partial Public Class frmShowChart
                 End Try
             End While
         End Using
+    End Sub
+
+    ''' <summary>
+    ''' Puts row Row of the data window: Caption and the series' value at the last bar shown, in the
+    ''' series' colour (an OLE colour as text).
+    ''' </summary>
+    Private Sub AddLabel(ByVal Row As Integer, ByVal SeriesName As String, ByVal Colour As String, ByVal Caption As String)
+        Dim lblRow As New Label
+        lblRow.AutoSize = True
+        lblRow.Location = New Point(5, 5 + (Row - 1) * 20)
+        lblRow.ForeColor = ColorTranslator.FromOle(CInt(Val(Colour)))
+        lblRow.Text = Caption & " : " & FormatNumber(VelriVia.GetValue(SeriesName, VelriVia.LastVisibleRecord), 2, TriState.True, TriState.False, TriState.False)
+        frmDataWindow.Panel1.Controls.Add(lblRow)
     End Sub
 End Class

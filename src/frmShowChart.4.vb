@@ -118,6 +118,283 @@ Partial Public Class frmShowChart
         End If
     End Sub
 
+    ''' <summary>
+    ''' Opens the security that MFsSelectedPath, MFsSelectedFile, MFsSelectedName and
+    ''' MFsSelectedSymbol name in this window: it names the chart's own files, loads LoadDays of
+    ''' daily bars and shows the last ShowDays of them, then puts back what was saved for the
+    ''' security (indicators, drawings, view) and records it in the recent list.
+    ''' </summary>
+    Public Sub LoadSecurityData()
+
+        sSymbol = Trim(MFsSelectedSymbol)
+        SecurityName = MFsSelectedName
+        ' The trade simulator hides the security behind its own name and symbol, and keeps its
+        ' files apart from the security's own.
+        If GameMode = True Then
+            sSymbol = GameSecuritySymbol
+            TTLPeriodicity = "(Daily)"
+        End If
+
+        ' One set of files per data folder and symbol, in the system folder under mci: the data
+        ' folder and symbol with every character a file name cannot hold made "_". For example
+        ' C:\Data\NSE\ and INFY give mci\C__Data_NSE__INFY.1d for the daily drawings.
+        Dim FileKey As String = Trim(MFsSelectedPath) & "_" & Trim(MFsSelectedSymbol)
+        If GameMode = True Then FileKey = GameSecuritySymbol
+        For Each c As Char In "\/:*?""<>|"
+            FileKey = FileKey.Replace(c, "_"c)
+        Next
+        Dim FileBase As String = GetSystemDir() & "\mci\" & FileKey
+        My.Computer.FileSystem.CreateDirectory(GetSystemDir() & "\mci")
+        FileMCI1D = FileBase & ".1d"
+        FileMCI1W = FileBase & ".1w"
+        FileMCI1M = FileBase & ".1m"
+        FileMCI1Q = FileBase & ".1q"
+        FileMCI1Y = FileBase & ".1y"
+        FileMCI2 = FileBase & ".2"
+        FileMCI3 = FileBase & ".3"
+        FileMCI4 = FileBase & ".4"
+        FileMCI5 = FileBase & ".5"
+        FileMCI6 = FileBase & ".6"
+
+        ' The open options give the days, unless the caller set this chart's own.
+        If LoadDaysForThisChart = 0 Then LoadDaysForThisChart = LoadDays
+        If ShowDaysForThisChart = 0 Then ShowDaysForThisChart = ShowDays
+        ShowVOLUMEForThisChart = ShowVOLUME
+
+        lblWorking.Visible = True
+        Me.Show()
+        My.Application.DoEvents()
+
+        ' A security opened for the first time (no saved view) takes the chart template of the
+        ' open options: its indicators, colours and days.
+        Dim Template As String = "" & GetChartTemplate()
+        If Template.StartsWith("SBCM - ") Then Template = Mid(Template, 8)
+        If GameMode = False AndAlso Template <> "" AndAlso Template <> "None" AndAlso My.Computer.FileSystem.FileExists(FileMCI3) = False Then
+            LoadChartTemplateViewStatus(Template)
+            If TemplateLoadDays > 0 Then LoadDaysForThisChart = TemplateLoadDays
+            If TemplateShowDays > 0 Then ShowDaysForThisChart = TemplateShowDays
+            Dim TemplateFile As String = GetSystemDir() & "\mct\" & Template
+            If My.Computer.FileSystem.FileExists(TemplateFile & "1.tf") Then
+                My.Computer.FileSystem.CopyFile(TemplateFile & "1.tf", FileMCI2, True)
+            End If
+            If My.Computer.FileSystem.FileExists(TemplateFile & "2.tf") Then
+                My.Computer.FileSystem.CopyFile(TemplateFile & "2.tf", FileMCI5, True)
+            End If
+        End If
+        ShowMaxRecords = ShowDaysForThisChart
+
+        ' Every security opens as daily candles; the saved view below changes that.
+        ChartPeriodicity = CPeriodicity.ChartDaily
+        vPeriodicity = "Daily"
+        vChartType = "Candle"
+        CurrentChartType = 501
+        SetChartTitle()
+        UpdateChart(501)
+        If UnableToLoadChart = True Then Exit Sub
+        If ShowVOLUMEForThisChart = "No" Then VelriVia.SeriesVisible(sSymbol & ".volume") = False
+        VelriVia.Visible = True
+
+        If GameMode = False Then
+            LoadIndicaor(False)
+            ' The daily drawings go on before the saved view, which saves them when it turns the
+            ' chart to another periodicity.
+            If My.Computer.FileSystem.FileExists(FileMCI1D) = True Then
+                VelriVia.LoadObjectTemplate(FileMCI1D)
+            End If
+            LoadViewStatus()
+            SaveRecentSecurities()
+            LoadRecentSecurities()
+        End If
+
+        If UpdateChartColoursForReSeting = True Then UpdateChartColours()
+        VelriVia.Update()
+        My.Application.DoEvents()
+
+    End Sub
+
+    ''' <summary>
+    ''' Fills the chart with the security's bars for ChartPeriodicity, Heikin-Ashi bars unless
+    ''' vMethod is "Standard", as ChartType, keeping the number of bars shown. The special types 1
+    ''' to 7 are built as candles; ChangeChartTP puts them back. The chart is left hidden for the
+    ''' caller to show; with no bars to show a label takes its place and UnableToLoadChart is set.
+    ''' </summary>
+    Public Sub UpdateChart(ByVal ChartType As Integer)
+
+        Dim Periodicity As String = "D"
+        Select Case ChartPeriodicity
+            Case CPeriodicity.ChartWeekly : Periodicity = "W"
+            Case CPeriodicity.ChartMonthly : Periodicity = "M"
+            Case CPeriodicity.ChartQuarterly : Periodicity = "Q"
+            Case CPeriodicity.ChartYearly : Periodicity = "Y"
+        End Select
+
+        On Error GoTo UpdateChart_Error
+
+        UnableToLoadChart = False
+        lblNothingToDisplay.Visible = False
+        lblUnableToLoadData.Visible = False
+        VelriVia.Visible = False
+        My.Application.DoEvents()
+
+        ' A security missing from its folder, or one whose data file is missing or empty, has
+        ' nothing to show.
+        Dim Security As Metafile = Nothing
+        portfolio = New Portfolio(MFsSelectedPath, True, False)
+        Dim Index As Integer = portfolio.FindSecurityBySymbol(MFsSelectedSymbol.PadRight(14, " "c))
+        If Index = -1 Then Index = portfolio.FindSecurityBySymbol(Trim(MFsSelectedSymbol))
+        If Index <> -1 Then
+            Security = portfolio.Security(Index)
+            Security.LoadQuotes()
+            TSDB.OpenMetaStockFormatDatabase(Security, LoadDaysForThisChart, Periodicity)
+            TSrsOHLCV = TSDB.getRecordset
+            TotalRecordCount = TSDB.getRecordCount
+        End If
+        If Security Is Nothing OrElse TotalRecordCount <= 0 Then
+            TotalRecordCount = 0
+            UnableToLoadChart = True
+            lblWorking.Visible = False
+            lblNothingToDisplay.Visible = True
+            Exit Sub
+        End If
+
+        ' The trade simulator starts at a random bar between a quarter and three quarters of the
+        ' data, and shows the later bars one at a time.
+        If GameMode = True AndAlso RndmFSTTM = True Then
+            Randomize()
+            RndmFSTTM = False
+            ToSecurities = TotalRecordCount \ 4 + CInt(Int(Rnd() * (TotalRecordCount \ 2))) + 1
+        End If
+        Dim LastRecord As Integer = IIf(GameMode, ToSecurities, TotalRecordCount)
+
+        With VelriVia
+            Dim Shown As Integer = .VisibleRecordCount
+            If Shown = 0 Then Shown = ShowMaxRecords
+
+            .RemoveSeries(sSymbol & " ")
+            .RemoveSeries(sSymbol & ".open")
+            .RemoveSeries(sSymbol & ".high")
+            .RemoveSeries(sSymbol & ".low")
+            .RemoveSeries(sSymbol & ".close")
+            .RemoveSeries(sSymbol & ".volume")
+            .ClearDrawings()
+
+            Dim QDate As Date
+            Dim JDate, O, H, L, C, HAOpen, HAClose As Double
+            For i As Integer = FromSecurities To LastRecord
+                QDate = CDate(TSrsOHLCV.getField("Date").getStrValue(i))
+                JDate = .ToJulianDate(QDate.Year, QDate.Month, QDate.Day, 0, 0, 0)
+                O = TSrsOHLCV.getValue("Open", i)
+                H = TSrsOHLCV.getValue("High", i)
+                L = TSrsOHLCV.getValue("Low", i)
+                C = TSrsOHLCV.getValue("Close", i)
+                If vMethod <> "Standard" Then
+                    ' Heikin-Ashi: the close is the bar's average, the open the middle of the
+                    ' previous Heikin-Ashi body, and the high and low take both in.
+                    If i = FromSecurities Then HAOpen = (O + C) / 2 Else HAOpen = (HAOpen + HAClose) / 2
+                    HAClose = (O + H + L + C) / 4
+                    H = Math.Max(H, Math.Max(HAOpen, HAClose))
+                    L = Math.Min(L, Math.Min(HAOpen, HAClose))
+                    O = HAOpen
+                    C = HAClose
+                End If
+                .AppendValue(sSymbol & ".open", JDate, O)
+                .AppendValue(sSymbol & ".high", JDate, H)
+                .AppendValue(sSymbol & ".low", JDate, L)
+                .AppendValue(sSymbol & ".close", JDate, C)
+                .AppendValue(sSymbol & ".volume", JDate, TSrsOHLCV.getValue("Volume", i))
+            Next
+            .MaxDisplayRecords = Shown
+            .ResetYScale(0)
+        End With
+
+        If ChartType >= 1 And ChartType <= 7 Then ChartType = 501
+        ChangeChartType(ChartType)
+
+        ' The scroll bar's value is the last bar shown, from a screenful to the last bar.
+        HSNoChange = True
+        With HScrollBar1
+            .Maximum = VelriVia.RecordCount
+            .Minimum = VelriVia.VisibleRecordCount
+            .LargeChange = 1
+            .SmallChange = 1
+            .Value = VelriVia.LastVisibleRecord
+            .Enabled = True
+            If VelriVia.RecordCount <= VelriVia.VisibleRecordCount Then
+                .Enabled = False
+            End If
+        End With
+        HScrollValue = HScrollBar1.Value
+        HSNoChange = False
+
+        lblWorking.Visible = False
+        Exit Sub
+
+UpdateChart_Error:
+        UnableToLoadChart = True
+        lblWorking.Visible = False
+        lblUnableToLoadData.Visible = True
+
+    End Sub
+
+    ''' <summary>
+    ''' Shows the bars as 500 OHLC bars, 501 candles, 502 a line of the closes (the series named by
+    ''' the symbol and a space), 506 HLC bars, or 1 to 7 one of the special price styles (1 point
+    ''' and figure, 2 Renko, 3 Kagi, 4 three line break, 5 equivolume, 6 equivolume shadow, 7
+    ''' candle volume), which the list of price styles hands to the chart.
+    ''' </summary>
+    Public Sub ChangeChartType(ByVal ChartType As Integer)
+        With VelriVia
+            .RemoveSeries(sSymbol & " ")
+            ChartDisplayType = ChartType
+            If ChartType >= 1 And ChartType <= 7 Then
+                cboPriceStyles.SelectedIndex = ChartType
+            Else
+                cboPriceStyles.SelectedIndex = 0
+                .ChartType = ChartType
+            End If
+            If ChartType = 502 Then
+                For i As Integer = 1 To .RecordCount
+                    .AppendValue(sSymbol & " ", .GetJDate(sSymbol & ".close", i), .GetValue(sSymbol & ".close", i))
+                Next
+            End If
+        End With
+        SetChartColors()
+    End Sub
+
+    ''' <summary>
+    ''' After a change of periodicity, which rebuilds the chart in candles, puts a special price
+    ''' style (1 to 7) back; the other types are already in place.
+    ''' </summary>
+    Public Sub ChangeChartTP(ByVal ChartType As Integer)
+        If ChartType >= 1 And ChartType <= 7 Then ChangeChartType(ChartType)
+    End Sub
+
+    Private Sub VelriVia_EnumPriceStyle(ByVal sender As Object, ByVal e As AxSTOCKCHARTXLib.EnumPriceStyleEventArgs) Handles VelriVia.EnumPriceStyle
+        cboPriceStyles.Items.Add(e.Name)
+    End Sub
+
+    Private Sub cboPriceStyles_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboPriceStyles.SelectedIndexChanged
+        ' The list holds the chart's price styles in the order of their codes; 0, the standard
+        ' style, leaves the chart type to ChangeChartType.
+        If cboPriceStyles.SelectedIndex > 0 Then
+            VelriVia.ChartType = cboPriceStyles.SelectedIndex
+            VelriVia.Update()
+        End If
+    End Sub
+
+    Private Sub HScrollBar1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HScrollBar1.ValueChanged
+        ' Changes made by the code itself come with HSNoChange set.
+        If HSNoChange = True Then Exit Sub
+        With VelriVia
+            ' The window keeps its width and ends on the scroll bar's value.
+            Dim Width As Integer = .VisibleRecordCount
+            .LastVisibleRecord = HScrollBar1.Value
+            .FirstVisibleRecord = HScrollBar1.Value - Width
+            .ResetYScale(0)
+        End With
+        HScrollValue = HScrollBar1.Value
+    End Sub
+
     Private Sub BarManager1_CommandClick(ByVal sender As Object, ByVal e As ActiproSoftware.UIStudio.Bar.BarCommandLinkEventArgs) Handles BarManager1.CommandClick
         Application.DoEvents()
         ' The handlers below are called with Nothing for sender and e.

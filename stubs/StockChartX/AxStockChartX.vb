@@ -319,12 +319,15 @@ Namespace AxSTOCKCHARTXLib
             Return 0
         End Function
 
-        ''' <summary>Removes the series, the companions AddIndicatorSeries made for it, and any panel left empty.</summary>
+        ''' <summary>
+        ''' Removes the series, the companions AddIndicatorSeries made for it, and any panel left empty.
+        ''' The records go with the last series that holds a value (indicator series hold none here).
+        ''' </summary>
         Public Sub RemoveSeries(ByVal name As String)
             Dim s As Series = FindSeries(name)
             If s Is Nothing Then Exit Sub
             m_Series.RemoveAll(Function(x) x Is s OrElse String.Equals(x.Owner, s.Name, StringComparison.OrdinalIgnoreCase))
-            If m_Series.Count = 0 Then
+            If Not m_Series.Exists(Function(x) x.Values.Count > 0) Then
                 m_Dates.Clear()
                 m_First = 0
                 m_Last = 0
