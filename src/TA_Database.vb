@@ -261,7 +261,6 @@ OpenDatabase_Error:
 
         If ChartPeriodicity <> "D" Then
             m_RecordCount = CountNoOfRecords(MFSecurity, LoadNoOfDaysFromDB, ChartPeriodicity)
-            m_RecordCount = m_RecordCount - 1
         Else
             m_RecordCount = NoOfRecs
         End If
@@ -392,6 +391,8 @@ OpenDatabase_Error:
 
             Next
             If ChartPeriodicity <> "D" Then
+                ' The period still open at the last quote is the last bar, after the closed ones.
+                J = J + 1
                 m_Date.setStrValue(J, OldDate)
                 m_Open.setValue(J, OpenPrice)
                 m_High.setValue(J, HighPrice)
@@ -491,6 +492,8 @@ OpenDatabase_Error:
                 Application.DoEvents()
             Next
             If ChartPeriodicity <> "D" Then
+                ' The period still open at the last quote is the last bar, after the closed ones.
+                J = J + 1
                 m_Date.setStrValue(J, OldDate)
                 m_Open.setValue(J, OpenPrice)
                 m_High.setValue(J, HighPrice)

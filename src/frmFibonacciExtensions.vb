@@ -100,8 +100,9 @@ Public Class frmFibonacciExtensions
         End If
 
 
-        ' Hidden rather than closed so the caller can still read LVLArray.
-        Me.Hide()
+        ' Hidden rather than closed so the caller can still read LVLArray. A dialog result ends
+        ' the dialog and hides it; Mono leaves the other windows disabled after a plain Hide.
+        Me.DialogResult = DialogResult.OK
     End Sub
 
 End Class

@@ -124,24 +124,17 @@ Partial Public Class frmShowChart
 
     Private Sub ExtendRightToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExtendRightToolStripMenuItem.Click
         With Me.VelriVia
-            Dim x1 As Double = .GetObjectStartRecord(604, m_name)
+            Dim x1 As Integer = .GetObjectStartRecord(604, m_name)
             Dim y1 As Double = .GetObjectStartValue(604, m_name)
-            Dim x2 As Double = .GetObjectEndRecord(604, m_name)
+            Dim x2 As Integer = .GetObjectEndRecord(604, m_name)
             Dim y2 As Double = .GetObjectEndValue(604, m_name)
-            ' The mirror of Extend Left: the new end lies one segment length beyond the old end,
-            ' x1 + 2*dx and y1 + 2*dy, so (10, 100)-(20, 110) becomes (10, 100)-(30, 120).
-            Dim hyp As Double = (y2 - y1) / Sin(Atan((y2 - y1) / (x2 - x1)))
-            Dim x3 As Double = x1 + Cos(Atan((y2 - y1) / (x2 - x1))) * hyp * 2
-            Dim y3 As Double = y1 + Sin(Atan((y2 - y1) / (x2 - x1))) * hyp * 2
             Dim iLineWeight As Integer = .ObjectWeight(604, m_name)
             .LineColor = (.ObjectColor(604, m_name))
             .RemoveObject(604, m_name)
+            ' The mirror of Extend Left: the new end lies one segment beyond the old end, so
+            ' (10, 100)-(20, 110) becomes (10, 100)-(30, 120).
             Dim sName As String = "TL" & CStr(System.DateTime.Now)
-            If y1 = y2 Then
-                .DrawTrendLine(.GetPanelBySeriesName(sSymbol & ".close"), y1, CInt(x1), y2, CInt(x2 + (x2 - x1)), sName)
-            Else
-                .DrawTrendLine(.GetPanelBySeriesName(sSymbol & ".close"), y1, CInt(x1), y3, CInt(x3), sName)
-            End If
+            .DrawTrendLine(.GetPanelBySeriesName(sSymbol & ".close"), y1, x1, y2 + (y2 - y1), x2 + (x2 - x1), sName)
             .LineColor = DefaultLineColour
             .ObjectWeight(604, sName) = iLineWeight
         End With

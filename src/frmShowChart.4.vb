@@ -318,10 +318,7 @@ Partial Public Class frmShowChart
             .LargeChange = 1
             .SmallChange = 1
             .Value = VelriVia.LastVisibleRecord
-            .Enabled = True
-            If VelriVia.RecordCount <= VelriVia.VisibleRecordCount Then
-                .Enabled = False
-            End If
+            .Enabled = (VelriVia.RecordCount > VelriVia.VisibleRecordCount)
         End With
         HScrollValue = HScrollBar1.Value
         HSNoChange = False
