@@ -191,7 +191,6 @@ Partial Public Class frmShowChart
         SetChartTitle()
         UpdateChart(501)
         If UnableToLoadChart = True Then Exit Sub
-        If ShowVOLUMEForThisChart = "No" Then VelriVia.SeriesVisible(sSymbol & ".volume") = False
         VelriVia.Visible = True
 
         If GameMode = False Then
@@ -303,6 +302,7 @@ Partial Public Class frmShowChart
                 .AppendValue(sSymbol & ".close", JDate, C)
                 .AppendValue(sSymbol & ".volume", JDate, TSrsOHLCV.getValue("Volume", i))
             Next
+            If ShowVOLUMEForThisChart = "No" Then .SeriesVisible(sSymbol & ".volume") = False
             .MaxDisplayRecords = Shown
             .ResetYScale(0)
         End With
