@@ -33,11 +33,11 @@ Public Class frmApplyToChartColours
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
         OKCancel = "Cancel"
-        ' Hiding keeps the form, so the caller can still read the swatch colours.
-        Me.Hide()
+        ' Closing a dialog only hides it, so the caller can still read the swatch colours.
+        Me.Close()
     End Sub
 
     Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click
-        Me.Hide()
+        Me.Close()
     End Sub
 End Class

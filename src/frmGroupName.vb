@@ -10,7 +10,7 @@ Public Class frmGroupName
     End Sub
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
         SaveCancel = "C"
-        Me.Hide()
+        Me.Close()
         My.Application.DoEvents()
     End Sub
 
@@ -22,7 +22,7 @@ Public Class frmGroupName
             txtGroupName.Focus()
             Exit Sub
         End If
-        Me.Hide()
+        Me.Close()
         My.Application.DoEvents()
     End Sub
 End Class
