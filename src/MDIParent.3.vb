@@ -575,7 +575,7 @@ Partial Public Class MDIParent
 
         End With
     End Sub
-    Private Sub TRENDLINE_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TRENDLINE.Click
+    Private Sub TRENDLINE_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TRENDLINE.Click, TrendLineToolStripMenuItem.Click
         My.Application.DoEvents()
         With CType(Me.ActiveMdiChild, Global.VelriVia.frmShowChart)
             With .VelriVia

@@ -369,11 +369,32 @@ Partial Public Class MDIParent
 
  End Sub
 
- Public Sub ShowXGridToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+ Public Sub ShowXGridToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowXGridToolStripMenuItem.Click
+   Dim TmpChild As frmShowChart = Me.ActiveMdiChild
+   With TmpChild.VelriVia
+     ' The grid is switched over, and the menu item and the bar command show the new state.
+     .XGrid = Not .XGrid
+     ShowXGridToolStripMenuItem.Checked = .XGrid
+     CType(BarManager1.Commands("ViewGrids.ShowXGrid"), ActiproSoftware.UIStudio.Bar.BarButtonCommand).Checked = .XGrid
+     .Update()
+   End With
+   My.Application.DoEvents()
+   Module1.SaveViewStatus()
+   My.Application.DoEvents()
 
  End Sub
 
- Public Sub ShowYGridToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+ Public Sub ShowYGridToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowYGridToolStripMenuItem.Click
+   Dim TmpChild As frmShowChart = Me.ActiveMdiChild
+   With TmpChild.VelriVia
+     .YGrid = Not .YGrid
+     ShowYGridToolStripMenuItem.Checked = .YGrid
+     CType(BarManager1.Commands("ViewGrids.ShowYGrid"), ActiproSoftware.UIStudio.Bar.BarButtonCommand).Checked = .YGrid
+     .Update()
+   End With
+   My.Application.DoEvents()
+   Module1.SaveViewStatus()
+   My.Application.DoEvents()
 
  End Sub
 

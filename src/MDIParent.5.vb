@@ -114,7 +114,8 @@ Partial Public Class MDIParent
     End Sub
 
     Private Sub DataGridView1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DGRecentSecurities.CellMouseDown
-
+        ' A right click selects the row under the mouse, so the popup menu acts on it.
+        If e.Button = MouseButtons.Right AndAlso e.RowIndex >= 0 Then DGRecentSecurities.CurrentCell = DGRecentSecurities.Rows(e.RowIndex).Cells(0)
     End Sub
 
     Sub DataGridView2_CellContentDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGFavoriteSecurities.CellContentDoubleClick
@@ -197,7 +198,7 @@ Partial Public Class MDIParent
     End Sub
 
     Private Sub DataGridView2_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DGFavoriteSecurities.CellMouseDown
-
+        If e.Button = MouseButtons.Right AndAlso e.RowIndex >= 0 Then DGFavoriteSecurities.CurrentCell = DGFavoriteSecurities.Rows(e.RowIndex).Cells(0)
     End Sub
 
     ''' <summary>
@@ -333,7 +334,8 @@ Partial Public Class MDIParent
     End Sub
 
     Private Sub DataGridView3_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DGChartTemplates.MouseDown
-
+        Dim RowIndex As Integer = DGChartTemplates.HitTest(e.X, e.Y).RowIndex
+        If e.Button = MouseButtons.Right AndAlso RowIndex >= 0 Then DGChartTemplates.CurrentCell = DGChartTemplates.Rows(RowIndex).Cells(0)
     End Sub
 
     ''' <summary>
