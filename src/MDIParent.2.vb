@@ -22,6 +22,10 @@ Partial Public Class MDIParent
     Private AllMenuHidden As Boolean = False
 
     Private FRMAlertMsg As New frmConnectingToWebServer
+    ' Shown can come while Load is still running (Mono raises it inside Load's modal dialogs); it
+    ' then waits for the end of Load.
+    Private MainWindowLoaded As Boolean = False
+    Private ShownBeforeLoaded As Boolean = False
 
     ''' <summary>
     ''' The thread is only created here, not started, and a Thread object can be started only once.

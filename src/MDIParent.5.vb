@@ -551,6 +551,10 @@ Partial Public Class MDIParent
     End Sub
 
     Private Sub MDIParent_Shown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Shown
+        If Not MainWindowLoaded Then
+            ShownBeforeLoaded = True
+            Exit Sub
+        End If
         ' The alert scan runs while FRMAlertMsg still exists. The form is then closed and the
         ' reference cleared.
         With FRMAlertMsg

@@ -448,6 +448,8 @@ XXX2:
         Application.DoEvents()
         LoadStickyNotes()
 
+        MainWindowLoaded = True
+        If ShownBeforeLoaded Then MDIParent_Shown(Me, EventArgs.Empty)
     End Sub
 
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CROSSHAIR.Click
