@@ -168,7 +168,7 @@ Partial Public Class frmShowChart
         ' A security opened for the first time (no saved view) takes the chart template of the
         ' open options: its indicators, colours and days.
         Dim Template As String = "" & GetChartTemplate()
-        If Template.StartsWith("SBCM - ") Then Template = Mid(Template, 8)
+        If Template.StartsWith("ELDELIN - ") Then Template = Mid(Template, 11)
         If GameMode = False AndAlso Template <> "" AndAlso Template <> "None" AndAlso My.Computer.FileSystem.FileExists(FileMCI3) = False Then
             LoadChartTemplateViewStatus(Template)
             If TemplateLoadDays > 0 Then LoadDaysForThisChart = TemplateLoadDays
