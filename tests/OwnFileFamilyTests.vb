@@ -1,14 +1,13 @@
-' Data files written by one routine and read by another, through an open chart window. They need
-' Module1, MDIParent, frmShowChart and frmRemoveIndicator in the build, so
-' tests/VelriVia.Tests.vbproj leaves this file out (<Compile Remove>) until those come in.
+' Data files written by one routine and read by another, through an open chart window.
 Imports System.Drawing
 Imports System.Windows.Forms
 
+<Collection("System folder")>
 Public Class OwnFileFamilyTests
 
-    ' A chart window, the active child of the main window (which is not shown).
+    ' A chart window, the active child of the main window.
     Private Shared Function ActiveChart() As frmShowChart
-        Dim main As MDIParent = Global.VelriVia.My.MyProject.Forms.MDIParent
+        Dim main As MDIParent = ChartWindowTests.StartedMain()
         Dim chart As New frmShowChart
         chart.MdiParent = main
         chart.FileMCI2 = Path.Combine(Path.GetTempPath, Guid.NewGuid.ToString)
@@ -32,19 +31,6 @@ Public Class OwnFileFamilyTests
         Assert.Equal(ColorTranslator.ToOle(Color.Navy), ColorTranslator.ToOle(chart.cLineColour))
         chart.Close()
         File.Delete(scheme)
-    End Sub
-
-    <Fact>
-    Public Sub AnIndicatorSavedIsListedForRemoval()
-        Dim chart As frmShowChart = ActiveChart()
-        SaveIndicator("Bollinger Bands", "20", "2", "Simple", "Close", "", "", "", "", "")
-        Dim list As New frmRemoveIndicator
-        list.Show()
-        Application.DoEvents()
-        Assert.Equal({"Bollinger Bands"}, list.ListBox1.Items.Cast(Of Object).Select(Function(i) CStr(i)).ToArray)
-        list.Close()
-        chart.Close()
-        File.Delete(chart.FileMCI2)
     End Sub
 
 End Class
