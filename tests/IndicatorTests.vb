@@ -14,9 +14,6 @@ Public Class IndicatorTests
     Public Sub New()
         Directory.CreateDirectory(Sys)
         Environment.SetEnvironmentVariable("VELRIVIA_SYSTEM_DIR", Sys)
-        If Environment.GetEnvironmentVariable("MONO_REGISTRY_PATH") Is Nothing Then
-            Environment.SetEnvironmentVariable("MONO_REGISTRY_PATH", Path.Combine(Path.GetTempPath(), "velrivia-reg-" & Guid.NewGuid.ToString("N")))
-        End If
         Main = ChartWindowTests.StartedMain()
     End Sub
 
