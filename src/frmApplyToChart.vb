@@ -559,7 +559,7 @@ L0:
                 Dim Cnt As Integer
                 Dim T As Integer
 
-                For RR = 1 To .RowCount - 1
+                For RR = 0 To .RowCount - 1
                     ' Cells(2) is the hidden DTDT column.
                     DDT = CDate(.Rows(RR).Cells(2).Value)
                     DG_DT_STR = Format(DDT.Day, "00") & "-" & MonthInWords(Format(DDT.Month, "00")) & "-" & DDT.Year

@@ -20,6 +20,7 @@ Partial Public Class frmScanParameters
 
         ColArray = Nothing
         ColArray = New TA_RecordSet(10) {}
+        LoadScanDataForChecking()
 
         Dim ColFormula As String
         For i As Integer = 1 To 10
@@ -327,8 +328,12 @@ Partial Public Class frmScanParameters
     ''' The formula text of one editor: 1 to 10 are the column boxes, 11 the filter condition.
     ''' </summary>
     Private Function SyntaxBoxToFLD(ByVal Index As Integer) As String
+        Return SyntaxBoxOf(Index).Document.Text
+    End Function
+
+    Private Function SyntaxBoxOf(ByVal Index As Integer) As Alsing.Windows.Forms.SyntaxBoxControl
         Dim Box() As Alsing.Windows.Forms.SyntaxBoxControl = {SyntaxBox1, SyntaxBox2, SyntaxBox3, SyntaxBox4, SyntaxBox5, SyntaxBox6, SyntaxBox7, SyntaxBox8, SyntaxBox9, SyntaxBox10, SyntaxBoxFilterCondition}
-        Return Box(Index - 1).Document.Text
+        Return Box(Index - 1)
     End Function
 
     ''' <summary>
@@ -345,5 +350,32 @@ Partial Public Class frmScanParameters
         Parse("°°ARR[" & Trim(Formula) & "]")
         Return Not ErrorFoundInExpression
     End Function
+
+    ''' <summary>
+    ''' Loads the data CheckColumnFormula evaluates on, as frmUpdateSecurities loads a security: the
+    ''' first security to scan, else the first one in the data folder (the last one opened when the
+    ''' scanner names none). With neither, every formula is found invalid.
+    ''' </summary>
+    Private Sub LoadScanDataForChecking()
+        Dim pSec As Metafile = Nothing
+        With frmScanSecuritiesSelected.DataGridView1
+            If .Rows.Count > 0 Then
+                Dim PF As New Portfolio(My.Computer.FileSystem.GetParentPath(.Rows(0).Cells(2).Value), True, False)
+                pSec = PF.Security(CStr(.Rows(0).Cells(1).Value).PadRight(14, " "c))
+                If pSec Is Nothing Then pSec = PF.Security(CStr(.Rows(0).Cells(1).Value))
+            End If
+        End With
+        If pSec Is Nothing Then
+            MSDirPath = IIf(Trim(txtDataFolder.Text) = "", GetLastSecurityPath(), Trim(txtDataFolder.Text))
+            Dim PF As New Portfolio(MSDirPath, True, False)
+            If PF.SecurityCount > 0 Then pSec = PF.Security(0)
+        End If
+        ScanDB = New TA_Database
+        If pSec IsNot Nothing Then
+            pSec.LoadQuotes()
+            ScanDB.OpenMetaStockFormatDatabase(pSec, LoadDaysForAnalysis, Mid(cmbPeriodicity.Text, 1, 1))
+        End If
+        ScanrsOHLCV = ScanDB.getRecordset
+    End Sub
 
 End Class

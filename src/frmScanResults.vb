@@ -783,6 +783,8 @@ err1:
 
                 oldColHeader = .txtGroupName.Text
 
+                If .SaveCancel = "C" Then .Close() : Exit Sub
+
                 .Close()
 
             End With

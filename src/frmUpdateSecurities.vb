@@ -192,8 +192,8 @@ Public Class frmUpdateSecurities
             file.WriteLine(ParaName & "," & ParaSymbol & "," & Para(1) & "," & Para(2) & "," & Para(3) & "," & Para(4) & "," & Para(5) & "," & Para(6) & "," & Para(7) & "," & Para(8) & "," & Para(9) & "," & Para(10) & "," & ParaFileName)
 
             ' Header row 2 holds the periodicity, the group name or "None", the ten show flags and
-            ' "0". The periodicity is the only field written unencrypted.
-            ParaName = PeriodicityToProcess
+            ' "0".
+            ParaName = D3.EncryptData(RemoveCommaAndLF(PeriodicityToProcess))
             If CalledForGroupScanning = True Then
                 ParaSymbol = D3.EncryptData(RemoveCommaAndLF(GRPNM))
             Else
@@ -463,7 +463,6 @@ Public Class frmUpdateSecurities
                 LoadDaysForAnalysis = IIf(maxDays > 6000, maxDays, 6000)
         End Select
 
-        LoadDaysForAnalysis = IIf(maxDays >= 200, maxDays, 200)
         My.Application.DoEvents()
 
         Dim SymbolName As String = ""

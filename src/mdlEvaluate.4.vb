@@ -285,7 +285,8 @@ Partial Module mdlEvaluate
                     Clean = Replace(Clean, String.Concat("!", Trim(FN), "!"), TmpFld.getStrValue((ScanDB.getPosition())), , , CompareMethod.Binary)
                     StrVal = True
                 Else
-                    Clean = Replace(Clean, String.Concat("!", Trim(FN), "!"), TmpFld.getValue((ScanDB.getPosition())), , , CompareMethod.Binary)
+                    ' As a Decimal, a tiny value is written out in digits, not as "1.7E-05".
+                    Clean = Replace(Clean, String.Concat("!", Trim(FN), "!"), CDec(TmpFld.getValue((ScanDB.getPosition()))), , , CompareMethod.Binary)
                     StrVal = False
                 End If
             Loop

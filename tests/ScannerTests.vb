@@ -1,0 +1,225 @@
+' The DSS Navigator's jobs through its own forms, in a fresh system folder: a scanner defined and
+' read back, a formula refused, a scan over the sample securities and its report exported.
+Imports System.Windows.Forms
+
+<Collection("System folder")>
+Public Class ScannerTests
+    Implements IDisposable
+
+    Private ReadOnly Sys As String = Path.Combine(Path.GetTempPath(), "velrivia-scan-" & Guid.NewGuid.ToString("N"))
+    Private ReadOnly NSE As String = Path.Combine(PriceDataTests.SampleRoot, "NSE")
+
+    ' The list the editor saves and fills: the default instance of frmScanSecuritiesSelected.
+    Private Shared Function ToScan() As DataGridView
+        Return Global.VelriVia.My.MyProject.Forms.frmScanSecuritiesSelected.DataGridView1
+    End Function
+
+    Public Sub New()
+        Directory.CreateDirectory(Path.Combine(Sys, "registry"))
+        Environment.SetEnvironmentVariable("VELRIVIA_SYSTEM_DIR", Sys)
+        Environment.SetEnvironmentVariable("MONO_REGISTRY_PATH", Path.Combine(Sys, "registry"))
+        ToScan().Rows.Clear()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each F As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType.Name.StartsWith("frmScan")).ToArray
+            F.Close()
+        Next
+        Environment.SetEnvironmentVariable("VELRIVIA_SYSTEM_DIR", Nothing)
+        Environment.SetEnvironmentVariable("MONO_REGISTRY_PATH", Nothing)
+        Directory.Delete(Sys, True)
+    End Sub
+
+    ' Runs Action while a timer answers each message box with Answer and hands any other dialog to
+    ' OnDialog; returns the texts of the message boxes.
+    Private Shared Function Answering(ByVal Answer As DialogResult, ByVal Action As Action, Optional ByVal OnDialog As Action(Of Form) = Nothing) As List(Of String)
+        Dim Shown As New List(Of String)
+        Dim T As New Timer With {.Interval = 20}
+        AddHandler T.Tick, Sub()
+                               For Each F As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToArray
+                                   If F.GetType.Name = "MessageBoxForm" Then
+                                       Shown.Add(CStr(F.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(F)))
+                                       F.DialogResult = Answer
+                                   ElseIf OnDialog IsNot Nothing Then
+                                       OnDialog(F)
+                                   End If
+                               Next
+                           End Sub
+        T.Start()
+        Try
+            Action()
+        Finally
+            T.Dispose()
+        End Try
+        Return Shown
+    End Function
+
+    ' With no window manager under Xvfb a form is never activated: its Activated handler is raised
+    ' here, once, as the first activation would.
+    Private Shared Sub Activate(ByVal F As Form)
+        If F.Tag Is Nothing Then
+            F.Tag = "activated"
+            GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {EventArgs.Empty})
+        End If
+    End Sub
+
+    Private Shared Sub Pump(ByVal Until As Func(Of Boolean))
+        Dim Deadline As Date = Now.AddSeconds(20)
+        Do Until Until() OrElse Now > Deadline
+            Application.DoEvents()
+        Loop
+    End Sub
+
+    ' Fills the editor as the user does, with the sample securities to scan, and presses Save; a
+    ' password is given when the save asks whether to protect the formulas.
+    Private Function SaveScanner(ByVal Column1 As String, ByVal Filter As String, Optional ByVal Password As String = "") As List(Of String)
+        For Each Sec As Metafile In Enumerable.Range(0, 3).Select(Function(i) New Portfolio(NSE, True, False).Security(i))
+            ToScan().Rows.Add(Sec.Name, Trim(Sec.Symbol), Path.Combine(NSE, Sec.FileName))
+        Next
+        Dim Editor As New frmScanParameters
+        Editor.Show()
+        Editor.txtName.Text = "RSI check"
+        Editor.txtDescription.Text = "RSI, with a comma"
+        Editor.txtColumnTitle1.Text = "RSI"
+        Editor.chkShowThisColumn1.Checked = True
+        Editor.SyntaxBox1.Document.Text = Column1
+        Editor.SyntaxBoxFilterCondition.Document.Text = Filter
+        Return Answering(If(Password = "", DialogResult.No, DialogResult.Yes), Sub() Editor.cmdSave.PerformClick(),
+                         Sub(F)
+                             CType(F, frmScanPassword).txtPassword.Text = Password
+                             CType(F, frmScanPassword).txtConfirmPassword.Text = Password
+                             CType(F, frmScanPassword).cmdOK.PerformClick()
+                         End Sub)
+    End Function
+
+    Private Shared Sub PressEnter(ByVal Box As TextBox)
+        GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Box, {New KeyPressEventArgs(ChrW(13))})
+    End Sub
+
+    Private Function Reopened() As frmScanParameters
+        Dim Editor As New frmScanParameters With {.NavFLNMNM = GetNavFileNMNM(ScannerFiles.Single)}
+        Editor.Show()
+        Return Editor
+    End Function
+
+    Private Function ScannerFiles() As String()
+        Return If(Directory.Exists(Path.Combine(Sys, "mcn")), Directory.GetFiles(Path.Combine(Sys, "mcn")), New String() {})
+    End Function
+
+    ' Runs the saved scanner from the Navigator and returns the results window it opens.
+    Private Function ScanFromNavigator() As frmScanResults
+        Dim Navigator As New frmScanSecuritySettings
+        Navigator.Show()
+        Navigator.DataGridView1.CurrentCell = Navigator.DataGridView1.Rows(0).Cells(0)
+        Pump(Function() Navigator.Button1.Enabled)
+        Answering(DialogResult.OK, Sub() Navigator.Button1.PerformClick(), AddressOf Activate)
+        Dim Results As frmScanResults = Application.OpenForms.OfType(Of frmScanResults).Single
+        Activate(Results)
+        Return Results
+    End Function
+
+    <Fact>
+    Public Sub AScannerSavedIsReadBackIntoTheEditor()
+        Assert.Equal({" Do you want to Protect Column Formulas using Password ?     "}, SaveScanner("RSI[ CLOSE, 14 ]", "RSI[ CLOSE, 14 ] < 30"))
+        Assert.Equal(0, ToScan().Rows.Count)
+
+        Dim Editor As frmScanParameters = Reopened()
+        Assert.Equal("RSI check", Editor.txtName.Text)
+        Assert.Equal("RSI, with a comma", Editor.txtDescription.Text)
+        Assert.Equal("Daily", Editor.cmbPeriodicity.Text)
+        Assert.Equal("RSI", Editor.txtColumnTitle1.Text)
+        Assert.True(Editor.chkShowThisColumn1.Checked)
+        Assert.Equal("RSI[ CLOSE, 14 ]", Editor.SyntaxBox1.Document.Text)
+        Assert.Equal("", Editor.SyntaxBox2.Document.Text)
+        Assert.Equal("RSI[ CLOSE, 14 ] < 30", Editor.SyntaxBoxFilterCondition.Document.Text)
+        Assert.False(Editor.pnlPassword.Visible)
+        Assert.True(Editor.cmdSaveCopy.Visible)
+        Assert.Equal({"INFY", "RELIANCE", "TATASTEEL"}, ToScan().Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(1).Value)))
+        Editor.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ProtectedFormulasAreShownOnlyAfterTheirPassword()
+        SaveScanner("RSI[ CLOSE, 14 ]", "", "secret")
+        Dim Editor As frmScanParameters = Reopened()
+        Assert.True(Editor.pnlPassword.Visible)
+        Editor.txtPassword.Text = "guess"
+        Assert.Equal({" Incorrect Password     "}, Answering(DialogResult.OK, Sub() PressEnter(Editor.txtPassword)))
+        Assert.True(Editor.pnlPassword.Visible)
+        Editor.txtPassword.Text = "secret"
+        PressEnter(Editor.txtPassword)
+        Assert.False(Editor.pnlPassword.Visible)
+        ' Saved again, the formulas keep their password without the question.
+        Assert.Empty(Answering(DialogResult.No, Sub() Editor.cmdSave.PerformClick()))
+        Assert.True(Reopened().pnlPassword.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub AFormulaTheEngineCannotReadIsRefused()
+        Assert.Equal({" Column 1 Formula is InValid     "}, SaveScanner("RSI[ CLOSE", ""))
+        Assert.Empty(ScannerFiles)
+    End Sub
+
+    <Fact>
+    Public Sub AnIndicatorWithTinyValuesIsEvaluatedOnEveryBar()
+        ' INFY's money flow passes close to zero (about -1.75E-05 on bar 233).
+        ScanDB = PriceDataTests.LoadSample("NSE", "INFY", "D")
+        ScanrsOHLCV = ScanDB.getRecordset
+        ColArray = New TA_RecordSet(10) {}
+        FRSTTM = True
+        ARRNumber = 0
+        ErrorFoundInExpression = False
+        Parse("°°ARR[CMF[ 21 ] * 100]")
+        Assert.False(ErrorFoundInExpression)
+        Dim CMF As TA_RecordSet = New TA_Index().ChaikinMoneyFlow(ScanDB, ScanrsOHLCV, 21, "CMF")
+        For Each Bar As Integer In {233, 1575}
+            Assert.Equal(CMF.getValue("CMF", Bar) * 100, ReturnArray.getValue("Result", Bar), 9)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub AScanReportsExactlyTheSecuritiesThatPassTheFilter()
+        SaveScanner("RSI[ CLOSE, 14 ]", "RSI[ CLOSE, 14 ] > 40")
+        Dim Results As frmScanResults = ScanFromNavigator()
+
+        ' By hand: the last RSI(14) of the 200 days the scan loads for a formula of 14 periods.
+        Dim RSI As New Dictionary(Of String, Double)
+        Dim Folder As New Portfolio(NSE, True, False)
+        For i As Integer = 0 To Folder.SecurityCount - 1
+            Dim Sec As Metafile = Folder.Security(i)
+            Sec.LoadQuotes()
+            Dim DB As New TA_Database
+            DB.OpenMetaStockFormatDatabase(Sec, 200, "D")
+            RSI(Trim(Sec.Symbol)) = New TA_Index().RelativeStrengthIndex(DB, DB.getRecordset.getField("Close"), 14, "RSI").getValue("RSI", DB.getRecordCount)
+        Next
+        Dim Passing As String() = RSI.Keys.Where(Function(k) RSI(k) > 40).OrderBy(Function(k) k).ToArray
+        Assert.Equal(2, Passing.Length)
+
+        Dim Rows As DataGridViewRow() = Results.DataGridView1.Rows.Cast(Of DataGridViewRow).ToArray
+        Assert.Equal(Passing, Rows.Select(Function(r) CStr(r.Cells("Symbol").Value)).OrderBy(Function(k) k))
+        Assert.Equal(FormatNumber(RSI("INFY"), 2, TriState.True, TriState.False, TriState.False), Rows.Single(Function(r) r.Cells("Symbol").Value = "INFY").Cells("COL1").Value)
+        Assert.Equal("RSI", Results.DataGridView1.Columns("COL1").HeaderText)
+        Assert.True(Results.DataGridView1.Columns("COL1").Visible)
+        Assert.False(Results.DataGridView1.Columns("COL2").Visible)
+        Assert.Equal("Daily", Results.txtPeriodicity.Text)
+        Assert.Equal("None", Results.txtGroup.Text)
+    End Sub
+
+    <Fact>
+    Public Sub TheResultsAreExportedToCsvWithTheirHeading()
+        SaveScanner("RSI[ CLOSE, 14 ]", "RSI[ CLOSE, 14 ] < 30")
+        Dim Results As frmScanResults = ScanFromNavigator()
+        Dim Target As String = Path.Combine(Sys, "export")
+        Directory.CreateDirectory(Target)
+        Results.FolderBrowserDialog1.SelectedPath = Target
+        Dim Messages As List(Of String) = Answering(DialogResult.OK, Sub() Results.btnExportToCSV.PerformClick(), Sub(F) F.DialogResult = DialogResult.OK)
+
+        Dim CSV As String = Directory.GetFiles(Target).Single
+        Dim FileName As String = "RSI check - Daily - " & Results.txtCreatedOn.Text.Replace("/", "-").Replace(":", "-") & ".csv"
+        Assert.Equal(FileName, Path.GetFileName(CSV))
+        Assert.Equal({" '" & FileName & "' Saved at '" & Target & "'       "}, Messages)
+        ' The heading, a blank line, the visible columns (the Filler column last) and one row each.
+        Assert.Equal({"Name,RSI check", "Periodicity,Daily", "Created On," & Results.txtCreatedOn.Text, "", "Name,Symbol,RSI,", "TATA STEEL LIMITED,TATASTEEL,27.86,", ""}, File.ReadAllLines(CSV))
+    End Sub
+
+End Class
