@@ -1,5 +1,6 @@
 ' The DSS Navigator's jobs through its own forms, in a fresh system folder: a scanner defined and
-' read back, a formula refused, a scan over the sample securities and its report exported.
+' read back, a formula refused, a scan over the sample securities, its report exported and saved
+' as a group, and a chart opened from it coloured by the scanner's UP and DOWN columns.
 Imports System.Windows.Forms
 
 <Collection("System folder")>
@@ -15,9 +16,8 @@ Public Class ScannerTests
     End Function
 
     Public Sub New()
-        Directory.CreateDirectory(Path.Combine(Sys, "registry"))
+        Directory.CreateDirectory(Sys)
         Environment.SetEnvironmentVariable("VELRIVIA_SYSTEM_DIR", Sys)
-        Environment.SetEnvironmentVariable("MONO_REGISTRY_PATH", Path.Combine(Sys, "registry"))
         ToScan().Rows.Clear()
     End Sub
 
@@ -26,7 +26,6 @@ Public Class ScannerTests
             F.Close()
         Next
         Environment.SetEnvironmentVariable("VELRIVIA_SYSTEM_DIR", Nothing)
-        Environment.SetEnvironmentVariable("MONO_REGISTRY_PATH", Nothing)
         Directory.Delete(Sys, True)
     End Sub
 
@@ -70,19 +69,22 @@ Public Class ScannerTests
         Loop
     End Sub
 
-    ' Fills the editor as the user does, with the sample securities to scan, and presses Save; a
-    ' password is given when the save asks whether to protect the formulas.
-    Private Function SaveScanner(ByVal Column1 As String, ByVal Filter As String, Optional ByVal Password As String = "") As List(Of String)
+    ' Fills the editor as the user does, with the sample securities to scan and the columns given
+    ' as title and formula, and presses Save; a password is given when the save asks whether to
+    ' protect the formulas.
+    Private Function SaveScanner(ByVal Filter As String, ByVal Password As String, ByVal ParamArray Columns() As String) As List(Of String)
         For Each Sec As Metafile In Enumerable.Range(0, 3).Select(Function(i) New Portfolio(NSE, True, False).Security(i))
             ToScan().Rows.Add(Sec.Name, Trim(Sec.Symbol), Path.Combine(NSE, Sec.FileName))
         Next
         Dim Editor As New frmScanParameters
         Editor.Show()
-        Editor.txtName.Text = "RSI check"
+        Editor.txtName.Text = "Check"
         Editor.txtDescription.Text = "RSI, with a comma"
-        Editor.txtColumnTitle1.Text = "RSI"
-        Editor.chkShowThisColumn1.Checked = True
-        Editor.SyntaxBox1.Document.Text = Column1
+        For i As Integer = 1 To Columns.Length \ 2
+            Editor.Controls.Find("txtColumnTitle" & i, True).Single.Text = Columns(2 * i - 2)
+            CType(Editor.Controls.Find("chkShowThisColumn" & i, True).Single, CheckBox).Checked = True
+            CType(Editor.Controls.Find("SyntaxBox" & i, True).Single, Alsing.Windows.Forms.SyntaxBoxControl).Document.Text = Columns(2 * i - 1)
+        Next
         Editor.SyntaxBoxFilterCondition.Document.Text = Filter
         Return Answering(If(Password = "", DialogResult.No, DialogResult.Yes), Sub() Editor.cmdSave.PerformClick(),
                          Sub(F)
@@ -106,9 +108,11 @@ Public Class ScannerTests
         Return If(Directory.Exists(Path.Combine(Sys, "mcn")), Directory.GetFiles(Path.Combine(Sys, "mcn")), New String() {})
     End Function
 
+    Private Navigator As frmScanSecuritySettings
+
     ' Runs the saved scanner from the Navigator and returns the results window it opens.
     Private Function ScanFromNavigator() As frmScanResults
-        Dim Navigator As New frmScanSecuritySettings
+        Navigator = New frmScanSecuritySettings
         Navigator.Show()
         Navigator.DataGridView1.CurrentCell = Navigator.DataGridView1.Rows(0).Cells(0)
         Pump(Function() Navigator.Button1.Enabled)
@@ -120,11 +124,11 @@ Public Class ScannerTests
 
     <Fact>
     Public Sub AScannerSavedIsReadBackIntoTheEditor()
-        Assert.Equal({" Do you want to Protect Column Formulas using Password ?     "}, SaveScanner("RSI[ CLOSE, 14 ]", "RSI[ CLOSE, 14 ] < 30"))
+        Assert.Equal({" Do you want to Protect Column Formulas using Password ?     "}, SaveScanner("RSI[ CLOSE, 14 ] < 30", "", "RSI", "RSI[ CLOSE, 14 ]"))
         Assert.Equal(0, ToScan().Rows.Count)
 
         Dim Editor As frmScanParameters = Reopened()
-        Assert.Equal("RSI check", Editor.txtName.Text)
+        Assert.Equal("Check", Editor.txtName.Text)
         Assert.Equal("RSI, with a comma", Editor.txtDescription.Text)
         Assert.Equal("Daily", Editor.cmbPeriodicity.Text)
         Assert.Equal("RSI", Editor.txtColumnTitle1.Text)
@@ -140,7 +144,7 @@ Public Class ScannerTests
 
     <Fact>
     Public Sub ProtectedFormulasAreShownOnlyAfterTheirPassword()
-        SaveScanner("RSI[ CLOSE, 14 ]", "", "secret")
+        SaveScanner("", "secret", "RSI", "RSI[ CLOSE, 14 ]")
         Dim Editor As frmScanParameters = Reopened()
         Assert.True(Editor.pnlPassword.Visible)
         Editor.txtPassword.Text = "guess"
@@ -156,7 +160,7 @@ Public Class ScannerTests
 
     <Fact>
     Public Sub AFormulaTheEngineCannotReadIsRefused()
-        Assert.Equal({" Column 1 Formula is InValid     "}, SaveScanner("RSI[ CLOSE", ""))
+        Assert.Equal({" Column 1 Formula is InValid     "}, SaveScanner("", "", "RSI", "RSI[ CLOSE"))
         Assert.Empty(ScannerFiles)
     End Sub
 
@@ -179,7 +183,7 @@ Public Class ScannerTests
 
     <Fact>
     Public Sub AScanReportsExactlyTheSecuritiesThatPassTheFilter()
-        SaveScanner("RSI[ CLOSE, 14 ]", "RSI[ CLOSE, 14 ] > 40")
+        SaveScanner("RSI[ CLOSE, 14 ] > 40", "", "RSI", "RSI[ CLOSE, 14 ]")
         Dim Results As frmScanResults = ScanFromNavigator()
 
         ' By hand: the last RSI(14) of the 200 days the scan loads for a formula of 14 periods.
@@ -207,7 +211,7 @@ Public Class ScannerTests
 
     <Fact>
     Public Sub TheResultsAreExportedToCsvWithTheirHeading()
-        SaveScanner("RSI[ CLOSE, 14 ]", "RSI[ CLOSE, 14 ] < 30")
+        SaveScanner("RSI[ CLOSE, 14 ] < 30", "", "RSI", "RSI[ CLOSE, 14 ]")
         Dim Results As frmScanResults = ScanFromNavigator()
         Dim Target As String = Path.Combine(Sys, "export")
         Directory.CreateDirectory(Target)
@@ -215,11 +219,60 @@ Public Class ScannerTests
         Dim Messages As List(Of String) = Answering(DialogResult.OK, Sub() Results.btnExportToCSV.PerformClick(), Sub(F) F.DialogResult = DialogResult.OK)
 
         Dim CSV As String = Directory.GetFiles(Target).Single
-        Dim FileName As String = "RSI check - Daily - " & Results.txtCreatedOn.Text.Replace("/", "-").Replace(":", "-") & ".csv"
+        Dim FileName As String = "Check - Daily - " & Results.txtCreatedOn.Text.Replace("/", "-").Replace(":", "-") & ".csv"
         Assert.Equal(FileName, Path.GetFileName(CSV))
         Assert.Equal({" '" & FileName & "' Saved at '" & Target & "'       "}, Messages)
         ' The heading, a blank line, the visible columns (the Filler column last) and one row each.
-        Assert.Equal({"Name,RSI check", "Periodicity,Daily", "Created On," & Results.txtCreatedOn.Text, "", "Name,Symbol,RSI,", "TATA STEEL LIMITED,TATASTEEL,27.86,", ""}, File.ReadAllLines(CSV))
+        Assert.Equal({"Name,Check", "Periodicity,Daily", "Created On," & Results.txtCreatedOn.Text, "", "Name,Symbol,RSI,", "TATA STEEL LIMITED,TATASTEEL,27.86,", ""}, File.ReadAllLines(CSV))
+    End Sub
+
+    <Fact>
+    Public Sub TheResultsAreSavedAsAGroupUnlessCancelled()
+        SaveScanner("RSI[ CLOSE, 14 ] > 40", "", "RSI", "RSI[ CLOSE, 14 ]")
+        Dim Results As frmScanResults = ScanFromNavigator()
+        Answering(DialogResult.OK, Sub() Results.btnSaveAsGroup.PerformClick(), Sub(F) CType(F, frmGroupName).cmdCancel.PerformClick())
+        Assert.False(Directory.Exists(Path.Combine(Sys, "mcg")))
+
+        Answering(DialogResult.OK, Sub() Results.btnSaveAsGroup.PerformClick(),
+                  Sub(F)
+                      CType(F, frmGroupName).txtGroupName.Text = "Strong"
+                      CType(F, frmGroupName).cmdSave.PerformClick()
+                  End Sub)
+        Dim D3 As New Simple3Des("147852")
+        Assert.Equal({"INFY", "RELIANCE"}, File.ReadAllLines(Path.Combine(Sys, "mcg", "Strong.g")).Select(Function(l) D3.DecryptData(l.Split(","c)(1))).OrderBy(Function(k) k))
+        Assert.Equal({"Strong"}, Global.VelriVia.My.MyProject.Forms.MDIParent.DGSecurityGroups.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)))
+    End Sub
+
+    <Fact>
+    Public Sub UpAndDownColumnsColourTheBarsOfTheChartOpenedFromTheResults()
+        SaveScanner("", "", "UP", "CLOSE > MA[ CLOSE, 20, S ]", "DOWN", "CLOSE < MA[ CLOSE, 20, S ]")
+        Dim Main As MDIParent = ChartWindowTests.StartedMain()
+        Dim Results As frmScanResults = ScanFromNavigator()
+        Results.DataGridView1.ClearSelection()
+        Results.DataGridView1.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("Symbol").Value = "INFY").Selected = True
+        Results.Button1.PerformClick()
+        Dim Chart As frmShowChart = Main.ActiveMdiChild
+        Assert.Equal("INFOSYS LIMITED (Daily) - [Scanner : Check]", Chart.Text)
+
+        Answering(DialogResult.OK, Sub() Navigator.btnApplyToChart.PerformClick(), Sub(F) CType(F, frmApplyToChartColours).cmdOK.PerformClick())
+        Activate(Application.OpenForms.OfType(Of frmApplyToChart).Single)
+
+        ' By hand: the chart's bars are the last of INFY's days; Up (lime) above the 20-day average,
+        ' Down (red) below it.
+        Dim DB As TA_Database = PriceDataTests.LoadSample("NSE", "INFY", "D")
+        Dim MA As TA_Field = New TA_MovingAverage().SimpleMovingAverage(DB, DB.getRecordset.getField("Close"), 20, "MA").getField("MA")
+        Dim Offset As Integer = DB.getRecordCount - Chart.VelriVia.RecordCount
+        Dim Checked As Integer = 0
+        For Bar As Integer = 1 To Chart.VelriVia.RecordCount
+            Dim Difference As Double = DB.getRecordset.getValue("Close", Bar + Offset) - MA.getValue(Bar + Offset)
+            If Math.Abs(Difference) > 0.05 Then
+                Assert.Equal(If(Difference > 0, RGB(0, 255, 0), RGB(255, 0, 0)), Chart.VelriVia.BarColor(Bar, "INFY.close"))
+                Checked += 1
+            End If
+        Next
+        Assert.True(Checked > 1000)
+        Assert.Equal("INFOSYS LIMITED (Daily) - [Scanner : Check]", Chart.Text)
+        Chart.Close()
     End Sub
 
 End Class
