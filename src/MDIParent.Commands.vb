@@ -137,6 +137,9 @@ Partial Public Class MDIParent
             Case "Groups.OpenGroup"
                 DataGridView4_CellDoubleClick(Nothing, Nothing)
             Case "Groups.New", "Groups.Edit"
+                ' The selected group is edited; "" makes a new one.
+                frmGroups.GRPNameForEditing = ""
+                If e.Command.FullName = "Groups.Edit" Then frmGroups.GRPNameForEditing = DGSecurityGroups.CurrentRow.Cells(0).Value
                 frmGroups.ShowDialog()
                 LoadSecurityGroups()
             Case "Groups.Delete"
@@ -325,6 +328,17 @@ Partial Public Class MDIParent
             If My.Computer.FileSystem.FileExists(RecentFile) Then My.Computer.FileSystem.DeleteFile(RecentFile)
             LoadRecentSecurities()
         End If
+    End Sub
+
+    ''' <summary>A File > Recent Securities item: its row in the Recent Securities window is opened.</summary>
+    Friend Sub RecentSecurityMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        For Each Row As DataGridViewRow In DGRecentSecurities.Rows
+            If Row.Cells(1).Value = CType(sender, ToolStripItem).Tag Then
+                DGRecentSecurities.CurrentCell = Row.Cells(0)
+                DataGridView1_CellContentDoubleClick(Nothing, Nothing)
+                Exit Sub
+            End If
+        Next
     End Sub
 
     Private Sub ColourSettingsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ColourSettingsToolStripMenuItem.Click, ToolStripButton3.Click

@@ -291,6 +291,10 @@ Partial Module Module1
                         ' "&" is doubled so a menu shows a literal ampersand instead of a mnemonic
                         ' underline.
                         MFlst.Text = CStr(LineCounter) + ". " + Replace(tmpDesc2, "&", "&&")
+                        ' The item opens its security as a double-click in the Recent Securities window does.
+                        MFlst.Tag = tmpFileName2
+                        AddHandler MFlst.Click, AddressOf .RecentSecurityMenuItem_Click
+                        .RecentSecuritiesToolStripMenuItem.DropDownItems.Add(MFlst)
                     End With
 
                 Loop

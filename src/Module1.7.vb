@@ -163,19 +163,13 @@ ReplaceFavoritesFile:
 
 
     Public Sub LoadMyFavorites()
-        MDIParent.RecentSecuritiesToolStripMenuItem.DropDownItems.Clear()
         MDIParent.DGFavoriteSecurities.Rows.Clear()
         Dim LC As Integer = 0
         Dim sb As New System.Text.StringBuilder(MAX_PATH)
         Dim retval1 As Long = GetSystemDirectory(sb, MAX_PATH)
         Dim sOutPutFileNmp1 As String = sb.ToString() & "\winmf.dat"
         Dim mm As Integer = 0
-        ' Both menu items stay disabled unless the favourites file exists.
-        MDIParent.RecentSecuritiesToolStripMenuItem.Enabled = False
-        MDIParent.ClearRecentSecuritiesListToolStripMenuItem.Enabled = False
         If Not My.Computer.FileSystem.FileExists(sOutPutFileNmp1) Then Exit Sub
-        MDIParent.RecentSecuritiesToolStripMenuItem.Enabled = True
-        MDIParent.ClearRecentSecuritiesListToolStripMenuItem.Enabled = True
         Dim xFLD1 As String
         Dim xFLD2 As String
         Dim xFLD3 As String

@@ -11,25 +11,14 @@ Public Class ChartWindowTests
     Private ReadOnly Main As MDIParent
 
     ''' <summary>
-    ''' The main window, started once as the program starts it, behind the evaluation gate: a timer
-    ''' answers the gate's prompt with "Continue Evaluation" and closes the about box. Only a shown
+    ''' The main window, started once as the program starts it, behind the evaluation gate: the about box is
+    ''' closed and the gate's prompt answered with "Continue Evaluation". Only a shown
     ''' main window has an active child, which the modules work on.
     ''' </summary>
     Friend Shared Function StartedMain() As MDIParent
         Dim window As MDIParent = Global.VelriVia.My.MyProject.Forms.MDIParent
         If window.Visible Then Return window
-        Dim answer As New Timer With {.Interval = 250}
-        AddHandler answer.Tick,
-            Sub()
-                For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray
-                    If TypeOf f Is frmDemoCheck Then CType(f, frmDemoCheck).btnCancel.PerformClick()
-                    If TypeOf f Is frmAbout Then CType(f, frmAbout).cmdOK.PerformClick()
-                Next
-            End Sub
-        answer.Start()
-        window.Show()
-        Application.DoEvents()
-        answer.Stop()
+        Answering(Sub() window.Show(), "OK", Sub(gate As Form) CType(gate, frmDemoCheck).btnCancel.PerformClick())
         Return window
     End Function
 
