@@ -14,28 +14,32 @@ Friend Module Dialogs
         Dim failure As Exception = Nothing
         Messages.Clear()
         Dim timer As New Timer With {.Interval = 100}
-        ' A step may open a dialog of its own; the tick then runs again inside it, for that one.
+        ' The answer runs after the tick, so that a dialog it opens gets the next tick.
         AddHandler timer.Tick,
             Sub()
                 answered.RemoveWhere(Function(f) Not f.Visible)
                 Dim top As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Visible AndAlso f.Modal AndAlso Not answered.Contains(f))
-                If top Is Nothing OrElse pending.Count = 0 Then Exit Sub
+                If top Is Nothing Then Exit Sub
                 answered.Add(top)
-                Dim answer As Object = pending.Dequeue()
-                Try
-                    If TypeOf answer Is String Then
-                        Dim text As FieldInfo = top.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-                        Messages.Add(If(text Is Nothing, top.Text, CStr(text.GetValue(top))))
-                        Click(top, CStr(answer))
-                    Else
-                        CType(answer, [Delegate]).DynamicInvoke(top)
-                    End If
-                Catch ex As Exception
-                    ' A failed step closes its window, so that the job ends and the test fails.
-                    If failure Is Nothing Then failure = ex
-                    pending.Clear()
-                    top.Close()
-                End Try
+                Dim answer As Object = If(pending.Count = 0, Nothing, pending.Dequeue())
+                top.BeginInvoke(New MethodInvoker(
+                    Sub()
+                        Try
+                            If answer Is Nothing Then
+                                Throw New InvalidOperationException("Unanswered dialog: " & top.Text)
+                            ElseIf TypeOf answer Is String Then
+                                Dim text As FieldInfo = top.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                                Messages.Add(If(text Is Nothing, top.Text, CStr(text.GetValue(top))))
+                                If Not Click(top, CStr(answer)) Then Throw New InvalidOperationException("No " & CStr(answer) & " in " & top.Text)
+                            Else
+                                CType(answer, [Delegate]).DynamicInvoke(top)
+                            End If
+                        Catch ex As Exception
+                            ' A failed step closes its window, so that the job ends and the test fails.
+                            If failure Is Nothing Then failure = ex
+                            top.Close()
+                        End Try
+                    End Sub))
             End Sub
         timer.Start()
         Try

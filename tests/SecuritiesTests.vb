@@ -95,4 +95,82 @@ Public Class SecuritiesTests
 
         Assert.Empty(Main.MdiChildren)
     End Sub
+
+    <Fact>
+    Public Sub TheRecentListOpensShowsDetailsRemovesAndClears()
+        Open("INFY")
+        Open("RELIANCE")
+        For Each child As Form In Main.MdiChildren
+            child.Close()
+        Next
+        Answering(Sub() Main.RecentSecuritiesToolStripMenuItem.DropDownItems(0).PerformClick(), "Yes")
+        Assert.Equal("INFY", Trim(Chart().MFsSelectedSymbol))
+
+        Main.DGRecentSecurities.CurrentCell = Main.DGRecentSecurities.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells(2).Value = "RELIANCE").Cells(0)
+        Answering(Sub() Click(Main.tbRecentSecurities, "Details..."),
+                  Sub(f As Form)
+                      Assert.Equal(NSE, CType(f, frmViewSecurityDetails).txtPath.Text)
+                      Click(f, "Open Security")
+                  End Sub, "Yes")
+        Assert.Equal("RELIANCE", Trim(Chart().MFsSelectedSymbol))
+
+        Click(Main.tbRecentSecurities, "Remove")
+        Assert.Single(Lines("winmc.dat"))
+        Answering(Sub() Click(Main.tbRecentSecurities, "Clear List"), "Yes")
+        Assert.Equal(0, Main.DGRecentSecurities.Rows.Count)
+        Assert.False(File.Exists(Path.Combine(Sys, "winmc.dat")))
+    End Sub
+
+    <Fact>
+    Public Sub ARecentSecurityWhoseFolderIsGoneIsNotOpened()
+        File.WriteAllText(Path.Combine(Sys, "winmc.dat"), "GONE LTD," & Path.Combine(Sys, "gone", "F1.DAT") & ",GONE,GONE LTD,1" & vbCrLf)
+        LoadRecentSecurities()
+        Answering(Sub() Main.DataGridView1_CellContentDoubleClick(Nothing, Nothing), "Yes", "OK")
+
+        Assert.StartsWith(" 'GONE LTD' is not available at", Messages(1))
+        Assert.Empty(Main.MdiChildren)
+    End Sub
+
+    ''' <summary>The chart's popup command, as its right-click shows it.</summary>
+    Private Sub AddToFavourites()
+        Dim popup As ToolStripDropDown = Chart().BarManager1.PopupMenus("PopupMenuAddToTemplateList")
+        popup.Show(Chart().VelriVia, New Drawing.Point(10, 10))
+        Click(popup, "Add This Security to Favorite Securities List")
+        popup.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AFavouriteIsAddedOnceThenOpensIsRemovedAndCleared()
+        Open("TATASTEEL")
+        AddToFavourites()
+        AddToFavourites()
+        Assert.Single(Lines("winmf.dat"))
+        Assert.Equal(1, Main.DGFavoriteSecurities.Rows.Count)
+
+        Chart().Close()
+        Main.DGFavoriteSecurities.CurrentCell = Main.DGFavoriteSecurities.Rows(0).Cells(0)
+        Answering(Sub() Main.DataGridView2_CellContentDoubleClick(Nothing, Nothing), "Yes")
+        Assert.Equal("TATASTEEL", Trim(Chart().MFsSelectedSymbol))
+
+        Open("INFY")
+        AddToFavourites()
+        Click(Main.tbMyFavorite, "Remove")
+        Assert.Single(Lines("winmf.dat"))
+        Answering(Sub() Click(Main.tbMyFavorite, "Clear List"), "Yes")
+        Assert.Equal(0, Main.DGFavoriteSecurities.Rows.Count)
+        Assert.Empty(Lines("winmf.dat"))
+    End Sub
+
+    <Fact>
+    Public Sub PreviousAndNextFollowTheFolderOrder()
+        Dim folder As New Portfolio(NSE & "\", True, False)
+        Open(Trim(folder.Security(1).Symbol))
+
+        Main.NextSecurityToolStripButton.PerformClick()
+        Assert.Equal(Trim(folder.Security(2).Symbol), Trim(Chart().MFsSelectedSymbol))
+        Main.OpenPreviousSecurityToolStripMenuItem.PerformClick()
+        Main.PreviousSecurityToolStripButton.PerformClick()
+        Assert.Equal(Trim(folder.Security(0).Symbol), Trim(Chart().MFsSelectedSymbol))
+        Assert.Single(Main.MdiChildren)
+    End Sub
 End Class
