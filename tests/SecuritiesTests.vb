@@ -243,4 +243,108 @@ Public Class SecuritiesTests
 
         Assert.Equal(3, Main.MdiChildren.Length)
     End Sub
+
+    ''' <summary>The alert's details: CLOSE >= Value.</summary>
+    Private Function AlertDetails(ByVal Value As String) As Action(Of Form)
+        Return Sub(f As Form)
+                   Dim details As frmAlertDetails = CType(f, frmAlertDetails)
+                   details.cmbCondition.SelectedIndex = 0
+                   details.txtValue.Text = Value
+                   details.txtMessage.Text = "Above " & Value
+                   details.cmdSave.PerformClick()
+               End Sub
+    End Function
+
+    Private Function LastClose(ByVal Symbol As String) As Double
+        Dim security As Metafile = New Portfolio(NSE, True, False).Security(Symbol.PadRight(14, " "c))
+        security.LoadQuotes()
+        Return security.GetQuote(security.CountQuotes - 1).QClose
+    End Function
+
+    <Fact>
+    Public Sub AnAlertIsAddedCheckedAndRemoved()
+        Dim shown As frmAlertDisplay = Nothing
+        Answering(Sub() Main.ToolStripButton4.PerformClick(),
+                  Sub(f As Form)
+                      Dim alerts As frmAlert = CType(f, frmAlert)
+                      alerts.cmdAdd.PerformClick()
+                      Assert.Equal("CLOSE >= 1", alerts.DataGridView1.Rows(0).Cells("Condition").Value)
+                      Assert.Single(Lines("winaltrs.dat"))
+                      alerts.cmdCheckAlert.PerformClick()
+                      shown = Application.OpenForms.OfType(Of frmAlertDisplay).Single
+                      alerts.cmdRemove.PerformClick()
+                      alerts.cmdCancel.PerformClick()
+                  End Sub, Pick("INFY"), AlertDetails("1"))
+
+        Assert.Equal("CLOSE >= 1.00", shown.txtCondition.Text)
+        Assert.Equal("CLOSE = " & FormatNumber(LastClose("INFY"), 2, TriState.True, TriState.False, TriState.False), shown.txtCurrentValue.Text)
+        shown.Close()
+        Assert.Empty(Lines("winaltrs.dat"))
+    End Sub
+
+    <Fact>
+    Public Sub AnAlertWithNoValueIsNotAdded()
+        Answering(Sub() Main.ToolStripButton4.PerformClick(),
+                  Sub(f As Form)
+                      CType(f, frmAlert).cmdAdd.PerformClick()
+                      Assert.Equal(0, CType(f, frmAlert).DataGridView1.Rows.Count)
+                      CType(f, frmAlert).cmdCancel.PerformClick()
+                  End Sub, Pick("INFY"), AlertDetails(""))
+
+        Assert.False(File.Exists(Path.Combine(Sys, "winaltrs.dat")))
+    End Sub
+
+    <Fact>
+    Public Sub TheStartShowsAMetAlertThatOpensItsSecurity()
+        Answering(Sub() Main.ToolStripButton4.PerformClick(),
+                  Sub(f As Form)
+                      CType(f, frmAlert).cmdAdd.PerformClick()
+                      CType(f, frmAlert).cmdCancel.PerformClick()
+                  End Sub, Pick("RELIANCE"), AlertDetails("1"))
+
+        ScanSecuritiesForAlertAtStartup()
+        Dim shown As frmAlertDisplay = Application.OpenForms.OfType(Of frmAlertDisplay).Single
+        Assert.Equal("Above 1", shown.txtMessage.Text)
+        shown.btnOpen.PerformClick()
+        Assert.Equal("RELIANCE", Trim(Chart().MFsSelectedSymbol))
+        Assert.Empty(Application.OpenForms.OfType(Of frmAlertDisplay))
+    End Sub
+
+    <Fact>
+    Public Sub OpenOptionsHoldForTheNextChart()
+        Try
+            Answering(Sub() Main.ToolStripButton5.PerformClick(),
+                      Sub(f As Form)
+                          Dim options As frmSecurityOpenOptions = CType(f, frmSecurityOpenOptions)
+                          options.nudLoadDays.Value = 500
+                          options.nudShowDays.Value = 120
+                          options.cmdSave.PerformClick()
+                      End Sub, "OK")
+            Assert.Equal(500, CInt(GetLoadDays()))
+            Open("INFY")
+            Assert.Equal(120, Chart().VelriVia.VisibleRecordCount)
+        Finally
+            SetLoadDays(1400) : LoadDays = 1400
+            SetShowDays(60) : ShowDays = 60
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ViewDataListsTheQuotesAndExportsThemToCSV()
+        Open("INFY")
+        Dim rows As Integer
+        Answering(Sub() Main.ViewData.PerformClick(),
+                  Sub(f As Form)
+                      Dim view As frmViewData = CType(f, frmViewData)
+                      rows = view.DataGridView1.Rows.Count
+                      view.FolderBrowserDialog1.SelectedPath = Sys
+                      view.Button1.PerformClick()
+                      view.btnCancel.PerformClick()
+                  End Sub, "OK", "OK")
+
+        Dim csv As String() = Lines(Chart().MFsSelectedName & ".csv")
+        Assert.StartsWith("DATE,OPEN,HIGH,LOW,CLOSE", csv(0))
+        Assert.Equal(rows + 1, csv.Length)
+        Assert.StartsWith(" '" & Chart().MFsSelectedName & ".csv' Saved at '" & Sys & "'", Messages(1))
+    End Sub
 End Class
