@@ -116,7 +116,7 @@ Public Class SecuritiesTests
 
         Click(Main.tbRecentSecurities, "Remove")
         Assert.Single(Lines("winmc.dat"))
-        Answering(Sub() Click(Main.tbRecentSecurities, "Clear List"), "Yes")
+        Answering(Sub() Main.ClearRecentSecuritiesListToolStripMenuItem.PerformClick(), "Yes")
         Assert.Equal(0, Main.DGRecentSecurities.Rows.Count)
         Assert.False(File.Exists(Path.Combine(Sys, "winmc.dat")))
     End Sub

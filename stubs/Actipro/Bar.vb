@@ -427,6 +427,12 @@ Namespace ActiproSoftware.UIStudio.Bar
             m_Shown = value
             MyBase.SetVisibleCore(value)
         End Sub
+
+        ''' <summary>A link's mnemonic ("&amp;New") acts with Alt only: Mono's ToolStrip takes the bare letter, which is the main window's chart key (N, P...).</summary>
+        Protected Overrides Function ProcessMnemonic(ByVal charCode As Char) As Boolean
+            If (Control.ModifierKeys And Keys.Alt) <> Keys.Alt Then Return False
+            Return MyBase.ProcessMnemonic(charCode)
+        End Function
     End Class
 
     ''' <summary>A popup menu, shown as a ContextMenuStrip (Show, or a control's ContextMenuStrip).</summary>
