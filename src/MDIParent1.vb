@@ -43,7 +43,8 @@ L0:
         Dim ChildForm As New frmShowChart
         ChildForm.MdiParent = Me
         ChildForm.GetSecurity(OpenOrSearchSecurity)
-        If TempsSelectedFile = "" Then Exit Sub
+        ' GetSecurity hands the pick to the chart and clears TempsSelectedFile.
+        If ChildForm.MFsSelectedFile = "" Then Exit Sub
         ' The flag is cleared so the next open does not stop early.
         If UnableToLoadChart Then UnableToLoadChart = False : Exit Sub
         ' A newly opened chart starts on daily periods, so the main menu, the popup menu and the

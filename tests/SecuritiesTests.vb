@@ -54,13 +54,20 @@ Public Class SecuritiesTests
 
     <Fact>
     Public Sub OpenTakesTheFolderPickAndListsItAsRecent()
+        Open("RELIANCE")
+        Chart().cBackgroundColour = Drawing.Color.Navy
+        Chart().Close()
         Open("INFY")
+        Open("RELIANCE")
+        ' The colours RELIANCE's chart kept when it closed.
+        Assert.Equal(Drawing.Color.Navy.ToArgb, Chart().cBackgroundColour.ToArgb)
+        Chart().Close()
 
         Assert.Equal("INFY", Trim(Chart().MFsSelectedSymbol))
         Assert.EndsWith("(Daily)", Chart().Text)
         Assert.Equal(Chart().MFsSelectedName, Main.DGRecentSecurities.Rows(0).Cells(0).Value)
-        Assert.Single(Lines("winmc.dat"))
-        Assert.Equal("1. " & Chart().MFsSelectedName, Main.RecentSecuritiesToolStripMenuItem.DropDownItems(0).Text)
+        Assert.Equal(2, Lines("winmc.dat").Length)
+        Assert.Equal("2. " & Chart().MFsSelectedName, Main.RecentSecuritiesToolStripMenuItem.DropDownItems(1).Text)
     End Sub
 
     <Fact>
