@@ -26,8 +26,12 @@ Public Class SecuritiesTests
             child.Close()
         Next
         Application.DoEvents()
-        Environment.SetEnvironmentVariable("VELRIVIA_SYSTEM_DIR", Nothing)
         Directory.Delete(Sys, True)
+        ' The main window's lists are left empty for the next tests.
+        LoadRecentSecurities()
+        LoadMyFavorites()
+        LoadSecurityGroups()
+        Environment.SetEnvironmentVariable("VELRIVIA_SYSTEM_DIR", Nothing)
     End Sub
 
     Private Function Chart() As frmShowChart
@@ -181,14 +185,13 @@ Public Class SecuritiesTests
         Assert.Single(Main.MdiChildren)
     End Sub
 
-    ''' <summary>The search's step: every NSE security saved as the group Name, answering the group name dialog.</summary>
-    Private Sub SaveNSEAsGroup(ByVal Name As String, ParamArray Answers() As Object)
+    ''' <summary>Every sample security found by the search and saved as the group Name.</summary>
+    Private Sub SaveAsGroup(ByVal Name As String, ParamArray Answers() As Object)
         Answering(Sub() Main.SearchToolStripMenuItem.PerformClick(),
                   New Object() {CType(Sub(f As Form)
                              Dim search As frmSearchSecurity = CType(f, frmSearchSecurity)
                              search.txtSearchecurity.Text = "LIMITED"
                              search.cmdSearch.PerformClick()
-                             search.DataGridView1.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not CStr(r.Cells(2).Value).StartsWith(NSE)).ToList.ForEach(Sub(r) search.DataGridView1.Rows.Remove(r))
                              search.btnSaveAsGroup.PerformClick()
                              search.cmdCancel.PerformClick()
                          End Sub, Action(Of Form)),
@@ -202,39 +205,39 @@ Public Class SecuritiesTests
 
     <Fact>
     Public Sub ASearchSavedAsAGroupIsEditedAndDeleted()
-        SaveNSEAsGroup("Banks")
-        Assert.Equal(3, Lines("mcg\Banks.g").Length)
-        Assert.Equal("Banks", Main.DGSecurityGroups.Rows(0).Cells(0).Value)
+        SaveAsGroup("All")
+        Assert.Equal(4, Lines("mcg\All.g").Length)
+        Assert.Equal("All", Main.DGSecurityGroups.Rows(0).Cells(0).Value)
 
         Answering(Sub() Click(Main.ToolBar1, "Edit"),
                   Sub(f As Form)
                       Dim groups As frmGroups = CType(f, frmGroups)
-                      Assert.Equal(" Security Group : Banks", groups.Text)
+                      Assert.Equal(" Security Group : All", groups.Text)
                       groups.DataGridView1.Rows(0).Selected = True
                       groups.cmdRemove.PerformClick()
                       groups.cmdSave.PerformClick()
                   End Sub,
                   Sub(f As Form) Click(f, "Save"))
-        Assert.Equal(2, Lines("mcg\Banks.g").Length)
+        Assert.Equal(3, Lines("mcg\All.g").Length)
 
         Answering(Sub() Click(Main.ToolBar1, "Delete"), "Yes")
-        Assert.False(File.Exists(Path.Combine(Sys, "mcg\Banks.g")))
+        Assert.False(File.Exists(Path.Combine(Sys, "mcg\All.g")))
         Assert.Equal(0, Main.DGSecurityGroups.Rows.Count)
     End Sub
 
     <Fact>
     Public Sub AnExistingGroupNameIsAskedToBeOverwritten()
-        SaveNSEAsGroup("Banks")
-        File.WriteAllText(Path.Combine(Sys, "mcg\Banks.g"), "kept" & vbCrLf)
-        SaveNSEAsGroup("Banks", "No", Sub(f As Form) GroupName(f, "", "Cancel"))
+        SaveAsGroup("All")
+        File.WriteAllText(Path.Combine(Sys, "mcg\All.g"), "kept" & vbCrLf)
+        SaveAsGroup("All", "No", Sub(f As Form) GroupName(f, "", "Cancel"))
 
         Assert.StartsWith(" Security Group Already Exists.", Messages(0))
-        Assert.Equal({"kept"}, Lines("mcg\Banks.g"))
+        Assert.Equal({"kept"}, Lines("mcg\All.g"))
     End Sub
 
     <Fact>
     Public Sub OpenFromAGroupOpensTheSelectedMembers()
-        SaveNSEAsGroup("Banks")
+        SaveAsGroup("All")
         Answering(Sub() Main.OpenToolStripButton.PerformClick(),
                   Sub(f As Form)
                       CType(f, frmAddSecurity).optGroup.Checked = True
@@ -242,13 +245,13 @@ Public Class SecuritiesTests
                   End Sub,
                   Sub(f As Form)
                       Dim picker As frmSelectSecurityFromGroup = CType(f, frmSelectSecurityFromGroup)
-                      Assert.Equal("3", picker.txtCount.Text)
+                      Assert.Equal("4", picker.txtCount.Text)
                       picker.DataGridView1.SelectAll()
                       picker.cmdOpen.PerformClick()
                       picker.cmdCancel.PerformClick()
                   End Sub)
 
-        Assert.Equal(3, Main.MdiChildren.Length)
+        Assert.Equal(4, Main.MdiChildren.Length)
     End Sub
 
     ''' <summary>The alert's details: CLOSE >= Value.</summary>
