@@ -532,8 +532,12 @@ Partial Public Class MDIParent
             My.Computer.FileSystem.DeleteFile(TmpFileName)
         End If
 
-        ' regsvr32 runs hidden and is not waited for; End below may run before it finishes.
-        Shell("REGSVR32 " & SystemDir.ToString & "\mco.dll", AppWinStyle.Hide, False, -1)
+        ' regsvr32 runs hidden and is not waited for; End below may run before it finishes. A
+        ' host without regsvr32 (not Windows) goes on without it.
+        Try
+            Shell("REGSVR32 " & SystemDir.ToString & "\mco.dll", AppWinStyle.Hide, False, -1)
+        Catch
+        End Try
 
         ' The message is shown only when this is not a restart for updates.
         If RestartingForNewUpdates = False Then

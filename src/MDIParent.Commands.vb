@@ -303,6 +303,12 @@ Partial Public Class MDIParent
         CompanyAddressToolStripMenuItem.Click, ShareholdingPatternToolStripMenuItem.Click, BoardMeetingsToolStripMenuItem.Click, _
         CorporateAnnouncementsToolStripMenuItem.Click, CorporateActionsToolStripMenuItem.Click, FinancialResultsToolStripMenuItem.Click, _
         AnnualReportsToolStripMenuItem.Click, ResultsComparisonToolStripMenuItem.Click
+        Dim URL As String = CompanyInformationURL(sender)
+        If URL <> "" Then ShellandWait(URL)
+    End Sub
+
+    ''' <summary>The page of the Company Info item for the active chart's symbol; "" where mdsi.dat has no link.</summary>
+    Friend Function CompanyInformationURL(ByVal sender As Object) As String
         Dim ChildChart As frmShowChart = CType(Me.ActiveMdiChild, frmShowChart)
         Dim URL As String = ""
         Select Case True
@@ -316,8 +322,9 @@ Partial Public Class MDIParent
             Case sender Is AnnualReportsToolStripMenuItem : URL = siAnnualReports
             Case sender Is ResultsComparisonToolStripMenuItem : URL = siResultsComparison
         End Select
-        If URL <> "" Then ShellandWait(URL & Uri.EscapeDataString(Trim(ChildChart.MFsSelectedSymbol)))
-    End Sub
+        If URL = "" Then Return ""
+        Return URL & Uri.EscapeDataString(Trim(ChildChart.MFsSelectedSymbol))
+    End Function
 
     Private Sub ClearRecentSecuritiesListToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClearRecentSecuritiesListToolStripMenuItem.Click
         If MsgBox(" Do you want to Clear Recent Securities List ?     ", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "VelriVia®") = MsgBoxResult.Yes Then

@@ -25,7 +25,7 @@ Public Class frmPMSTransactions
             Count = DataGridView1.Rows.Count - 1
 
             DataGridView1.Rows(Count).Cells("DTDT").Value = objfrm.DateTimePicker1.Value
-            DataGridView1.Rows(Count).Cells("DT").Value = objfrm.DateTimePicker1.Text
+            DataGridView1.Rows(Count).Cells("DT").Value = Format(objfrm.DateTimePicker1.Value, objfrm.DateTimePicker1.CustomFormat)
             DataGridView1.Rows(Count).Cells("BuySell").Value = objfrm.cmbType.Text
             DataGridView1.Rows(Count).Cells("Quantity").Value = objfrm.nudQuantity.Value
             DataGridView1.Rows(Count).Cells("Rate").Value = FormatNumber(objfrm.nudRate.Value, 2, True, False, False)
@@ -237,7 +237,7 @@ Public Class frmPMSTransactions
             If .Rows.Count > 0 Then
                 ' Once the rows plus one row-height for the header no longer fit, a vertical
                 ' scroll bar appears. The filler then gives up that bar's width.
-                If .Height <= (.Rows.Count) * (.Rows(0).Height) + .Rows(0).Height + 2 Then .Columns("Filler").Width = .Columns("Filler").Width - vsBarWidth
+                If .Height <= (.Rows.Count) * (.Rows(0).Height) + .Rows(0).Height + 2 Then .Columns("Filler").Width = Math.Max(.Columns("Filler").MinimumWidth, .Columns("Filler").Width - vsBarWidth)
             End If
         End With
         With DataGridView3
@@ -250,7 +250,8 @@ Public Class frmPMSTransactions
                     End If
                 End If
             Next
-            If Width < .Width Then
+            ' The filler shows only where the room left is at least a column's minimum width.
+            If .Width - Width - 3 >= .Columns("Filler3").MinimumWidth Then
                 .Columns("Filler3").Width = .Width - Width - 3
                 .Columns("Filler3").Visible = True
             Else
@@ -294,7 +295,7 @@ Public Class frmPMSTransactions
                     End If
                 End If
             Next
-            If Width < .Width Then
+            If .Width - Width - 3 >= .Columns("Filler5").MinimumWidth Then
                 .Columns("Filler5").Width = .Width - Width - 3
                 .Columns("Filler5").Visible = True
             Else

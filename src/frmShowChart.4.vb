@@ -713,8 +713,10 @@ UpdateChart_Error:
             .set_ObjectZOrder(ASL, STOCKCHARTXLib.ObjectType.ObjectType_Trendline, _
                 STOCKCHARTXLib.ZOrder.ZTOPMOST)
         End With
-        ' Hidden so only one stop-loss is set per position; the exit hides it again.
+        ' Hidden so only one stop-loss is set per position; the exit hides it again. A buy's
+        ' stop-loss is watched (Timer1) so that it is not moved above the buy price.
         btnStopLoss.Visible = False
+        Timer1.Enabled = (GameStatus = "BUY")
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
@@ -727,9 +729,10 @@ UpdateChart_Error:
             EndVal = .GetObjectEndValue(STOCKCHARTXLib.ObjectType.ObjectType_Trendline, GameLineName)
             ' Whenever the stop-loss is above the entry line's end value, it is moved 10% below
             ' that value, e.g. entry 100 moves it to 90.
+            ' It is moved before the message, so the ticks while the message shows find it moved.
             If SL > EndVal Then
-                MsgBox(" Stop-Loss should not be more than Buy price     ", MsgBoxStyle.Critical, "VelriVia®")
                 .SetObjectPosition(STOCKCHARTXLib.ObjectType.ObjectType_Trendline, "SLLvl", -50, (EndVal - ((EndVal * 10) / 100)), .RecordCount + 500, (EndVal - ((EndVal * 10) / 100)))
+                MsgBox(" Stop-Loss should not be more than Buy price     ", MsgBoxStyle.Critical, "VelriVia®")
             End If
             '******
         End With
