@@ -366,7 +366,14 @@ Partial Public Class MDIParent
 
  Private Sub VerticalLine_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
    Handles VerticalLine.Click
-
+   Dim TmpChild As frmShowChart = Me.ActiveMdiChild
+   With TmpChild.VelriVia
+     ' The counterpart of the horizontal line: it stands on the middle visible record and runs
+     ' from half the lowest low to twice the highest high, the range frmLineParameters allows.
+     Dim LineRecord As Integer = (.FirstVisibleRecord + .LastVisibleRecord) \ 2
+     .DrawTrendLine(.GetPanelBySeriesName(TmpChild.sSymbol & ".close"), .GetMinValue(TmpChild.sSymbol & ".low") / 2, _
+       LineRecord, .GetMaxValue(TmpChild.sSymbol & ".high") * 2, LineRecord, "VL" & Date.Now())
+   End With
  End Sub
 
  Public Sub ShowXGridToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowXGridToolStripMenuItem.Click

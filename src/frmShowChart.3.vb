@@ -248,8 +248,8 @@ Partial Public Class frmShowChart
             Popup = "PopupMenu_5_items"
         ElseIf m_name.StartsWith("FELVL") Or m_name.StartsWith("FETXT") Then
             Popup = "PopupMenu_2_items"
-        ElseIf m_name.StartsWith("HL") Then
-            ' A horizontal line already spans the chart, so it is not extended.
+        ElseIf m_name.StartsWith("HL") Or m_name.StartsWith("VL") Then
+            ' A horizontal or vertical line already spans the chart, so it is not extended.
             Popup = "PopupMenu_3_items"
         ElseIf m_objectType = STOCKCHARTXLib.ObjectType.ObjectType_Trendline Then
             Popup = "PopupMenu_4_items"

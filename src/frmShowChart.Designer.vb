@@ -33,6 +33,7 @@ Partial Class frmShowChart
         Dim popupDeleteObjectCommandLink13 As ActiproSoftware.UIStudio.Bar.BarButtonLink
         Dim popupDeleteObjectIncreaseWidthBarButtonCommand As ActiproSoftware.UIStudio.Bar.BarButtonCommand
         Dim popupDeleteObjectCommandLink14 As ActiproSoftware.UIStudio.Bar.BarButtonLink
+        Dim popupDeleteObjectCommandLink20 As ActiproSoftware.UIStudio.Bar.BarButtonLink
         Dim popupDeleteObjectLineParametersBarButtonCommand As ActiproSoftware.UIStudio.Bar.BarButtonCommand
         Dim popupDeleteObjectnFibonacciExtentionToolStripMenuItemBarButtonCommand As ActiproSoftware.UIStudio.Bar.BarButtonCommand
         Dim popupDeleteObjectCommandLink8 As ActiproSoftware.UIStudio.Bar.BarButtonLink
@@ -62,6 +63,7 @@ Partial Class frmShowChart
         popupDeleteObjectPopupMenu = New ActiproSoftware.UIStudio.Bar.PopupMenu("PopupMenu_4_items")
         popupDeleteObjectCommandLink9 = New ActiproSoftware.UIStudio.Bar.BarButtonLink(popupDeleteObjectDeleteBarButtonCommand)
         popupDeleteObjectCommandLink11 = New ActiproSoftware.UIStudio.Bar.BarButtonLink(popupDeleteObjectChangeColourBarButtonCommand)
+        popupDeleteObjectCommandLink20 = New ActiproSoftware.UIStudio.Bar.BarButtonLink(popupDeleteObjectLineParametersBarButtonCommand)
         popupDeleteObjectCommandLink7 = New ActiproSoftware.UIStudio.Bar.BarButtonLink(popupDeleteObjectCreateParallelLineBarButtonCommand)
         popupDeleteObjectCommandLink13 = New ActiproSoftware.UIStudio.Bar.BarButtonLink(popupDeleteObjectExtendRightBarButtonCommand)
         popupDeleteObjectCommandLink12 = New ActiproSoftware.UIStudio.Bar.BarButtonLink(popupDeleteObjectExtendLeftBarButtonCommand)
@@ -417,6 +419,7 @@ Partial Class frmShowChart
         '
         'popupDeleteObjectCommandLink7
         '
+        popupDeleteObjectCommandLink20.BeginAGroup = True
         popupDeleteObjectCommandLink7.BeginAGroup = True
         '
         'popupDeleteObjectCommandLink13
@@ -429,7 +432,7 @@ Partial Class frmShowChart
         '
         'popupDeleteObjectPopupMenu
         '
-        popupDeleteObjectPopupMenu.CommandLinks.AddRange(New ActiproSoftware.UIStudio.Bar.BarCommandLink() {popupDeleteObjectCommandLink9, popupDeleteObjectCommandLink11, popupDeleteObjectCommandLink7, popupDeleteObjectCommandLink13, popupDeleteObjectCommandLink12, popupDeleteObjectCommandLink14, popupDeleteObjectCommandLink10})
+        popupDeleteObjectPopupMenu.CommandLinks.AddRange(New ActiproSoftware.UIStudio.Bar.BarCommandLink() {popupDeleteObjectCommandLink9, popupDeleteObjectCommandLink11, popupDeleteObjectCommandLink20, popupDeleteObjectCommandLink7, popupDeleteObjectCommandLink13, popupDeleteObjectCommandLink12, popupDeleteObjectCommandLink14, popupDeleteObjectCommandLink10})
         '
         'popupDeleteObjectCommandLink15
         '

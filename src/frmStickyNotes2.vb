@@ -6,12 +6,13 @@
 Public Class frmStickyNotes2
 
     Private Sub frmStickyNotes2_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' Notes still open when the program ends get no FormClosing, so they are written then.
-        AddHandler Application.ApplicationExit, AddressOf SaveNote
+        ' Notes still open when the program ends get no FormClosing, so they are written then: the
+        ' main window ends the program with End, which raises no ApplicationExit.
+        AddHandler AppDomain.CurrentDomain.ProcessExit, AddressOf SaveNote
     End Sub
 
     Private Sub frmStickyNotes2_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        RemoveHandler Application.ApplicationExit, AddressOf SaveNote
+        RemoveHandler AppDomain.CurrentDomain.ProcessExit, AddressOf SaveNote
         SaveNote(Nothing, Nothing)
     End Sub
 

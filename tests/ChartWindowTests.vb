@@ -47,9 +47,9 @@ Public Class ChartWindowTests
         Directory.Delete(Sys, True)
     End Sub
 
-    Private Function Open(ByVal Folder As String, ByVal Security As Metafile) As frmShowChart
+    Friend Shared Function Open(ByVal Folder As String, ByVal Security As Metafile) As frmShowChart
         Dim chart As New frmShowChart
-        chart.MdiParent = Main
+        chart.MdiParent = StartedMain()
         chart.MFsSelectedFile = Path.Combine(Folder, Security.FileName)
         chart.sSelectedSymbol = chart.MFsSelectedFile
         chart.MFsSelectedPath = Folder & "\"

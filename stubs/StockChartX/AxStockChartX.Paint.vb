@@ -154,7 +154,28 @@ Namespace AxSTOCKCHARTXLib
             Return close IsNot Nothing AndAlso PriceSibling(close, ".open") IsNot Nothing AndAlso PriceSibling(close, ".high") IsNot Nothing AndAlso PriceSibling(close, ".low") IsNot Nothing
         End Function
 
+        ''' <summary>What the chart shows of its colours, grids and scale side, as last painted.</summary>
+        Private m_Look As String
+        Private Function Look() As String
+            Return String.Join(",", UpColor.ToArgb, DownColor.ToArgb, ChartForeColor.ToArgb, ChartBackColor.ToArgb, BackGradientTop.ToArgb,
+                               BackGradientBottom.ToArgb, Gridcolor.ToArgb, HorizontalSeparatorColor.ToArgb, XGrid, YGrid, ScaleAlignment,
+                               String.Join(";", m_Series.Select(Function(s) s.Color & " " & s.Weight)))
+        End Function
+
+        ''' <summary>
+        ''' When the program is idle, a chart whose colours, grids or scale side were changed (by a
+        ''' colour dialog, say) draws itself again, as the control does without an Update.
+        ''' </summary>
+        Private Sub RepaintChangedLook(ByVal sender As Object, ByVal e As EventArgs)
+            If IsDisposed Then
+                RemoveHandler Application.Idle, AddressOf RepaintChangedLook
+            ElseIf m_Look IsNot Nothing AndAlso m_Look <> Look() Then
+                Invalidate()
+            End If
+        End Sub
+
         Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
+            m_Look = Look()
             Dim g As Graphics = e.Graphics
             g.Clear(ChartBackColor)
             Dim area As Rectangle = PlotArea()

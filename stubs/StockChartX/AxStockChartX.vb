@@ -141,6 +141,7 @@ Namespace AxSTOCKCHARTXLib
         Public Sub New()
             SetStyle(ControlStyles.AllPaintingInWmPaint Or ControlStyles.OptimizedDoubleBuffer Or ControlStyles.ResizeRedraw Or ControlStyles.UserPaint Or ControlStyles.Selectable, True)
             m_Panels.Add(New PanelState())
+            AddHandler Application.Idle, AddressOf RepaintChangedLook
         End Sub
 
 #Region "Host"

@@ -1,0 +1,1 @@
+﻿63m9vZibWWuU8KaInnegSggXluU+z3Uk,fhAFAzDzz78=,fhAFAzDzz78=,u/O1nmZMvPewo06cPH80IO3KuE5y8LrF,fhAFAzDzz78=,63m9vZibWWuU8KaInnegSggXluU+z3Uk,uHggRW9coTF2ZRAG249Dis0yKPcapTrG,fhAFAzDzz78=,fhAFAzDzz78=,fhAFAzDzz78=,fhAFAzDzz78=
