@@ -249,7 +249,8 @@ Partial Public Class MDIParent
         ' Every record is shown.
         ChildChart.VelriVia.FirstVisibleRecord = 0
         ChildChart.VelriVia.LastVisibleRecord = ChildChart.VelriVia.RecordCount
-        SyncZoomScrollBar(ChildChart)
+        ' The scroll bar and the volume bars follow, as after the chart's own ZoomIn and ZoomOut.
+        ChildChart.VelriVia_Zoom(Nothing, Nothing)
     End Sub
 
     ''' <summary>The next drag across the active chart chooses the records it shows.</summary>
@@ -273,7 +274,7 @@ Partial Public Class MDIParent
             .LastVisibleRecord = Math.Max(ZoomBoxFirstRecord, LastRecord)
             .FirstVisibleRecord = Math.Min(ZoomBoxFirstRecord, LastRecord) - 1
         End With
-        SyncZoomScrollBar(ChildChart)
+        ChildChart.VelriVia_Zoom(Nothing, Nothing)
     End Sub
 
     ''' <summary>The visible record of the Zoom Box chart drawn nearest to a mouse X.</summary>
@@ -285,18 +286,6 @@ Partial Public Class MDIParent
             Next
         End With
     End Function
-
-    ''' <summary>The scroll bar follows the new visible records as after ZOOMIN_Click.</summary>
-    Private Sub SyncZoomScrollBar(ByVal ChildChart As frmShowChart)
-        With ChildChart.VelriVia
-            ChildChart.HSNoChange = True
-            ChildChart.HScrollValue = ChildChart.HScrollBar1.Value
-            ChildChart.HSNoChange = False
-            ChildChart.HScrollBar1.Enabled = True
-            ChildChart.HScrollBar1.Minimum = .VisibleRecordCount
-            If .RecordCount <= .VisibleRecordCount Then ChildChart.HScrollBar1.Enabled = False
-        End With
-    End Sub
 
     ''' <summary>
     ''' The company-information links from mdsi.dat end where the symbol goes ("...?symbol="); the

@@ -314,7 +314,7 @@ Partial Public Class frmShowChart
                     ColorTranslator.ToOle(cBarDownColour), ColorTranslator.ToOle(cLineColour))
     End Sub
 #End Region
-    Private Sub VelriVia_Zoom(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VelriVia.Zoom
+    Public Sub VelriVia_Zoom(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VelriVia.Zoom
         Me.HSNoChange = True
         Me.HScrollValue = HScrollBar1.Value
         Me.HSNoChange = False
