@@ -1,14 +1,16 @@
 ''' <summary>
 ''' The magnifier. The main window puts a picture of itself in pic with its size and place; this
-''' window covers it with that picture, and a round lens follows the mouse, showing the part under
-''' it enlarged. Esc closes the window.
+''' window covers it with that picture, and a lens follows the mouse, showing the part under it
+''' enlarged. Keys: + and - make the lens bigger and smaller, C makes it round, S square, Esc
+''' closes the window.
 ''' </summary>
 Public Class frmScreenCopy
     Public scrHeight As Integer
     Public scrWidth As Integer
     Public scrLocation As Point
 
-    Private Const LensSize As Integer = 160
+    Private LensSize As Integer = 160
+    Private CircleShape As Boolean = True
     Private MousePoint As Point
 
     Private Sub frmScreenCopy_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -20,7 +22,20 @@ Public Class frmScreenCopy
     End Sub
 
     Private Sub frmScreenCopy_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        If e.KeyCode = Keys.Escape Then Me.Close()
+        Select Case e.KeyCode
+            Case Keys.Add, Keys.Oemplus
+                LensSize = Math.Min(LensSize + 40, 480)
+            Case Keys.Subtract, Keys.OemMinus
+                LensSize = Math.Max(LensSize - 40, 80)
+            Case Keys.C
+                CircleShape = True
+            Case Keys.S
+                CircleShape = False
+            Case Keys.Escape
+                Me.Close()
+                Exit Sub
+        End Select
+        pic.Invalidate()
     End Sub
 
     Private Sub pic_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pic.MouseMove
@@ -36,7 +51,7 @@ Public Class frmScreenCopy
         Dim Lens As New Rectangle(MousePoint.X - LensSize \ 2, MousePoint.Y - LensSize \ 2, LensSize, LensSize)
         Dim Source As New Rectangle(MousePoint.X - LensSize \ 4, MousePoint.Y - LensSize \ 4, LensSize \ 2, LensSize \ 2)
         Dim Shape As New Drawing2D.GraphicsPath
-        Shape.AddEllipse(Lens)
+        If CircleShape Then Shape.AddEllipse(Lens) Else Shape.AddRectangle(Lens)
         e.Graphics.SetClip(Shape)
         e.Graphics.Clear(Color.White)
         e.Graphics.DrawImage(pic.Image, Lens, Source, GraphicsUnit.Pixel)
