@@ -57,12 +57,14 @@ Namespace ADODB
 
         Public Sub Open(ByVal ConnectionString As String, Optional ByVal UserID As String = "", Optional ByVal Password As String = "", Optional ByVal Options As Integer = -1)
             Dim file As String = ""
+            Dim server As Boolean = False
             For Each part As String In ConnectionString.Split(";"c)
                 Dim kv() As String = part.Split(New Char() {"="c}, 2)
                 If kv.Length = 2 AndAlso kv(0).Trim.Equals("DBQ", StringComparison.OrdinalIgnoreCase) Then file = kv(1).Trim
+                If kv(0).Trim.Equals("Provider", StringComparison.OrdinalIgnoreCase) Then server = True
             Next
-            ' No server is to be had: SQLOLEDB (and any other provider) is refused.
-            If file = "" Then Throw New COMException("[DBNETLIB] The server does not exist or access is denied.", &H80004005)
+            ' No server is to be had: SQLOLEDB (and any other provider) is refused, whatever else the string holds.
+            If server OrElse file = "" Then Throw New COMException("[DBNETLIB] The server does not exist or access is denied.", &H80004005)
             file = file.Replace("\"c, Path.DirectorySeparatorChar)
             If Not IO.File.Exists(file) Then Throw New COMException("Could not find file '" & file & "'.", &H80004005)
             Dim cn As New SqliteConnection("Data Source=" & file)
