@@ -191,36 +191,40 @@ Namespace ActiproSoftware.UIStudio.Bar
         End Property
     End Class
 
-    ''' <summary>The commands of a BarManager; a String index looks a command up by FullName (Nothing when absent).</summary>
-    Public Class BarCommandCollection
-        Inherits Collection(Of BarCommand)
+    ''' <summary>What the collections of the bars and the status bar share: a range added at once, an item found by its key.</summary>
+    Public MustInherit Class NamedCollection(Of T)
+        Inherits Collection(Of T)
 
-        Public Sub AddRange(ByVal Commands() As BarCommand)
-            For Each c As BarCommand In Commands
-                Add(c)
+        Public Sub AddRange(ByVal Items() As T)
+            For Each i As T In Items
+                Add(i)
             Next
         End Sub
 
+        ''' <summary>The item whose key (by KeyOf) is Key, or Nothing.</summary>
+        Protected Function Find(ByVal Key As String, ByVal KeyOf As Func(Of T, String)) As T
+            For Each i As T In Me
+                If KeyOf(i) = Key Then Return i
+            Next
+            Return Nothing
+        End Function
+    End Class
+
+    ''' <summary>The commands of a BarManager; a String index looks a command up by FullName (Nothing when absent).</summary>
+    Public Class BarCommandCollection
+        Inherits NamedCollection(Of BarCommand)
+
         Default Public Overloads ReadOnly Property Item(ByVal FullName As String) As BarCommand
             Get
-                For Each c As BarCommand In Me
-                    If c.FullName = FullName Then Return c
-                Next
-                Return Nothing
+                Return Find(FullName, Function(c) c.FullName)
             End Get
         End Property
     End Class
 
     ''' <summary>The links of a tool bar, popup menu or command; what shows them is rebuilt when they change.</summary>
     Public Class BarCommandLinkCollection
-        Inherits Collection(Of BarCommandLink)
+        Inherits NamedCollection(Of BarCommandLink)
         Friend Event Changed As EventHandler
-
-        Public Sub AddRange(ByVal Links() As BarCommandLink)
-            For Each l As BarCommandLink In Links
-                Add(l)
-            Next
-        End Sub
 
         Protected Overrides Sub InsertItem(ByVal index As Integer, ByVal item As BarCommandLink)
             MyBase.InsertItem(index, item)
@@ -244,7 +248,7 @@ Namespace ActiproSoftware.UIStudio.Bar
     End Class
 
     Public Class PopupMenuCollection
-        Inherits Collection(Of PopupMenu)
+        Inherits NamedCollection(Of PopupMenu)
         Private ReadOnly m_Manager As BarManager
 
         Friend Sub New(ByVal Manager As BarManager)
@@ -253,10 +257,7 @@ Namespace ActiproSoftware.UIStudio.Bar
 
         Default Public Overloads ReadOnly Property Item(ByVal Key As String) As PopupMenu
             Get
-                For Each p As PopupMenu In Me
-                    If p.Key = Key Then Return p
-                Next
-                Return Nothing
+                Return Find(Key, Function(p) p.Key)
             End Get
         End Property
 
@@ -267,17 +268,11 @@ Namespace ActiproSoftware.UIStudio.Bar
     End Class
 
     Public Class ToolBarCollection
-        Inherits Collection(Of ToolBar)
+        Inherits NamedCollection(Of ToolBar)
         Private ReadOnly m_Manager As BarManager
 
         Friend Sub New(ByVal Manager As BarManager)
             m_Manager = Manager
-        End Sub
-
-        Public Sub AddRange(ByVal Bars() As ToolBar)
-            For Each b As ToolBar In Bars
-                Add(b)
-            Next
         End Sub
 
         Protected Overrides Sub InsertItem(ByVal index As Integer, ByVal item As ToolBar)

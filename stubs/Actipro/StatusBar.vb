@@ -1,7 +1,6 @@
 ' Replacement for the status bar of the Actipro UIStudio library (ActiproSoftware.UIStudio.Bar),
 ' which cannot be had here: a Control docked at the bottom that paints its label panels from left
 ' to right (fixed width, as wide as the text, or sharing what is left: Spring).
-Imports System.Collections.ObjectModel
 Imports System.Drawing
 Imports System.Windows.Forms
 
@@ -144,25 +143,16 @@ Namespace ActiproSoftware.UIStudio.Bar
 
     ''' <summary>The panels of a status bar, by position or by Key.</summary>
     Public Class StatusBarPanelCollection
-        Inherits Collection(Of StatusBarPanel)
+        Inherits NamedCollection(Of StatusBarPanel)
         Private ReadOnly m_Owner As StatusBar
 
         Friend Sub New(ByVal Owner As StatusBar)
             m_Owner = Owner
         End Sub
 
-        Public Sub AddRange(ByVal Panels() As StatusBarPanel)
-            For Each p As StatusBarPanel In Panels
-                Add(p)
-            Next
-        End Sub
-
         Default Public Overloads ReadOnly Property Item(ByVal Key As String) As StatusBarPanel
             Get
-                For Each p As StatusBarPanel In Me
-                    If p.Key = Key Then Return p
-                Next
-                Return Nothing
+                Return Find(Key, Function(p) p.Key)
             End Get
         End Property
 
