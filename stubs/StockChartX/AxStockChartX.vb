@@ -686,18 +686,24 @@ Namespace AxSTOCKCHARTXLib
         End Property
 
         ' The object members name a series or a drawn object; the name decides, series first.
+        Private Sub SetItem(ByVal key As String, ByVal onSeries As Action(Of Series), ByVal onObject As Action(Of DrawnObject))
+            Dim s As Series = FindSeries(key)
+            Dim o As DrawnObject = FindObject(key)
+            If s IsNot Nothing Then
+                onSeries(s)
+            ElseIf o IsNot Nothing Then
+                onObject(o)
+            End If
+            Invalidate()
+        End Sub
+
         Public Function ObjectSelectable() As ChartIndexer
             Return New ChartIndexer(Function(type, key) If(FindSeries(CStr(key))?.Selectable, If(FindObject(CStr(key))?.Selectable, False)),
                                     Sub(type, key, value) set_ObjectSelectable(CInt(type), CStr(key), CBool(value)))
         End Function
 
         Public Sub set_ObjectSelectable(ByVal type As ObjectType, ByVal key As String, ByVal selectable As Boolean)
-            Dim s As Series = FindSeries(key)
-            If s IsNot Nothing Then
-                s.Selectable = selectable
-            ElseIf FindObject(key) IsNot Nothing Then
-                FindObject(key).Selectable = selectable
-            End If
+            SetItem(key, Sub(s) s.Selectable = selectable, Sub(o) o.Selectable = selectable)
         End Sub
 
         ''' <summary>Read as a Color; set as an OLE colour.</summary>
@@ -707,13 +713,7 @@ Namespace AxSTOCKCHARTXLib
         End Function
 
         Public Sub set_ObjectColor(ByVal type As ObjectType, ByVal key As String, ByVal ole As Long)
-            Dim s As Series = FindSeries(key)
-            If s IsNot Nothing Then
-                s.Color = OleInt(ole)
-            ElseIf FindObject(key) IsNot Nothing Then
-                FindObject(key).Color = OleInt(ole)
-            End If
-            Invalidate()
+            SetItem(key, Sub(s) s.Color = OleInt(ole), Sub(o) o.Color = OleInt(ole))
         End Sub
 
         ''' <summary>The line weight; 0 for a missing name.</summary>
@@ -723,13 +723,7 @@ Namespace AxSTOCKCHARTXLib
         End Function
 
         Public Sub set_ObjectWeight(ByVal type As ObjectType, ByVal key As String, ByVal weight As Integer)
-            Dim s As Series = FindSeries(key)
-            If s IsNot Nothing Then
-                s.Weight = weight
-            ElseIf FindObject(key) IsNot Nothing Then
-                FindObject(key).Weight = weight
-            End If
-            Invalidate()
+            SetItem(key, Sub(s) s.Weight = weight, Sub(o) o.Weight = weight)
         End Sub
 
         ''' <summary>The line style of a drawn object, as SeriesStyle.</summary>
