@@ -9,7 +9,7 @@ Namespace MetaStock.Data.MetafileIO
         Public FieldOpenPrice As Boolean
         Public FieldHigh As Boolean
         Public FieldLow As Boolean
-        Public FieldTime As Boolean
+        Friend FieldTime As Boolean
     End Class
 
     ''' <summary>One bar: date, time (HHMMSS), prices and volume.</summary>

@@ -25,10 +25,10 @@ Namespace WindowsHost
 
         ''' <summary>The String-buffer form: the folder comes back in lpBuffer.</summary>
         Public Function GetSystemDirectory(ByRef lpBuffer As String, ByVal nSize As Long) As Long
-            Dim dir As String = SystemDirectory()
-            If dir.Length >= nSize Then Return dir.Length + 1
-            lpBuffer = dir
-            Return dir.Length
+            Dim buffer As New StringBuilder
+            Dim length As Long = GetSystemDirectory(buffer, CInt(nSize))
+            If length <= buffer.Length Then lpBuffer = buffer.ToString
+            Return length
         End Function
 
         ''' <summary>Mono finds no native DLLs through it; answers success.</summary>
