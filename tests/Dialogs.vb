@@ -52,6 +52,14 @@ Friend Module Dialogs
         Assert.Empty(pending)
     End Sub
 
+    ''' <summary>
+    ''' Raises an event of a control through its protected On... method (OnActivated, OnKeyPress,
+    ''' OnMouseDown...), as a user's act would: Xvfb runs no window manager to activate a window.
+    ''' </summary>
+    Friend Sub Raise(ByVal Target As Control, ByVal Method As String, ByVal Args As EventArgs)
+        Target.GetType.GetMethod(Method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {Args.GetType}, Nothing).Invoke(Target, {Args})
+    End Sub
+
     ''' <summary>Clicks the button or tool strip item of a window whose text, without its "&amp;", is Text.</summary>
     Friend Function Click(ByVal Window As Control, ByVal Text As String) As Boolean
         If TypeOf Window Is ToolStrip Then

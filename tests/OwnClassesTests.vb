@@ -15,12 +15,8 @@ Public Class OwnClassesTests
 
     ' Serves Files by path on 127.0.0.1 (any other path is 404) until the listener is stopped.
     Private Shared Function Serve(ByVal Files As Dictionary(Of String, Byte())) As HttpListener
-        Dim probe As New Sockets.TcpListener(IPAddress.Loopback, 0)
-        probe.Start()
-        Dim port As Integer = CType(probe.LocalEndpoint, IPEndPoint).Port
-        probe.Stop()
         Dim listener As New HttpListener
-        listener.Prefixes.Add("http://127.0.0.1:" & port & "/")
+        listener.Prefixes.Add("http://127.0.0.1:" & FreshInstall.FreePort() & "/")
         listener.Start()
         Dim worker As New Thread(
             Sub()
