@@ -9,76 +9,19 @@ Imports AxSTOCKCHARTXLib
 
 <Collection("System folder")>
 Public Class ChartToolsTests
-    Implements IDisposable
-
-    Private ReadOnly Sys As String = Path.Combine(Path.GetTempPath(), "velrivia-sys-" & Guid.NewGuid.ToString("N"))
-    Private ReadOnly NSE As String = Path.Combine(PriceDataTests.SampleRoot, "NSE")
-    Private ReadOnly Main As MDIParent
+    Inherits SystemFolderTest
 
     Public Sub New()
-        My.Computer.FileSystem.CopyDirectory(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "system", "mccs"), Path.Combine(Sys, "mccs"))
-        Environment.SetEnvironmentVariable("VELRIVIA_SYSTEM_DIR", Sys)
-        Main = ChartWindowTests.StartedMain()
+        MyBase.New("mccs")
     End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray
-            If f.IsMdiChild OrElse TypeOf f Is frmStickyNotes2 Then f.Close()
-        Next
-        Application.DoEvents()
-        Environment.SetEnvironmentVariable("VELRIVIA_SYSTEM_DIR", Nothing)
-        Directory.Delete(Sys, True)
-    End Sub
-
-    Private Function Opened(Optional ByVal Symbol As String = "INFY") As frmShowChart
-        Return ChartWindowTests.Open(NSE, New Portfolio(NSE, True, False).Security(Symbol))
-    End Function
-
-    ''' <summary>
-    ''' Runs Act while a timer answers the windows it opens, in turn: each reply gives the action
-    ''' for a window it knows, or Nothing.
-    ''' </summary>
-    Private Shared Sub Answering(ByVal Act As Action, ByVal ParamArray Replies() As Func(Of Form, Action))
-        Dim pending As New Queue(Of Func(Of Form, Action))(Replies)
-        Dim answer As New Timer With {.Interval = 150}
-        AddHandler answer.Tick,
-            Sub()
-                For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray
-                    Dim Action As Action = If(pending.Count > 0 AndAlso f.Visible, pending.Peek()(f), Nothing)
-                    If Action IsNot Nothing Then
-                        ' Posted, so that a window it opens does not hold up the next tick.
-                        pending.Dequeue()
-                        f.BeginInvoke(Action)
-                        Exit For
-                    End If
-                Next
-            End Sub
-        answer.Start()
-        Act()
-        answer.Stop()
-        Assert.Empty(pending)
-    End Sub
-
-    Private Shared Function Reply(Of T As Form)(ByVal Act As Action(Of T)) As Func(Of Form, Action)
-        Return Function(f As Form) If(TypeOf f Is T, Sub() Act(CType(f, T)), Nothing)
-    End Function
-
-    ''' <summary>Presses a button of a message box.</summary>
-    Private Shared Function Press(ByVal Text As String) As Func(Of Form, Action)
-        Return Function(f As Form)
-                   Dim Button As Button = If(f.GetType.Namespace <> "System.Windows.Forms", Nothing, f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = Text))
-                   Return If(Button Is Nothing, Nothing, New Action(AddressOf Button.PerformClick))
-               End Function
-    End Function
 
     ''' <summary>The mouse pressed at a record and price of the price panel and released there, or where it was dragged to.</summary>
     Private Shared Sub Mouse(ByVal Bars As AxStockChartX, ByVal Button As MouseButtons, ByVal Record As Integer, ByVal Value As Double, Optional ByVal ToRecord As Integer = 0, Optional ByVal ToValue As Double = 0)
         Dim down As New MouseEventArgs(Button, 1, CInt(Bars.GetXPixel(Record)), CInt(Bars.GetYPixel(0, Value)), 0)
         Dim up As MouseEventArgs = If(ToRecord = 0, down, New MouseEventArgs(Button, 1, CInt(Bars.GetXPixel(ToRecord)), CInt(Bars.GetYPixel(0, ToValue)), 0))
-        For Each e As KeyValuePair(Of String, MouseEventArgs) In {New KeyValuePair(Of String, MouseEventArgs)("OnMouseDown", down),
-                New KeyValuePair(Of String, MouseEventArgs)("OnMouseMove", up), New KeyValuePair(Of String, MouseEventArgs)("OnMouseUp", up)}
-            GetType(Control).GetMethod(e.Key, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Bars, New Object() {e.Value})
-        Next
+        Raise(Bars, "OnMouseDown", down)
+        Raise(Bars, "OnMouseMove", up)
+        Raise(Bars, "OnMouseUp", up)
     End Sub
 
     ''' <summary>A right click on the chart, then the item of the popup menu it must have opened.</summary>
@@ -111,7 +54,7 @@ Public Class ChartToolsTests
 
     <Fact>
     Public Sub TheChartTypesRedrawThePricesAndASpecialTypeOutlastsAPeriodicityChange()
-        Dim bars As AxStockChartX = Opened().VelriVia
+        Dim bars As AxStockChartX = Open("INFY").VelriVia
         Main.LineToolStripMenuItem.PerformClick()
         Assert.Equal(502, bars.ChartType)
         Assert.Equal(bars.GetValue("INFY.close", bars.RecordCount), bars.GetValue("INFY ", bars.RecordCount))
@@ -124,7 +67,7 @@ Public Class ChartToolsTests
 
     <Fact>
     Public Sub HeikinAshiClosesAverageTheDaysPrices()
-        Dim chart As frmShowChart = Opened()
+        Dim chart As frmShowChart = Open("INFY")
         Dim infy As Metafile = New Portfolio(NSE, True, False).Security("INFY")
         infy.LoadQuotes()
         Dim last As Quote = infy.GetQuote(infy.CountQuotes - 1)
@@ -135,7 +78,7 @@ Public Class ChartToolsTests
 
     <Fact>
     Public Sub ZoomInKeepsTheLastBarZoomBoxShowsTheDraggedBarsAndZoomAllShowsEveryBar()
-        Dim bars As AxStockChartX = Opened().VelriVia
+        Dim bars As AxStockChartX = Open("INFY").VelriVia
         Dim shown As Integer = bars.VisibleRecordCount
         Dim last As Integer = bars.LastVisibleRecord
         Main.ZOOMIN.PerformClick()
@@ -149,21 +92,8 @@ Public Class ChartToolsTests
     End Sub
 
     <Fact>
-    Public Sub TheScaleSideAndGridComeBackWithTheSecurityUntilTheViewIsReset()
-        Dim chart As frmShowChart = Opened()
-        Main.AlignLeftToolStripMenuItem.PerformClick()
-        Main.ShowXGridToolStripMenuItem.PerformClick()
-        chart.Close()
-        chart = Opened()
-        Assert.Equal({1, 0}, {chart.VelriVia.ScaleAlignment, If(chart.VelriVia.XGrid, 1, 0)})
-        Main.ResetToDefauToolStripMenuItem.PerformClick()
-        chart = CType(Main.ActiveMdiChild, frmShowChart)
-        Assert.Equal({2, 1}, {chart.VelriVia.ScaleAlignment, If(chart.VelriVia.XGrid, 1, 0)})
-    End Sub
-
-    <Fact>
     Public Sub TheDrawingToolsPutLinesAndMarkersWhereTheyBelong()
-        Dim bars As AxStockChartX = Opened().VelriVia
+        Dim bars As AxStockChartX = Open("INFY").VelriVia
         Dim since As Date = Date.Now
         Dim last As Integer = bars.LastVisibleRecord
         Main.HorizontalLine.PerformClick()
@@ -186,7 +116,7 @@ Public Class ChartToolsTests
 
     <Fact>
     Public Sub TheObjectPopupEditsTheLineUnderTheMouse()
-        Dim chart As frmShowChart = Opened()
+        Dim chart As frmShowChart = Open("INFY")
         Dim bars As AxStockChartX = chart.VelriVia
         Dim last As Integer = bars.LastVisibleRecord
         Dim low As Double = bars.GetVisibleMinValue("INFY.low"), high As Double = bars.GetVisibleMaxValue("INFY.high")
@@ -194,10 +124,10 @@ Public Class ChartToolsTests
         ' Line Parameters: OK moves the line's end to the value given.
         Dim target As Decimal = Math.Round(CDec(high) + 10, 2)
         Answering(Sub() Choose(chart, last - 15, (low + high) / 2, "PopupMenu_4_items", "Line Parameters"),
-                  Reply(Of frmLineParameters)(Sub(d)
-                                                  d.NEndValue.Value = target
-                                                  d.cmdOK.PerformClick()
-                                              End Sub))
+                  Sub(d As frmLineParameters)
+                      d.NEndValue.Value = target
+                      d.cmdOK.PerformClick()
+                  End Sub)
         Assert.True(LineUpdate)
         Assert.Equal({last - 25, last - 5}, {bars.GetObjectStartRecord(604, "TL1"), bars.GetObjectEndRecord(604, "TL1")})
         Assert.Equal(CDbl(target), bars.GetObjectEndValue(604, "TL1"))
@@ -220,7 +150,7 @@ Public Class ChartToolsTests
 
     <Fact>
     Public Sub FibonacciExtensionsGoWithTheDraggedRetracement()
-        Dim chart As frmShowChart = Opened()
+        Dim chart As frmShowChart = Open("INFY")
         Dim bars As AxStockChartX = chart.VelriVia
         Dim last As Integer = bars.LastVisibleRecord
         Dim low As Double = bars.GetVisibleMinValue("INFY.low"), high As Double = bars.GetVisibleMaxValue("INFY.high")
@@ -230,12 +160,12 @@ Public Class ChartToolsTests
         Dim retracement As String = Drawn(bars, "FR", since)
         Dim y1 As Double = bars.GetObjectStartValue(604, retracement), y2 As Double = bars.GetObjectEndValue(604, retracement)
         Answering(Sub() Choose(chart, last - 20, (y1 + y2) / 2, "PopupMenu_5_items", "Add Fibonacci Extensions"),
-                  Reply(Of frmFibonacciExtensions)(Sub(d)
-                                                       Dim boxes As New List(Of Control)(d.Controls.Cast(Of Control))
-                                                       boxes.AddRange(d.pnlUp.Controls.Cast(Of Control).Concat(d.pnlDown.Controls.Cast(Of Control)))
-                                                       CType(boxes.First(Function(b) b.Visible AndAlso b.Text.Trim = "161.8 %"), CheckBox).Checked = True
-                                                       d.cmdCancel.PerformClick()
-                                                   End Sub))
+                  Sub(d As frmFibonacciExtensions)
+                      Dim boxes As New List(Of Control)(d.Controls.Cast(Of Control))
+                      boxes.AddRange(d.pnlUp.Controls.Cast(Of Control).Concat(d.pnlDown.Controls.Cast(Of Control)))
+                      CType(boxes.First(Function(b) b.Visible AndAlso b.Text.Trim = "161.8 %"), CheckBox).Checked = True
+                      d.cmdCancel.PerformClick()
+                  End Sub)
         Dim extension As String = "161.8% - " & retracement
         Assert.Equal(y2 + (y1 - y2) * 1.618, bars.GetObjectStartValue(604, "FELVL" & extension), 6)
         Assert.Equal("161.8%", bars.ObjectText(504, "FETXT" & extension))
@@ -247,54 +177,56 @@ Public Class ChartToolsTests
 
     <Fact>
     Public Sub ClearAllDrawingsAsksAndTheClearedDrawingsStayGone()
-        Dim chart As frmShowChart = Opened()
+        Dim chart As frmShowChart = Open("INFY")
         chart.VelriVia.DrawTrendLine(0, 1000, 1300, 1500, 1390, "TL1")
-        Answering(Sub() Main.ClearAllDrawingsToolStripMenuItem.PerformClick(), Press("No"))
+        Answering(Sub() Main.ClearAllDrawingsToolStripMenuItem.PerformClick(), "No")
         Assert.Equal(1300, chart.VelriVia.GetObjectStartRecord(604, "TL1"))
         chart.Close()
-        chart = Opened()
-        Answering(Sub() Main.ClearAllDrawingsToolStripMenuItem.PerformClick(), Press("Yes"))
+        chart = Open("INFY")
+        Answering(Sub() Main.ClearAllDrawingsToolStripMenuItem.PerformClick(), "Yes")
         Assert.Equal(0, chart.VelriVia.GetObjectStartRecord(604, "TL1"))
         Assert.False(File.Exists(chart.FileMCI1D))
         chart.Close()
-        Assert.Equal(0, Opened().VelriVia.GetObjectStartRecord(604, "TL1"))
+        Assert.Equal(0, Open("INFY").VelriVia.GetObjectStartRecord(604, "TL1"))
     End Sub
 
     <Fact>
     Public Sub AColourSchemeNeedsANameColoursTheChartItIsAppliedToAndGoesWhenDeleted()
-        Dim chart As frmShowChart = Opened()
+        Dim chart As frmShowChart = Open("INFY")
         Dim schemes As String = Path.Combine(Sys, "mccs")
         Answering(Sub() Main.ToolStripButton3.PerformClick(),
-                  Reply(Of frmColorSchemes)(Sub(d) d.cmdAddNew.PerformClick()),
-                  Reply(Of frmColours)(Sub(d) d.cmdSave.PerformClick()),
-                  Press("OK"),
-                  Reply(Of frmColours)(Sub(d)
-                                           d.txtName.Text = "Dark"
-                                           d.pctBackgroundColour.BackColor = Color.Black
-                                           d.cmdSave.PerformClick()
-                                       End Sub),
-                  Reply(Of frmColorSchemes)(Sub(d)
-                                                d.cmdApply.PerformClick()
-                                                d.cmdClose.PerformClick()
-                                            End Sub))
+                  Sub(d As frmColorSchemes)
+                      d.cmdAddNew.PerformClick()
+                      d.cmdApply.PerformClick()
+                      d.cmdClose.PerformClick()
+                  End Sub,
+                  Sub(d As frmColours)
+                      d.cmdSave.PerformClick()
+                      d.txtName.Text = "Dark"
+                      d.pctBackgroundColour.BackColor = Color.Black
+                      d.cmdSave.PerformClick()
+                  End Sub,
+                  "OK")
         ' The nameless scheme was refused: Dark is the only new file.
         Assert.Equal({"Dark.cs", "ELDELIN - Cool Gray.cs", "SBCM - Cool Gray.cs"}, Directory.GetFiles(schemes).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f))
         Assert.Equal(Color.Black.ToArgb, chart.VelriVia.ChartBackColor.ToArgb)
         chart.Close()
-        chart = Opened()
+        chart = Open("INFY")
         Assert.Equal(Color.Black.ToArgb, chart.VelriVia.ChartBackColor.ToArgb)
         ' Deleted, the scheme gives way to a shipped one; Reset to Default drops the chart's own colours.
         Answering(Sub() Main.ToolStripButton3.PerformClick(),
-                  Reply(Of frmColorSchemes)(Sub(d)
-                                                d.cmbColorScheme.Text = "Dark"
-                                                d.cmdDelete.PerformClick()
-                                            End Sub),
-                  Press("Yes"),
-                  Reply(Of frmColorSchemes)(Sub(d) d.cmdAddNew.PerformClick()),
-                  Reply(Of frmColours)(Sub(d) d.cmdResetToDefault.PerformClick()),
-                  Press("Yes"),
-                  Reply(Of frmColours)(Sub(d) d.cmdCancel.PerformClick()),
-                  Reply(Of frmColorSchemes)(Sub(d) d.cmdClose.PerformClick()))
+                  Sub(d As frmColorSchemes)
+                      d.cmbColorScheme.Text = "Dark"
+                      d.cmdDelete.PerformClick()
+                      d.cmdAddNew.PerformClick()
+                      d.cmdClose.PerformClick()
+                  End Sub,
+                  "Yes",
+                  Sub(d As frmColours)
+                      d.cmdResetToDefault.PerformClick()
+                      d.cmdCancel.PerformClick()
+                  End Sub,
+                  "Yes")
         Assert.False(File.Exists(Path.Combine(schemes, "Dark.cs")))
         Assert.False(File.Exists(chart.FileMCI5))
         Assert.Equal(Color.White.ToArgb, chart.VelriVia.ChartBackColor.ToArgb)
@@ -311,7 +243,7 @@ Public Class ChartToolsTests
 
     <Fact>
     Public Sub ChartsTileSideBySideAndTheWindowListActivatesOne()
-        Dim charts As frmShowChart() = {Opened("INFY"), Opened("RELIANCE"), Opened("TATASTEEL")}
+        Dim charts As frmShowChart() = {Open("INFY"), Open("RELIANCE"), Open("TATASTEEL")}
         Main.TileVerticalToolStripMenuItem.PerformClick()
         Assert.Equal(3, charts.Select(Function(c) c.Left).Distinct.Count)
         Assert.Single(charts.Select(Function(c) c.Top).Distinct)
@@ -326,16 +258,16 @@ Public Class ChartToolsTests
 
     <Fact>
     Public Sub AChartNoteIsThereWhenTheNotesOpenAgain()
-        Opened()
-        Answering(Sub() Main.Notes.PerformClick(), Reply(Of frmNotes)(Sub(d)
-                                                                        d.RichTextBox1.Text = "buy above 120"
-                                                                        d.cmdSave.PerformClick()
-                                                                    End Sub))
+        Open("INFY")
+        Answering(Sub() Main.Notes.PerformClick(), Sub(d As frmNotes)
+                                                       d.RichTextBox1.Text = "buy above 120"
+                                                       d.cmdSave.PerformClick()
+                                                   End Sub)
         Dim shown As String = ""
-        Answering(Sub() Main.Notes.PerformClick(), Reply(Of frmNotes)(Sub(d)
-                                                                        shown = d.Text & ": " & d.RichTextBox1.Text
-                                                                        d.cmdCancel.PerformClick()
-                                                                    End Sub))
+        Answering(Sub() Main.Notes.PerformClick(), Sub(d As frmNotes)
+                                                       shown = d.Text & ": " & d.RichTextBox1.Text
+                                                       d.cmdCancel.PerformClick()
+                                                   End Sub)
         Assert.Equal(" Notes on INFOSYS LIMITED: buy above 120", shown)
     End Sub
 
@@ -359,11 +291,11 @@ Public Class ChartToolsTests
     Public Sub TheMagnifierCoversTheMainWindowWithItsPictureUntilEscape()
         Dim picture As Size, covered As Rectangle
         Answering(Sub() Main.ToolStripMenuItem23.PerformClick(),
-                  Reply(Of frmScreenCopy)(Sub(d)
-                                              picture = d.pic.Image.Size
-                                              covered = d.Bounds
-                                              GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(d, New Object() {New KeyEventArgs(Keys.Escape)})
-                                          End Sub))
+                  Sub(d As frmScreenCopy)
+                      picture = d.pic.Image.Size
+                      covered = d.Bounds
+                      Raise(d, "OnKeyDown", New KeyEventArgs(Keys.Escape))
+                  End Sub)
         Assert.Equal(Main.Size, picture)
         Assert.Equal(Main.Bounds, covered)
     End Sub

@@ -1,62 +1,16 @@
-' Indicators and chart templates on sample charts opened as the program opens a security (children
-' of the started main window), through the Add Indicator dialog, frmRemoveIndicator,
-' frmTemplateName and the Chart Templates list, with a fresh system folder.
+' Indicators and chart templates on sample charts, through the Add Indicator dialog,
+' frmRemoveIndicator, frmTemplateName and the Chart Templates list.
 Imports System.Windows.Forms
 
 <Collection("System folder")>
 Public Class IndicatorTests
-    Implements IDisposable
+    Inherits SystemFolderTest
 
     Private Const RSI As String = "Relative Strength Index (RSI)"
-    Private ReadOnly Sys As String = Path.Combine(Path.GetTempPath(), "velrivia-sys-" & Guid.NewGuid.ToString("N"))
-    Private ReadOnly Main As MDIParent
 
-    Public Sub New()
-        Directory.CreateDirectory(Sys)
-        Environment.SetEnvironmentVariable("VELRIVIA_SYSTEM_DIR", Sys)
-        Main = ChartWindowTests.StartedMain()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        For Each child As Form In Main.MdiChildren
-            child.Close()
-        Next
-        Environment.SetEnvironmentVariable("VELRIVIA_SYSTEM_DIR", Nothing)
-        Directory.Delete(Sys, True)
-    End Sub
-
-    Private Function Open(ByVal Symbol As String) As frmShowChart
-        Dim Folder As String = Path.Combine(PriceDataTests.SampleRoot, "NSE")
-        Dim Security As Metafile = New Portfolio(Folder, True, False).Security(Symbol)
-        Dim chart As New frmShowChart
-        chart.MdiParent = Main
-        chart.MFsSelectedFile = Path.Combine(Folder, Security.FileName)
-        chart.sSelectedSymbol = chart.MFsSelectedFile
-        chart.MFsSelectedPath = Folder & "\"
-        chart.MFsSelectedSymbol = Security.Symbol
-        chart.MFsSelectedName = Security.Name
-        chart.LoadSecurityData()
-        Return chart
-    End Function
-
-    ' Runs Act, answering each message box it shows with the button named.
-    Private Shared Sub Answering(ByVal Button As String, ByVal Act As Action)
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray
-                                   If f.GetType.Name = "MessageBoxForm" Then f.Controls.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = Button).PerformClick()
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            Act()
-        Finally
-            t.Dispose()
-        End Try
-    End Sub
-
-    ' Adds the indicator with the dialog, setting the parameter controls named to the values given.
-    Private Shared Sub AddIndicator(ByVal Name As String, ByVal ParamArray Values() As Object)
+    ' Adds the indicator with the dialog, setting the parameter controls named to the values given
+    ' (name, value, name, value...) and answering the message boxes that come.
+    Private Shared Sub AddIndicator(ByVal Name As String, ByVal Values() As Object, ByVal ParamArray Answers() As Object)
         Using dialog As New frmFunctionProperties
             dialog.Show()
             dialog.ListBox1.SelectedItem = Name
@@ -64,7 +18,7 @@ Public Class IndicatorTests
                 Dim c As Control = dialog.tbParameters.Controls(CStr(Values(i)))
                 If TypeOf c Is NumericUpDown Then CType(c, NumericUpDown).Value = CDec(Values(i + 1)) Else c.Text = CStr(Values(i + 1))
             Next
-            Answering("OK", Sub() dialog.cmdApply.PerformClick())
+            Answering(Sub() dialog.cmdApply.PerformClick(), Answers)
         End Using
     End Sub
 
@@ -77,7 +31,7 @@ Public Class IndicatorTests
     <Fact>
     Public Sub AnRsiAddedIsOnTheChartAndInItsFileAndComesBack()
         Dim chart As frmShowChart = Open("INFY")
-        AddIndicator(RSI, "nPeriods_2", 14, "cmbSource_2", "Close")
+        AddIndicator(RSI, {"nPeriods_2", 14, "cmbSource_2", "Close"})
         Dim row() As String = Rows(chart.FileMCI2).Single
         Assert.Equal({RSI, "14", "Close"}, row.Take(3).ToArray)
         Assert.True(chart.VelriVia.GetPanelBySeriesName(RSI) > 0)
@@ -95,11 +49,11 @@ Public Class IndicatorTests
     <Fact>
     Public Sub ARemovedIndicatorLeavesTheChartAndItsFile()
         Dim chart As frmShowChart = Open("INFY")
-        AddIndicator(RSI)
+        AddIndicator(RSI, {})
         Using list As New frmRemoveIndicator
             list.Show()
-            ' Xvfb runs no window manager to activate the window, which fills the list: do it as one would.
-            GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(list, {EventArgs.Empty})
+            ' Activated fills the list.
+            Raise(list, "OnActivated", EventArgs.Empty)
             list.ListBox1.SelectedItem = RSI
             list.cmdRemove.PerformClick()
         End Using
@@ -110,10 +64,11 @@ Public Class IndicatorTests
     <Fact>
     Public Sub AnIndicatorTheChartRefusesLeavesNoSeriesNorRow()
         Dim chart As frmShowChart = Open("INFY")
-        AddIndicator(RSI)
+        AddIndicator(RSI, {})
         Main.WeeklyToolStripMenuItem_Click(Nothing, Nothing)
         ' A moving average over more weeks than the chart holds.
-        AddIndicator("Moving Average", "nPeriods_2", chart.VelriVia.RecordCount + 1, "cmbLocation_2", "Separate Panel")
+        AddIndicator("Moving Average", {"nPeriods_2", chart.VelriVia.RecordCount + 1, "cmbLocation_2", "Separate Panel"}, "OK")
+        Assert.Single(Messages)
         Dim name As String = "MA-Simple (Close-" & (chart.VelriVia.RecordCount + 1) & ")"
         Assert.Equal(-1, chart.VelriVia.GetPanelBySeriesName(name))
         Assert.Equal({RSI}, Rows(chart.FileMCI2).Select(Function(r) r(0)).ToArray)
@@ -122,12 +77,13 @@ Public Class IndicatorTests
     <Fact>
     Public Sub ATemplateSavedWithAnIndicatorBringsItToAnotherSecurity()
         Dim chart As frmShowChart = Open("INFY")
-        AddIndicator(RSI)
+        AddIndicator(RSI, {})
         Using name As New frmTemplateName
             name.Show()
             name.txtTemplateName.Text = "RSI only"
-            Answering("OK", Sub() name.cmdSave.PerformClick())
+            Answering(Sub() name.cmdSave.PerformClick(), "OK")
         End Using
+        Assert.Equal({" 'RSI only' Added to Chart Template List        "}, Messages)
         Dim template As String = Path.Combine(Sys, "mct", "RSI only")
         Assert.Equal(File.ReadAllText(chart.FileMCI2), File.ReadAllText(template & "1.tf"))
 
@@ -135,7 +91,7 @@ Public Class IndicatorTests
         Assert.Equal(-1, other.VelriVia.GetPanelBySeriesName(RSI))
         Dim row As Integer = Main.DGChartTemplates.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(0).Value) = "RSI only").Index
         Main.DGChartTemplates.CurrentCell = Main.DGChartTemplates.Rows(row).Cells(0)
-        Answering("Yes", Sub() GetType(DataGridView).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Main.DGChartTemplates, {New DataGridViewCellEventArgs(0, row)}))
+        Answering(Sub() Raise(Main.DGChartTemplates, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, row)), "Yes")
         Assert.True(other.VelriVia.GetPanelBySeriesName(RSI) > 0)
         Assert.Equal(File.ReadAllText(template & "1.tf"), File.ReadAllText(other.FileMCI2))
     End Sub

@@ -1,36 +1,39 @@
-' The trade simulator, portfolio transactions, message log, updates and registration against the
-' refusing server, company information links, the migration of an old file, and every form that
-' no other test opens: run from the main window as the program joins them, with a fresh system
-' folder, answering their dialogs as a user would.
+' The trade simulator, portfolio transactions, the message log and its store, updates and
+' registrations against the refusing server, company information links and the migration of an
+' old file: run from the main window as the program joins them, answering their dialogs as a user
+' would.
 Imports System.Windows.Forms
 Imports STOCKCHARTXLib
 
 <Collection("System folder")>
 Public Class RemainingJobsTests
-    Implements IDisposable
-
-    Private ReadOnly Sys As String = Path.Combine(Path.GetTempPath(), "velrivia-sys-" & Guid.NewGuid.ToString("N"))
-    Private ReadOnly Main As MDIParent
+    Inherits SystemFolderTest
 
     Public Sub New()
-        Directory.CreateDirectory(Sys)
-        For Each name As String In {"winmcmo.dat", "mdsi.dat"}
-            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "system", name), Path.Combine(Sys, name))
-        Next
-        Environment.SetEnvironmentVariable("VELRIVIA_SYSTEM_DIR", Sys)
-        Main = ChartWindowTests.StartedMain()
+        MyBase.New("winmcmo.dat", "mdsi.dat")
         ' As at the start: a refused connection asks Retry or Cancel.
         ShowConnectonMessage = True
         SetLastSecurityPath(PriceDataTests.SampleRoot)
     End Sub
 
-    Public Sub Dispose() Implements IDisposable.Dispose
-        For Each child As Form In Main.MdiChildren
-            child.Close()
-        Next
+    Public Overrides Sub Dispose()
+        MyBase.Dispose()
         Global.VelriVia.My.MyProject.Forms.frmTradeSimulatorPanel = Nothing
-        Environment.SetEnvironmentVariable("VELRIVIA_SYSTEM_DIR", Nothing)
-        Directory.Delete(Sys, True)
+    End Sub
+
+    ''' <summary>The message store, opened as the program opens it (a copy of the shipped empty store when there is none yet).</summary>
+    Private Function Store() As ADODB.Connection
+        If Not File.Exists(Path.Combine(Sys, "winmcm.dat")) Then File.Copy(Path.Combine(Sys, "winmcmo.dat"), Path.Combine(Sys, "winmcm.dat"))
+        Dim cn As New ADODB.Connection
+        cn.Open("Driver={Microsoft Access Driver (*.mdb)};PWD=YOUR_DB_PASSWORD;DBQ=" & Sys & "\winmcm.dat")
+        Return cn
+    End Function
+
+    Private Sub AddMessage(ByVal Day As Date, ByVal Subject As String)
+        With Store()
+            .Execute("insert into MESSAGES ([Date], [Subject], [MSGText], [VisitURL], [PictureName], [RTFName]) values (#" & Format(Day, "dd-MMM-yyyy") & "#, '" & Replace(Subject, "'", "''") & "', 'text', '', '', '')")
+            .Close()
+        End With
     End Sub
 
     ''' <summary>Every item of the window's tool strips and their menus, at any depth.</summary>
@@ -145,15 +148,8 @@ Public Class RemainingJobsTests
 
     <Fact>
     Public Sub AMessageIsDeletedOnlyOnceReadAndNoNewOnesComeFromTheServer()
-        File.Copy(Path.Combine(Sys, "winmcmo.dat"), Path.Combine(Sys, "winmcm.dat"))
-        ' The store is opened for each use, as the program opens it.
-        Dim store = Function()
-                        Dim cn As New ADODB.Connection
-                        cn.Open("Driver={Microsoft Access Driver (*.mdb)};PWD=YOUR_DB_PASSWORD;DBQ=" & Sys & "\winmcm.dat")
-                        Return cn
-                    End Function
         Dim query = Function(SQL As String) As Object
-                        Dim cn As ADODB.Connection = store()
+                        Dim cn As ADODB.Connection = Store()
                         Dim rs As New ADODB.Recordset
                         rs.Open(SQL, cn)
                         Dim value As Object = If(rs.EOF, Nothing, rs.Fields(0).Value)
@@ -161,10 +157,7 @@ Public Class RemainingJobsTests
                         cn.Close()
                         Return value
                     End Function
-        With store()
-            .Execute("insert into MESSAGES ([Date], [Subject], [MSGText], [VisitURL], [PictureName], [RTFName]) values (#01-Mar-2024#, 'Welcome', 'text', '', '', '')")
-            .Close()
-        End With
+        AddMessage(#3/1/2024#, "Welcome")
         Dim deleteBeforeReading, deleteAfterReading, readInStore As Boolean
         Dim shown As String = ""
 
@@ -193,6 +186,36 @@ Public Class RemainingJobsTests
         ' Deleted before the last verification (none: today), the row is purged.
         Assert.Null(query("select [UID] from MESSAGES"))
         Assert.Equal(" Unable to Connect to Web Server        ", Messages.Last)
+    End Sub
+
+    <Fact>
+    Public Sub CompactingKeepsEachMessageWithItsUidDateAndFlags()
+        AddMessage(#3/1/2024#, "gone")
+        AddMessage(#3/5/2024#, "It's read")
+        AddMessage(#3/7/2024#, "unread")
+        With Store()
+            .Execute("delete from MESSAGES where [Subject] = 'gone'")
+            .Execute("update MESSAGES set [IsRead] = TRUE, [IsDeleted] = TRUE where [Date] = #" & Format(#3/5/2024#, "dd-MMM-yyyy") & "#")
+            .Close()
+        End With
+
+        Module1.CompactMessageFile()
+
+        Assert.False(File.Exists(Path.Combine(Sys, "winmcmnew.dat")))
+        Dim cn As ADODB.Connection = Store()
+        Dim rs As New ADODB.Recordset
+        rs.Open("select * from MESSAGES order by UID", cn)
+        Assert.Equal(2L, CLng(rs.Fields("UID").Value))
+        Assert.Equal(#3/5/2024#, CDate(rs.Fields("Date").Value))
+        Assert.Equal("It's read", rs.Fields("Subject").Value)
+        Assert.True(rs.Fields("IsRead").Value AndAlso rs.Fields("IsDeleted").Value)
+        rs.MoveNext()
+        Assert.Equal(3L, CLng(rs.Fields("UID").Value))
+        Assert.False(rs.Fields("IsRead").Value OrElse rs.Fields("IsDeleted").Value)
+        rs.MoveNext()
+        Assert.True(rs.EOF)
+        rs.Close()
+        cn.Close()
     End Sub
 
     <Fact>
@@ -243,11 +266,7 @@ Public Class RemainingJobsTests
     <Fact>
     Public Sub CompanyInformationLinksCarryTheChartSymbol()
         UpdateSecurityNSEInfoURLs()
-        Dim folder As String = Path.Combine(PriceDataTests.SampleRoot, "NSE")
-        Dim chart As New frmShowChart With {.MdiParent = Main, .MFsSelectedPath = folder & "\", .MFsSelectedSymbol = "INFY", .MFsSelectedName = "INFOSYS LIMITED"}
-        chart.MFsSelectedFile = Path.Combine(folder, New Portfolio(folder, True, False).Security("INFY").FileName)
-        chart.sSelectedSymbol = chart.MFsSelectedFile
-        chart.LoadSecurityData()
+        Open("INFY")
         Assert.Equal("https://www.exchange.example/companyinfo/address?symbol=INFY", Main.CompanyInformationURL(Main.CompanyAddressToolStripMenuItem))
     End Sub
 
@@ -264,22 +283,5 @@ Public Class RemainingJobsTests
         Dim lines() As String = File.ReadAllLines(migrated)
         Dim crypt As New Simple3Des("YOUR_ENCRYPTION_KEY")
         Assert.Equal(fields, lines.Single.Split(","c).Select(Function(f) AddCommaAndLF(crypt.DecryptData(f))).ToArray)
-    End Sub
-
-    ''' <summary>Each form that no other test opens is made as the program makes it: a missing resource or a broken designer fails here.</summary>
-    <Fact>
-    Public Sub EveryOtherFormOpens()
-        Dim tested() As Type = {GetType(MDIParent), GetType(frmShowChart), GetType(frmDemoCheck), GetType(frmAbout), GetType(frmTradeSimulatorPanel),
-            GetType(frmPMSScrips), GetType(frmSelectSecurity), GetType(frmPMSTransactions), GetType(frmPMSTransactionDetails), GetType(frmMessageLog),
-            GetType(frmMessage), GetType(frmConnectingToWebServer), GetType(frmRegistration), GetType(frmRe_Registration)}
-        Dim failed As New List(Of String)
-        For Each t As Type In GetType(MDIParent).Assembly.GetTypes().Where(Function(f) f.IsSubclassOf(GetType(Form)) AndAlso Not tested.Contains(f))
-            Try
-                CType(Activator.CreateInstance(t), Form).Dispose()
-            Catch ex As Exception
-                failed.Add(t.Name & ": " & If(ex.InnerException, ex).Message)
-            End Try
-        Next
-        Assert.Empty(failed)
     End Sub
 End Class

@@ -5,10 +5,7 @@ Imports System.Windows.Forms
 
 <Collection("System folder")>
 Public Class ScannerTests
-    Implements IDisposable
-
-    Private ReadOnly Sys As String = Path.Combine(Path.GetTempPath(), "velrivia-scan-" & Guid.NewGuid.ToString("N"))
-    Private ReadOnly NSE As String = Path.Combine(PriceDataTests.SampleRoot, "NSE")
+    Inherits SystemFolderTest
 
     ' The list the editor saves and fills: the default instance of frmScanSecuritiesSelected.
     Private Shared Function ToScan() As DataGridView
@@ -16,50 +13,7 @@ Public Class ScannerTests
     End Function
 
     Public Sub New()
-        Directory.CreateDirectory(Sys)
-        Environment.SetEnvironmentVariable("VELRIVIA_SYSTEM_DIR", Sys)
         ToScan().Rows.Clear()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        For Each F As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType.Name.StartsWith("frmScan")).ToArray
-            F.Close()
-        Next
-        Environment.SetEnvironmentVariable("VELRIVIA_SYSTEM_DIR", Nothing)
-        Directory.Delete(Sys, True)
-    End Sub
-
-    ' Runs Action while a timer answers each message box with Answer and hands any other dialog to
-    ' OnDialog; returns the texts of the message boxes.
-    Private Shared Function Answering(ByVal Answer As DialogResult, ByVal Action As Action, Optional ByVal OnDialog As Action(Of Form) = Nothing) As List(Of String)
-        Dim Shown As New List(Of String)
-        Dim T As New Timer With {.Interval = 20}
-        AddHandler T.Tick, Sub()
-                               For Each F As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToArray
-                                   If F.GetType.Name = "MessageBoxForm" Then
-                                       Shown.Add(CStr(F.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(F)))
-                                       F.DialogResult = Answer
-                                   ElseIf OnDialog IsNot Nothing Then
-                                       OnDialog(F)
-                                   End If
-                               Next
-                           End Sub
-        T.Start()
-        Try
-            Action()
-        Finally
-            T.Dispose()
-        End Try
-        Return Shown
-    End Function
-
-    ' With no window manager under Xvfb a form is never activated: its Activated handler is raised
-    ' here, once, as the first activation would.
-    Private Shared Sub Activate(ByVal F As Form)
-        If F.Tag Is Nothing Then
-            F.Tag = "activated"
-            GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(F, {EventArgs.Empty})
-        End If
     End Sub
 
     Private Shared Sub Pump(ByVal Until As Func(Of Boolean))
@@ -70,9 +24,9 @@ Public Class ScannerTests
     End Sub
 
     ' Fills the editor as the user does, with the sample securities to scan and the columns given
-    ' as title and formula, and presses Save; a password is given when the save asks whether to
-    ' protect the formulas.
-    Private Function SaveScanner(ByVal Filter As String, ByVal Password As String, ByVal ParamArray Columns() As String) As List(Of String)
+    ' as title and formula, and presses Save, answering the dialogs that come; returns the texts
+    ' of the message boxes.
+    Private Function SaveScanner(ByVal Filter As String, ByVal Columns() As String, ByVal ParamArray Answers() As Object) As List(Of String)
         For Each Sec As Metafile In Enumerable.Range(0, 3).Select(Function(i) New Portfolio(NSE, True, False).Security(i))
             ToScan().Rows.Add(Sec.Name, Trim(Sec.Symbol), Path.Combine(NSE, Sec.FileName))
         Next
@@ -86,16 +40,20 @@ Public Class ScannerTests
             CType(Editor.Controls.Find("SyntaxBox" & i, True).Single, Alsing.Windows.Forms.SyntaxBoxControl).Document.Text = Columns(2 * i - 1)
         Next
         Editor.SyntaxBoxFilterCondition.Document.Text = Filter
-        Return Answering(If(Password = "", DialogResult.No, DialogResult.Yes), Sub() Editor.cmdSave.PerformClick(),
-                         Sub(F)
-                             CType(F, frmScanPassword).txtPassword.Text = Password
-                             CType(F, frmScanPassword).txtConfirmPassword.Text = Password
-                             CType(F, frmScanPassword).cmdOK.PerformClick()
-                         End Sub)
+        Answering(Sub() Editor.cmdSave.PerformClick(), Answers)
+        Return Messages.ToList
+    End Function
+
+    Private Shared Function Password(ByVal Text As String) As Action(Of frmScanPassword)
+        Return Sub(F)
+                   F.txtPassword.Text = Text
+                   F.txtConfirmPassword.Text = Text
+                   F.cmdOK.PerformClick()
+               End Sub
     End Function
 
     Private Shared Sub PressEnter(ByVal Box As TextBox)
-        GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Box, {New KeyPressEventArgs(ChrW(13))})
+        Raise(Box, "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
     End Sub
 
     Private Function Reopened() As frmScanParameters
@@ -116,15 +74,16 @@ Public Class ScannerTests
         Navigator.Show()
         Navigator.DataGridView1.CurrentCell = Navigator.DataGridView1.Rows(0).Cells(0)
         Pump(Function() Navigator.Button1.Enabled)
-        Answering(DialogResult.OK, Sub() Navigator.Button1.PerformClick(), AddressOf Activate)
+        ' The scan runs when its window is activated.
+        Answering(Sub() Navigator.Button1.PerformClick(), Sub(F As frmUpdateSecurities) Raise(F, "OnActivated", EventArgs.Empty))
         Dim Results As frmScanResults = Application.OpenForms.OfType(Of frmScanResults).Single
-        Activate(Results)
+        Raise(Results, "OnActivated", EventArgs.Empty)
         Return Results
     End Function
 
     <Fact>
     Public Sub AScannerSavedIsReadBackIntoTheEditor()
-        Assert.Equal({" Do you want to Protect Column Formulas using Password ?     "}, SaveScanner("RSI[ CLOSE, 14 ] < 30", "", "RSI", "RSI[ CLOSE, 14 ]"))
+        Assert.Equal({" Do you want to Protect Column Formulas using Password ?     "}, SaveScanner("RSI[ CLOSE, 14 ] < 30", {"RSI", "RSI[ CLOSE, 14 ]"}, "No"))
         Assert.Equal(0, ToScan().Rows.Count)
 
         Dim Editor As frmScanParameters = Reopened()
@@ -144,23 +103,24 @@ Public Class ScannerTests
 
     <Fact>
     Public Sub ProtectedFormulasAreShownOnlyAfterTheirPassword()
-        SaveScanner("", "secret", "RSI", "RSI[ CLOSE, 14 ]")
+        SaveScanner("", {"RSI", "RSI[ CLOSE, 14 ]"}, "Yes", Password("secret"))
         Dim Editor As frmScanParameters = Reopened()
         Assert.True(Editor.pnlPassword.Visible)
         Editor.txtPassword.Text = "guess"
-        Assert.Equal({" Incorrect Password     "}, Answering(DialogResult.OK, Sub() PressEnter(Editor.txtPassword)))
+        Answering(Sub() PressEnter(Editor.txtPassword), "OK")
+        Assert.Equal({" Incorrect Password     "}, Messages)
         Assert.True(Editor.pnlPassword.Visible)
         Editor.txtPassword.Text = "secret"
         PressEnter(Editor.txtPassword)
         Assert.False(Editor.pnlPassword.Visible)
         ' Saved again, the formulas keep their password without the question.
-        Assert.Empty(Answering(DialogResult.No, Sub() Editor.cmdSave.PerformClick()))
+        Answering(Sub() Editor.cmdSave.PerformClick())
         Assert.True(Reopened().pnlPassword.Visible)
     End Sub
 
     <Fact>
     Public Sub AFormulaTheEngineCannotReadIsRefused()
-        Assert.Equal({" Column 1 Formula is InValid     "}, SaveScanner("", "", "RSI", "RSI[ CLOSE"))
+        Assert.Equal({" Column 1 Formula is InValid     "}, SaveScanner("", {"RSI", "RSI[ CLOSE"}, "OK"))
         Assert.Empty(ScannerFiles)
     End Sub
 
@@ -183,7 +143,7 @@ Public Class ScannerTests
 
     <Fact>
     Public Sub AScanReportsExactlyTheSecuritiesThatPassTheFilter()
-        SaveScanner("RSI[ CLOSE, 14 ] > 40", "", "RSI", "RSI[ CLOSE, 14 ]")
+        SaveScanner("RSI[ CLOSE, 14 ] > 40", {"RSI", "RSI[ CLOSE, 14 ]"}, "No")
         Dim Results As frmScanResults = ScanFromNavigator()
 
         ' By hand: the last RSI(14) of the 200 days the scan loads for a formula of 14 periods.
@@ -211,12 +171,12 @@ Public Class ScannerTests
 
     <Fact>
     Public Sub TheResultsAreExportedToCsvWithTheirHeading()
-        SaveScanner("RSI[ CLOSE, 14 ] < 30", "", "RSI", "RSI[ CLOSE, 14 ]")
+        SaveScanner("RSI[ CLOSE, 14 ] < 30", {"RSI", "RSI[ CLOSE, 14 ]"}, "No")
         Dim Results As frmScanResults = ScanFromNavigator()
         Dim Target As String = Path.Combine(Sys, "export")
         Directory.CreateDirectory(Target)
         Results.FolderBrowserDialog1.SelectedPath = Target
-        Dim Messages As List(Of String) = Answering(DialogResult.OK, Sub() Results.btnExportToCSV.PerformClick(), Sub(F) F.DialogResult = DialogResult.OK)
+        Answering(Sub() Results.btnExportToCSV.PerformClick(), Sub(F As Form) F.DialogResult = DialogResult.OK, "OK")
 
         Dim CSV As String = Directory.GetFiles(Target).Single
         Dim FileName As String = "Check - Daily - " & Results.txtCreatedOn.Text.Replace("/", "-").Replace(":", "-") & ".csv"
@@ -228,25 +188,24 @@ Public Class ScannerTests
 
     <Fact>
     Public Sub TheResultsAreSavedAsAGroupUnlessCancelled()
-        SaveScanner("RSI[ CLOSE, 14 ] > 40", "", "RSI", "RSI[ CLOSE, 14 ]")
+        SaveScanner("RSI[ CLOSE, 14 ] > 40", {"RSI", "RSI[ CLOSE, 14 ]"}, "No")
         Dim Results As frmScanResults = ScanFromNavigator()
-        Answering(DialogResult.OK, Sub() Results.btnSaveAsGroup.PerformClick(), Sub(F) CType(F, frmGroupName).cmdCancel.PerformClick())
+        Answering(Sub() Results.btnSaveAsGroup.PerformClick(), Sub(F As frmGroupName) F.cmdCancel.PerformClick())
         Assert.False(Directory.Exists(Path.Combine(Sys, "mcg")))
 
-        Answering(DialogResult.OK, Sub() Results.btnSaveAsGroup.PerformClick(),
-                  Sub(F)
-                      CType(F, frmGroupName).txtGroupName.Text = "Strong"
-                      CType(F, frmGroupName).cmdSave.PerformClick()
+        Answering(Sub() Results.btnSaveAsGroup.PerformClick(),
+                  Sub(F As frmGroupName)
+                      F.txtGroupName.Text = "Strong"
+                      F.cmdSave.PerformClick()
                   End Sub)
         Dim D3 As New Simple3Des("147852")
         Assert.Equal({"INFY", "RELIANCE"}, File.ReadAllLines(Path.Combine(Sys, "mcg", "Strong.g")).Select(Function(l) D3.DecryptData(l.Split(","c)(1))).OrderBy(Function(k) k))
-        Assert.Equal({"Strong"}, Global.VelriVia.My.MyProject.Forms.MDIParent.DGSecurityGroups.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)))
+        Assert.Equal({"Strong"}, Main.DGSecurityGroups.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)))
     End Sub
 
     <Fact>
     Public Sub UpAndDownColumnsColourTheBarsOfTheChartOpenedFromTheResults()
-        SaveScanner("", "", "UP", "CLOSE > MA[ CLOSE, 20, S ]", "DOWN", "CLOSE < MA[ CLOSE, 20, S ]")
-        Dim Main As MDIParent = ChartWindowTests.StartedMain()
+        SaveScanner("", {"UP", "CLOSE > MA[ CLOSE, 20, S ]", "DOWN", "CLOSE < MA[ CLOSE, 20, S ]"}, "No")
         Dim Results As frmScanResults = ScanFromNavigator()
         Results.DataGridView1.ClearSelection()
         Results.DataGridView1.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("Symbol").Value = "INFY").Selected = True
@@ -254,8 +213,8 @@ Public Class ScannerTests
         Dim Chart As frmShowChart = Main.ActiveMdiChild
         Assert.Equal("INFOSYS LIMITED (Daily) - [Scanner : Check]", Chart.Text)
 
-        Answering(DialogResult.OK, Sub() Navigator.btnApplyToChart.PerformClick(), Sub(F) CType(F, frmApplyToChartColours).cmdOK.PerformClick())
-        Activate(Application.OpenForms.OfType(Of frmApplyToChart).Single)
+        Answering(Sub() Navigator.btnApplyToChart.PerformClick(), Sub(F As frmApplyToChartColours) F.cmdOK.PerformClick())
+        Raise(Application.OpenForms.OfType(Of frmApplyToChart).Single, "OnActivated", EventArgs.Empty)
 
         ' By hand: the chart's bars are the last of INFY's days; Up (lime) above the 20-day average,
         ' Down (red) below it.

@@ -4,34 +4,13 @@ Imports System.Windows.Forms
 
 <Collection("System folder")>
 Public Class SecuritiesTests
-    Implements IDisposable
+    Inherits SystemFolderTest
 
-    Private ReadOnly Sys As String = Path.Combine(Path.GetTempPath(), "velrivia-sys-" & Guid.NewGuid.ToString("N"))
-    Private ReadOnly NSE As String = Path.Combine(Sys, "data", "NSE")
-    Private ReadOnly Main As MDIParent
+    Private Shadows ReadOnly NSE As String = Path.Combine(Sys, "data", "NSE")
 
     Public Sub New()
         My.Computer.FileSystem.CopyDirectory(PriceDataTests.SampleRoot, Path.Combine(Sys, "data"))
-        Environment.SetEnvironmentVariable("VELRIVIA_SYSTEM_DIR", Sys)
         SetLastSecurityPath(Path.Combine(Sys, "data"))
-        Main = ChartWindowTests.StartedMain()
-        ' The lists of this system folder, as the start loads them.
-        LoadRecentSecurities()
-        LoadMyFavorites()
-        LoadSecurityGroups()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        For Each child As Form In Main.MdiChildren
-            child.Close()
-        Next
-        Application.DoEvents()
-        Directory.Delete(Sys, True)
-        ' The main window's lists are left empty for the next tests.
-        LoadRecentSecurities()
-        LoadMyFavorites()
-        LoadSecurityGroups()
-        Environment.SetEnvironmentVariable("VELRIVIA_SYSTEM_DIR", Nothing)
     End Sub
 
     Private Function Chart() As frmShowChart
@@ -52,7 +31,7 @@ Public Class SecuritiesTests
                End Sub
     End Function
 
-    Private Sub Open(ByVal Symbol As String)
+    Private Shadows Sub Open(ByVal Symbol As String)
         Answering(Sub() Main.OpenToolStripButton.PerformClick(), Pick(Symbol))
     End Sub
 
@@ -332,6 +311,7 @@ Public Class SecuritiesTests
                       End Sub, "OK")
             Assert.Equal(500, CInt(GetLoadDays()))
             Open("INFY")
+            Assert.Equal(500, Chart().VelriVia.RecordCount)
             Assert.Equal(120, Chart().VelriVia.VisibleRecordCount)
         Finally
             SetLoadDays(1400) : LoadDays = 1400
