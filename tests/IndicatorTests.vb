@@ -1,5 +1,5 @@
 ' Indicators and chart templates on sample charts, through the Add Indicator dialog,
-' frmRemoveIndicator, frmTemplateName and the Chart Templates list.
+' frmRemoveIndicator, the data window, frmTemplateName and the Chart Templates list.
 Imports System.Windows.Forms
 
 <Collection("System folder")>
@@ -72,6 +72,17 @@ Public Class IndicatorTests
         Dim name As String = "MA-Simple (Close-" & (chart.VelriVia.RecordCount + 1) & ")"
         Assert.Equal(-1, chart.VelriVia.GetPanelBySeriesName(name))
         Assert.Equal({RSI}, Rows(chart.FileMCI2).Select(Function(r) r(0)).ToArray)
+    End Sub
+
+    <Fact>
+    Public Sub TheDataWindowListsEachLineOfAnIndicator()
+        Open("INFY")
+        AddIndicator("MACD", {})
+        Main.DataWindow.PerformClick()
+        Dim window As frmDataWindow = Global.VelriVia.My.MyProject.Forms.frmDataWindow
+        Assert.Equal({"MACD", "MACD Signal"}, window.Panel1.Controls.Cast(Of Control).Select(Function(l) l.Text.Split(":"c)(0).Trim))
+        Assert.True(window.Visible)
+        Assert.False(window.lblNoData.Visible)
     End Sub
 
     <Fact>
