@@ -176,13 +176,15 @@ Public Class ChartToolsTests
     End Sub
 
     <Fact>
-    Public Sub ClearAllDrawingsAsksAndTheClearedDrawingsStayGone()
+    Public Sub ADrawingComesBackWithTheChartUntilClearAllDrawingsIsConfirmed()
         Dim chart As frmShowChart = Open("INFY")
         chart.VelriVia.DrawTrendLine(0, 1000, 1300, 1500, 1390, "TL1")
         Answering(Sub() Main.ClearAllDrawingsToolStripMenuItem.PerformClick(), "No")
         Assert.Equal(1300, chart.VelriVia.GetObjectStartRecord(604, "TL1"))
         chart.Close()
         chart = Open("INFY")
+        Assert.Equal(1300, chart.VelriVia.GetObjectStartRecord(604, "TL1"))
+        Assert.Equal(1500, chart.VelriVia.GetObjectEndValue(604, "TL1"))
         Answering(Sub() Main.ClearAllDrawingsToolStripMenuItem.PerformClick(), "Yes")
         Assert.Equal(0, chart.VelriVia.GetObjectStartRecord(604, "TL1"))
         Assert.False(File.Exists(chart.FileMCI1D))

@@ -1,6 +1,5 @@
 ' The chart window as the program opens a security: its periodicity, its view (chart type,
-' periodicity, scale side, grid) and drawings kept over a close, and a security whose data file
-' is gone.
+' periodicity, scale side, grid) kept over a close, and a security whose data file is gone.
 <Collection("System folder")>
 Public Class ChartWindowTests
     Inherits SystemFolderTest
@@ -49,17 +48,6 @@ Public Class ChartWindowTests
         Main.ResetToDefauToolStripMenuItem.PerformClick()
         chart = CType(Main.ActiveMdiChild, frmShowChart)
         Assert.Equal({2, 1}, {chart.VelriVia.ScaleAlignment, If(chart.VelriVia.XGrid, 1, 0)})
-    End Sub
-
-    <Fact>
-    Public Sub ADrawnTrendLineSurvivesCloseAndReopen()
-        Dim chart As frmShowChart = Open("INFY")
-        chart.VelriVia.DrawTrendLine(0, 1000, 1300, 1500, 1390, "TL1")
-
-        chart.Close()
-        chart = Open("INFY")
-        Assert.Equal(1300, chart.VelriVia.GetObjectStartRecord(604, "TL1"))
-        Assert.Equal(1500, chart.VelriVia.GetObjectEndValue(604, "TL1"))
     End Sub
 
     <Fact>
