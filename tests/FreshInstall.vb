@@ -1,7 +1,9 @@
 ' The tests that run the program share one fresh install: an empty registry, so that the run
 ' starts as a new user behind the evaluation gate, and the main window started once in a system
 ' folder of its own. Every test runs on one thread, the thread of the windows (Mono queues a
-' window's messages to the thread that made it).
+' window's messages to the thread that made it), in the test host's own application domain
+' (xunit.runner.json): unloading a domain of its own finalizes every font and picture at once,
+' which libgdiplus can crash on, and the host then never ends.
 Imports System.Net
 Imports System.Windows.Forms
 
@@ -32,6 +34,9 @@ Public Class FreshInstall
     End Function
 
     Public Sub New()
+        ' An error in a window's event fails the test that raised it; unhandled, Mono would show
+        ' its modal error dialog, which nothing answers outside Answering.
+        AddHandler Application.ThreadException, Sub(sender As Object, e As Threading.ThreadExceptionEventArgs) Throw New Exception("A window's event failed", e.Exception)
         Environment.SetEnvironmentVariable("MONO_REGISTRY_PATH", NewFolder())
         ' The maker's web servers are out of reach: every request but this machine's goes to a closed port.
         WebRequest.DefaultWebProxy = New WebProxy("http://127.0.0.1:" & FreePort(), True)
@@ -62,7 +67,7 @@ Public MustInherit Class SystemFolderTest
 
     Protected Sub New(ByVal ParamArray Shipped() As String)
         For Each name As String In Shipped
-            Dim source As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "system", name)
+            Dim source As String = Path.Combine(Path.GetDirectoryName(GetType(PriceDataTests).Assembly.Location), "system", name)
             If Directory.Exists(source) Then My.Computer.FileSystem.CopyDirectory(source, Path.Combine(Sys, name)) Else File.Copy(source, Path.Combine(Sys, name))
         Next
         Environment.SetEnvironmentVariable("VELRIVIA_SYSTEM_DIR", Sys)
