@@ -67,7 +67,7 @@ Public MustInherit Class SystemFolderTest
 
     Protected Sub New(ByVal ParamArray Shipped() As String)
         For Each name As String In Shipped
-            Dim source As String = Path.Combine(Path.GetDirectoryName(GetType(PriceDataTests).Assembly.Location), "system", name)
+            Dim source As String = Path.Combine(PriceDataTests.OutputFolder, "system", name)
             If Directory.Exists(source) Then My.Computer.FileSystem.CopyDirectory(source, Path.Combine(Sys, name)) Else File.Copy(source, Path.Combine(Sys, name))
         Next
         Environment.SetEnvironmentVariable("VELRIVIA_SYSTEM_DIR", Sys)

@@ -2,7 +2,9 @@
 ' for more days than the file holds (the branch that reads every quote; a chart asks for fewer).
 Public Class PriceDataTests
 
-    Friend Shared ReadOnly SampleRoot As String = Path.Combine(Path.GetDirectoryName(GetType(PriceDataTests).Assembly.Location), "samples")
+    ''' <summary>The folder the tests were built into, with the samples and the shipped system folder.</summary>
+    Friend Shared ReadOnly OutputFolder As String = Path.GetDirectoryName(GetType(PriceDataTests).Assembly.Location)
+    Friend Shared ReadOnly SampleRoot As String = Path.Combine(OutputFolder, "samples")
 
     Friend Shared Function LoadSample(ByVal Folder As String, ByVal Symbol As String, ByVal Periodicity As String) As TA_Database
         Dim security As Metafile = New Portfolio(Path.Combine(SampleRoot, Folder), True, False).Security(Symbol.PadRight(14, " "c))
