@@ -88,7 +88,10 @@ L0:
     End Sub
 
     Private Sub ExitToolsStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
-        Application.Exit()
+        ' Closes the main window rather than calling Application.Exit: Mono raises FormClosing
+        ' there while it holds its list of open forms, and the End in MDIParent_FormClosing then
+        ' waits for ever on the finalizer, which takes each form it finalizes off that list.
+        Me.Close()
     End Sub
 
     Private Sub CutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CutToolStripMenuItem.Click
