@@ -225,6 +225,8 @@ Partial Public Class MDIParent
     End Sub
 
     Private Sub DataGridView3_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DGChartTemplates.SelectionChanged
+        ' Mono raises SelectionChanged with no current row when a new window binds the grid.
+        If DGChartTemplates.CurrentRow Is Nothing Then Exit Sub
         Dim TemplateName As String = CStr(DGChartTemplates.Rows(Me.DGChartTemplates.CurrentRow.Index).Cells(0).Value)
         If TemplateName Is Nothing Then Exit Sub
         If TemplateName.StartsWith("ELDELIN - GOLDEN-DEATH CROSS") Or TemplateName.StartsWith("5-10-20") Or TemplateName.StartsWith("ELDELIN - MA-BB-PSAR") Then

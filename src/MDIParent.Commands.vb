@@ -364,13 +364,14 @@ Partial Public Class MDIParent
     ''' trial dialog opens with its registration buttons, without using up a start.
     ''' </summary>
     Private Sub RegistrationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RegistrationToolStripMenuItem.Click
+        ' Opened from the menu, neither form uses up an evaluation start.
+        CalledFromMainMenu = True
         If GetRegistrationSubmissionCompletedFromRegistry() = "1" Then
             frmUserID.ShowDialog()
         Else
-            CalledFromMainMenu = True
             DemoCheck()
-            CalledFromMainMenu = False
         End If
+        CalledFromMainMenu = False
     End Sub
 
     Private Sub RemoveIndicatorToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RemoveIndicatorToolStripMenuItem1.Click, ToolStripMenuItem26.Click

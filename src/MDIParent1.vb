@@ -47,23 +47,25 @@ L0:
         If ChildForm.MFsSelectedFile = "" Then Exit Sub
         ' The flag is cleared so the next open does not stop early.
         If UnableToLoadChart Then UnableToLoadChart = False : Exit Sub
-        ' A newly opened chart starts on daily periods, so the main menu, the popup menu and the
-        ' bar commands all mark Daily.
-        DailyToolStripMenuItem.Checked = True
-        WeeklyToolStripMenuItem.Checked = False
-        MonthlyToolStripMenuItem.Checked = False
-        QuarterlyToolStripMenuItem.Checked = False
-        YearlyToolStripMenuItem.Checked = False
-        mnuDaily.Checked = True
-        mnuWeekly.Checked = False
-        mnuMonthly.Checked = False
-        mnuQuarterly.Checked = False
-        mnuYearly.Checked = False
-        CType(Me.BarManager1.Commands("ViewPeriodicity.Daily"), ActiproSoftware.UIStudio.Bar.BarButtonCommand).Checked = True
-        CType(Me.BarManager1.Commands("ViewPeriodicity.Weekly"), ActiproSoftware.UIStudio.Bar.BarButtonCommand).Checked = False
-        CType(Me.BarManager1.Commands("ViewPeriodicity.Monthly"), ActiproSoftware.UIStudio.Bar.BarButtonCommand).Checked = False
-        CType(Me.BarManager1.Commands("ViewPeriodicity.Quarterly"), ActiproSoftware.UIStudio.Bar.BarButtonCommand).Checked = False
-        CType(Me.BarManager1.Commands("ViewPeriodicity.Yearly"), ActiproSoftware.UIStudio.Bar.BarButtonCommand).Checked = False
+        ' A chart that opens on daily periods marks Daily in the main menu, the popup menu and the
+        ' bar commands; the handler of the periodicity its saved view switched to has ticked that.
+        If ChildForm.ChartPeriodicity = frmShowChart.CPeriodicity.ChartDaily Then
+            DailyToolStripMenuItem.Checked = True
+            WeeklyToolStripMenuItem.Checked = False
+            MonthlyToolStripMenuItem.Checked = False
+            QuarterlyToolStripMenuItem.Checked = False
+            YearlyToolStripMenuItem.Checked = False
+            mnuDaily.Checked = True
+            mnuWeekly.Checked = False
+            mnuMonthly.Checked = False
+            mnuQuarterly.Checked = False
+            mnuYearly.Checked = False
+            CType(Me.BarManager1.Commands("ViewPeriodicity.Daily"), ActiproSoftware.UIStudio.Bar.BarButtonCommand).Checked = True
+            CType(Me.BarManager1.Commands("ViewPeriodicity.Weekly"), ActiproSoftware.UIStudio.Bar.BarButtonCommand).Checked = False
+            CType(Me.BarManager1.Commands("ViewPeriodicity.Monthly"), ActiproSoftware.UIStudio.Bar.BarButtonCommand).Checked = False
+            CType(Me.BarManager1.Commands("ViewPeriodicity.Quarterly"), ActiproSoftware.UIStudio.Bar.BarButtonCommand).Checked = False
+            CType(Me.BarManager1.Commands("ViewPeriodicity.Yearly"), ActiproSoftware.UIStudio.Bar.BarButtonCommand).Checked = False
+        End If
         ChildForm.UpdateChartColours()
     End Sub
 

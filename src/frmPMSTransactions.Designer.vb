@@ -384,7 +384,7 @@ Partial Class frmPMSTransactions
         '
         'DTDT
         '
-        DataGridViewCellStyle25.Format = "D"
+        DataGridViewCellStyle25.Format = "s"
         DataGridViewCellStyle25.NullValue = Nothing
         Me.DTDT.DefaultCellStyle = DataGridViewCellStyle25
         Me.DTDT.Frozen = True

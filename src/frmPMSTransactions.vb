@@ -54,8 +54,9 @@ Public Class frmPMSTransactions
 
             lblNothingToDisplay.Visible = False
             DataGridView2.Visible = False
-            ' Rows are sorted on the DateTime in DTDT, not the display text in DT, so that the
-            ' order is by date. This order makes the last row in ManageDataGrid the latest one.
+            ' Rows are sorted on DTDT, not the display text in DT, so that the order is by date
+            ' (its sortable format keeps it so where the grid sorts formatted text, as Mono's
+            ' does). This order makes the last row in ManageDataGrid the latest one.
             DataGridView1.Sort(DataGridView1.Columns("DTDT"), System.ComponentModel.ListSortDirection.Ascending)
 
             TabStripPage2.Enabled = True

@@ -77,7 +77,8 @@ Public Class frmSecurityOpenOptions
         ShowDays = Convert.ToInt32(nudShowDays.Value)
         SetShowDays(ShowDays)
 
-        SetShowVOLUME(cmbShowVolume.Text)
+        ShowVOLUME = cmbShowVolume.Text
+        SetShowVOLUME(ShowVOLUME)
 
         SetChartTemplate(cmbChartTemplate.Text)
         SetChartColourScheme(cmbColourScheme.Text)

@@ -213,7 +213,8 @@ Partial Public Class frmShowChart
 
     ''' <summary>
     ''' Fills the chart with the security's bars for ChartPeriodicity, Heikin-Ashi bars unless
-    ''' vMethod is "Standard", as ChartType, keeping the number of bars shown. The special types 1
+    ''' vMethod is "Standard", as ChartType, keeping the number of bars shown (a view that showed
+    ''' all of its bars shows as many as a new chart: ShowMaxRecords). The special types 1
     ''' to 7 are built as candles; ChangeChartTP puts them back. The chart is left hidden for the
     ''' caller to show; with no bars to show a label takes its place and UnableToLoadChart is set.
     ''' </summary>
@@ -267,7 +268,7 @@ Partial Public Class frmShowChart
 
         With VelriVia
             Dim Shown As Integer = .VisibleRecordCount
-            If Shown = 0 Then Shown = ShowMaxRecords
+            If Shown = 0 Or Shown >= .RecordCount Then Shown = ShowMaxRecords
 
             .RemoveSeries(sSymbol & " ")
             .RemoveSeries(sSymbol & ".open")

@@ -14,6 +14,7 @@ Public Class ChartWindowTests
     Public Sub WeeklyRollsTheDaysIntoWeeks()
         Dim chart As frmShowChart = Open("INFY")
         Dim bars As AxSTOCKCHARTXLib.AxStockChartX = chart.VelriVia
+        Dim shown As Integer = bars.VisibleRecordCount
         ' The daily bars by week, Sunday to Saturday.
         Dim weeks = Enumerable.Range(1, bars.RecordCount).GroupBy(Function(r) bars.FromJulianDate(bars.GetJDate("INFY.close", r)).AddDays(-bars.FromJulianDate(bars.GetJDate("INFY.close", r)).DayOfWeek)).ToList
         Dim lastClose As Double = bars.GetValue("INFY.close", bars.RecordCount)
@@ -25,6 +26,11 @@ Public Class ChartWindowTests
         Assert.Equal(lastClose, bars.GetValue("INFY.close", bars.RecordCount))
         Assert.Equal(lastWeekHigh, bars.GetValue("INFY.high", bars.RecordCount))
         Assert.Equal(INFY.Name & " (Weekly)", chart.Text)
+        ' Back from the yearly view, which shows all of its bars, to as many daily bars as at first.
+        Main.YearlyToolStripMenuItem_Click(Nothing, Nothing)
+        Assert.Equal(bars.RecordCount, bars.VisibleRecordCount)
+        Main.DailyToolStripMenuItem_Click(Nothing, Nothing)
+        Assert.Equal(shown, bars.VisibleRecordCount)
     End Sub
 
     <Fact>

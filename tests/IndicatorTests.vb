@@ -98,10 +98,13 @@ Public Class IndicatorTests
         Dim template As String = Path.Combine(Sys, "mct", "RSI only")
         Assert.Equal(File.ReadAllText(chart.FileMCI2), File.ReadAllText(template & "1.tf"))
 
+        ' A new window binding the grid leaves it with no current row, as this does.
+        Main.DGChartTemplates.CurrentCell = Nothing
         Dim other As frmShowChart = Open("RELIANCE")
         Assert.Equal(-1, other.VelriVia.GetPanelBySeriesName(RSI))
         Dim row As Integer = Main.DGChartTemplates.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(0).Value) = "RSI only").Index
         Main.DGChartTemplates.CurrentCell = Main.DGChartTemplates.Rows(row).Cells(0)
+        Assert.True(Main.BarManager1.Commands("PopupTemplate.RemoveSelectedTemplatefromThisList").Enabled)
         Answering(Sub() Raise(Main.DGChartTemplates, "OnCellDoubleClick", New DataGridViewCellEventArgs(0, row)), "Yes")
         Assert.True(other.VelriVia.GetPanelBySeriesName(RSI) > 0)
         Assert.Equal(File.ReadAllText(template & "1.tf"), File.ReadAllText(other.FileMCI2))

@@ -101,9 +101,11 @@ Public Class RemainingJobsTests
     Public Sub APortfolioSaleIsMeasuredAgainstTheAverageCost()
         Dim sale As New Dictionary(Of String, Object)
         Dim position As New Dictionary(Of String, Object)
-        Dim enter = Function(Type As String, Quantity As Decimal, Rate As Decimal) _
+        Dim order As New List(Of String)
+        Dim enter = Function(Type As String, Quantity As Decimal, Rate As Decimal, Day As Date) _
             Sub(details As Form)
                 With CType(details, frmPMSTransactionDetails)
+                    .DateTimePicker1.Value = Day
                     .cmbType.SelectedItem = Type
                     .nudQuantity.Value = Quantity
                     .nudRate.Value = Rate
@@ -124,6 +126,7 @@ Public Class RemainingJobsTests
                       With CType(transactions, frmPMSTransactions)
                           .btnAdd.PerformClick()
                           .btnAdd.PerformClick()
+                          order.AddRange(.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("BuySell").Value)))
                           For Each cell As DataGridViewCell In .DataGridView1.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("BuySell").Value = "SELL").Cells
                               sale(cell.OwningColumn.Name) = cell.Value
                           Next
@@ -133,13 +136,15 @@ Public Class RemainingJobsTests
                           .cmdClose.PerformClick()
                       End With
                   End Sub,
-                  enter("BUY", 10, 100), enter("SELL", 4, 120))
+                  enter("BUY", 10, 100, #1/10/2024#), enter("SELL", 4, 120, #2/12/2024#))
 
-        Assert.Equal(Format(Today, "dd-MMM-yyyy"), sale("DT"))
+        ' Rows in date order, and the position as per the latest.
+        Assert.Equal({"BUY", "SELL"}, order)
+        Assert.Equal("12-Feb-2024", sale("DT"))
         Assert.Equal("20.00", sale("ProfitLossPoints"))
         Assert.Equal("80.00", sale("ProfitLossAmt"))
         Assert.Equal("16.67", sale("ProfitLossPct"))
-        Assert.Equal("As Per " & Format(Today, "dd-MMM-yyyy"), position("S3_AsPer"))
+        Assert.Equal("As Per 12-Feb-2024", position("S3_AsPer"))
         Assert.Equal(6, position("S3_Quantity"))
         Assert.Equal("86.67", position("S3_Rate"))
         Assert.Equal("520.00", position("S3_Amount"))
@@ -258,6 +263,13 @@ Public Class RemainingJobsTests
                                       .btnCancel.PerformClick()
                                   End With
                               End Sub})
+        ' With a registration submitted, the menu opens the USER ID confirmation instead.
+        SetRegistrationSubmissionCompletedToRegistry("1")
+        Try
+            Answering(trialDialog, Sub(confirm As Form) CType(confirm, frmUserID).btnCancel.PerformClick())
+        Finally
+            SetRegistrationSubmissionCompletedToRegistry(Chr(0))
+        End Try
         Assert.NotEqual("1", GetRegistrationSubmissionCompletedFromRegistry())
         Assert.Equal("", GetEncryptedUSERIDFromRegistry())
         Assert.Equal(count, DEMOCOUNT())

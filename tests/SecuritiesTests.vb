@@ -39,11 +39,13 @@ Public Class SecuritiesTests
     Public Sub OpenTakesTheFolderPickAndListsItAsRecent()
         Open("RELIANCE")
         Chart().cBackgroundColour = Drawing.Color.Navy
+        Main.WeeklyToolStripMenuItem_Click(Nothing, Nothing)
         Chart().Close()
         Open("INFY")
         Open("RELIANCE")
-        ' The colours RELIANCE's chart kept when it closed.
+        ' The colours and the periodicity RELIANCE's chart kept when it closed, ticked as it shows.
         Assert.Equal(Drawing.Color.Navy.ToArgb, Chart().cBackgroundColour.ToArgb)
+        Assert.Equal({False, True, True, True}, {Main.DailyToolStripMenuItem.Checked, Main.WeeklyToolStripMenuItem.Checked, Main.mnuWeekly.Checked, CType(Main.BarManager1.Commands("ViewPeriodicity.Weekly"), ActiproSoftware.UIStudio.Bar.BarButtonCommand).Checked})
         Chart().Close()
 
         Assert.Equal("INFY", Trim(Chart().MFsSelectedSymbol))
@@ -307,15 +309,18 @@ Public Class SecuritiesTests
                           Dim options As frmSecurityOpenOptions = CType(f, frmSecurityOpenOptions)
                           options.nudLoadDays.Value = 500
                           options.nudShowDays.Value = 120
+                          options.cmbShowVolume.Text = "No"
                           options.cmdSave.PerformClick()
                       End Sub, "OK")
             Assert.Equal(500, CInt(GetLoadDays()))
             Open("INFY")
             Assert.Equal(500, Chart().VelriVia.RecordCount)
             Assert.Equal(120, Chart().VelriVia.VisibleRecordCount)
+            Assert.False(Chart().VelriVia.SeriesVisible("INFY.volume"))
         Finally
             SetLoadDays(1400) : LoadDays = 1400
             SetShowDays(60) : ShowDays = 60
+            SetShowVOLUME("Yes") : ShowVOLUME = "Yes"
         End Try
     End Sub
 
