@@ -242,8 +242,9 @@ Partial Public Class MDIParent
  Private Sub SolidRectangleToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
  Handles SolidRectangleToolStripMenuItem.Click
    ' The key is kept in Module1.SolidRectangleKey, so it outlives this handler. It is assigned
-   ' before DrawLineStudy, so it already holds the new key while the rectangle is being drawn.
-   ' Apart from this, it is drawn with the same StudyType as the plain rectangle.
+   ' before DrawLineStudy, so it already holds the new key while the rectangle is being drawn;
+   ' the chart's UserDrawingComplete fills the rectangle of that key. Apart from this, it is drawn
+   ' with the same StudyType as the plain rectangle.
    Module1.SolidRectangleKey = Date.Now
 
    Dim TmpChild As frmShowChart = Me.ActiveMdiChild

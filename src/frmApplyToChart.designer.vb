@@ -72,6 +72,8 @@ Partial Class frmApplyToChart
         Me.Panel1 = New System.Windows.Forms.Panel
         Me.PictureBox1 = New System.Windows.Forms.PictureBox
         Me.btnApply = New System.Windows.Forms.Button
+        Me.btnExportToCSV = New System.Windows.Forms.Button
+        Me.FolderBrowserDialog1 = New System.Windows.Forms.FolderBrowserDialog
         CType(Me.DataGridView1, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
@@ -141,7 +143,7 @@ Partial Class frmApplyToChart
         '
         'DTDT
         '
-        DTDTCellStyle4.Format = "d"
+        DTDTCellStyle4.Format = "s"
         DTDTCellStyle4.NullValue = Nothing
         Me.DTDT.DefaultCellStyle = DTDTCellStyle4
         Me.DTDT.HeaderText = "DTDT"
@@ -320,12 +322,28 @@ Partial Class frmApplyToChart
         Me.btnApply.UseVisualStyleBackColor = True
         Me.btnApply.Visible = False
         '
+        'btnExportToCSV
+        '
+        Me.btnExportToCSV.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.btnExportToCSV.Location = New System.Drawing.Point(10, 176)
+        Me.btnExportToCSV.Name = "btnExportToCSV"
+        Me.btnExportToCSV.Size = New System.Drawing.Size(121, 25)
+        Me.btnExportToCSV.TabIndex = 53
+        Me.btnExportToCSV.Text = "Export to CSV"
+        Me.btnExportToCSV.UseVisualStyleBackColor = True
+        Me.btnExportToCSV.Visible = False
+        '
+        'FolderBrowserDialog1
+        '
+        Me.FolderBrowserDialog1.RootFolder = System.Environment.SpecialFolder.MyComputer
+        '
         'frmApplyToChart
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
         Me.ClientSize = New System.Drawing.Size(402, 210)
         Me.Controls.Add(Me.btnApply)
+        Me.Controls.Add(Me.btnExportToCSV)
         Me.Controls.Add(Me.PictureBox1)
         Me.Controls.Add(Me.lblLoadingData)
         Me.Controls.Add(Me.DataGridView1)
@@ -368,4 +386,6 @@ Partial Class frmApplyToChart
     Friend WithEvents FLNM As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Filler As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents btnApply As System.Windows.Forms.Button
+    Friend WithEvents btnExportToCSV As System.Windows.Forms.Button
+    Friend WithEvents FolderBrowserDialog1 As System.Windows.Forms.FolderBrowserDialog
 End Class

@@ -8,7 +8,8 @@ Imports System.IO
 ''' <summary>
 ''' Runs the saved scanner's column formulas over one security's quotes and fills the grid. It then
 ''' colours the bars of the active chart from the UP and DOWN columns. Activated does the whole run,
-''' and the form then closes itself.
+''' and the form then closes itself. Opened by the scan report's Show Back Data (ShowBackData), it
+''' shows the rows instead, until closed, and colours no chart.
 ''' </summary>
 Public Class frmApplyToChart
     Dim FSTTIME As Boolean = True
@@ -26,6 +27,7 @@ Public Class frmApplyToChart
     Public sName As String = ""
     Public sSymbol As String = ""
     Public PeriodicityForScanning As String = ""
+    Public ShowBackData As Boolean = False
     Private DB As New TA_Database
     Private rsOHLCV As New TA_RecordSet
     Private FLFLNMNM As String = ""
@@ -80,6 +82,15 @@ Public Class frmApplyToChart
         Me.FormBorderStyle = FormBorderStyle.Sizable
         Me.MaximizeBox = True
         My.Application.DoEvents()
+        If ShowBackData Then
+            Me.Text = " " & sName & " (" & PeriodicityForScanning & ") - [Scanner : " & Trim(ScannerName) & "]"
+            Me.ClientSize = New Size(800, 500)
+            Me.CenterToScreen()
+            DataGridView1.Visible = True
+            btnExportToCSV.Visible = True
+            FRMMSG.Close()
+            Exit Sub
+        End If
         ' Colouring runs straight after loading; btnApply stays hidden, so the user never has to
         ' press it.
         btnApply_Click(Nothing, Nothing)
@@ -94,7 +105,7 @@ Public Class frmApplyToChart
     End Sub
     Private Sub frmBackData_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Keeps the form off screen while it works, since it closes itself when done.
-        Me.Left = -2000
+        If Not ShowBackData Then Me.Left = -2000
         Me.Owner = My.Forms.MDIParent
         Me.BackColor = FormBackColorAsPerTheme
 
@@ -495,8 +506,19 @@ Public Class frmApplyToChart
 L0:
         Return False
     End Function
-    Private Sub btnExportToCSV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-
+    Private Sub btnExportToCSV_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExportToCSV.Click
+        With FolderBrowserDialog1
+            .ShowNewFolderButton = True
+            .Description = "Select Folder to Save the File"
+            ' Cancelling the folder dialog writes nothing.
+            If .ShowDialog <> vbOK Then Exit Sub
+        End With
+        Dim Fil As String = Trim(sName) & " - " & Trim(ScannerName) & " - " & PeriodicityForScanning & ".csv"
+        If XportSingle(FolderBrowserDialog1.SelectedPath & "\" & Fil) Then
+            MsgBox(" '" & Fil & "' Saved at '" & FolderBrowserDialog1.SelectedPath & "'       ", MsgBoxStyle.Information, "DSS Navigator*")
+        Else
+            MsgBox(" '" & Fil & "' Could NOT be Saved at '" & FolderBrowserDialog1.SelectedPath & "'       ", MsgBoxStyle.Critical, "DSS Navigator*")
+        End If
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)

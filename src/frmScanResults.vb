@@ -615,6 +615,7 @@ Public Class frmScanResults
             .NavFLNMNM = NavFLNMNM
 
             .PeriodicityForScanning = txtPeriodicity.Text
+            .ShowBackData = True
 
             ' Works on the current row only, not on the whole selection.
             .sFile = Trim(DataGridView1.Rows(DataGridView1.CurrentRow.Index).Cells(14).Value)

@@ -264,6 +264,8 @@ Partial Public Class frmShowChart
     Private Sub VelriVia_UserDrawingComplete(ByVal sender As Object, ByVal e As AxSTOCKCHARTXLib.ChartItemEventArgs) Handles VelriVia.UserDrawingComplete
         ' A text typed on the chart is finished, so the main window's key shortcuts work again.
         TextWriteMode = False
+        ' The rectangle begun by Insert > Drawing Tools > Solid Rectangle is drawn: it is made solid.
+        If e.Name = SolidRectangleKey Then VelriVia.set_ObjectFilled(e.ObjectType, e.Name, True)
     End Sub
 #End Region
 

@@ -115,6 +115,35 @@ Public Class ChartToolsTests
     End Sub
 
     <Fact>
+    Public Sub ASolidRectangleIsDrawnFilledAndKeptSoAPlainOneStaysHollow()
+        Dim chart As frmShowChart = Open("INFY")
+        Dim last As Integer = chart.VelriVia.LastVisibleRecord
+        Dim high As Double = chart.VelriVia.GetVisibleMaxValue("INFY.close"), low As Double = chart.VelriVia.GetVisibleMinValue("INFY.close")
+        Main.SolidRectangleToolStripMenuItem.PerformClick()
+        Mouse(chart.VelriVia, MouseButtons.Left, last - 40, high, last - 30, low)
+        ' The plain one a second later, as the keys are the time.
+        Dim solid As String = SolidRectangleKey
+        Do While CStr(Date.Now) = solid
+            Threading.Thread.Sleep(50)
+        Loop
+        Main.RectangleToolStripMenuItem.PerformClick()
+        Mouse(chart.VelriVia, MouseButtons.Left, last - 20, high, last - 10, low)
+        ' The colour at the middle of each, as painted; the solid one's again after a close and reopen.
+        Dim Middle = Function(Bars As AxStockChartX, FromRecord As Integer) As Color
+                         Using picture As New Bitmap(Bars.Width, Bars.Height)
+                             Bars.DrawToBitmap(picture, New Rectangle(0, 0, Bars.Width, Bars.Height))
+                             Return picture.GetPixel(CInt(Bars.GetXPixel(FromRecord + 5)), CInt(Bars.GetYPixel(0, (high + low) / 2)) + 1)
+                         End Using
+                     End Function
+        Dim colour As Integer = chart.VelriVia.ObjectColor(604, solid).ToArgb
+        Assert.Equal(colour, Middle(chart.VelriVia, last - 40).ToArgb)
+        Assert.NotEqual(colour, Middle(chart.VelriVia, last - 20).ToArgb)
+        chart.Close()
+        chart = Open("INFY")
+        Assert.Equal(colour, Middle(chart.VelriVia, last - 40).ToArgb)
+    End Sub
+
+    <Fact>
     Public Sub TheObjectPopupEditsTheLineUnderTheMouse()
         Dim chart As frmShowChart = Open("INFY")
         Dim bars As AxStockChartX = chart.VelriVia

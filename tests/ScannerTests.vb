@@ -204,6 +204,47 @@ Public Class ScannerTests
     End Sub
 
     <Fact>
+    Public Sub BackDataListsTheSecuritysBarsWithTheColumnsUntilClosedAndExportsThem()
+        SaveScanner("", {"Close", "CLOSE", "MA", "MA[ CLOSE, 20, S ]"}, "No")
+        Dim Results As frmScanResults = ScanFromNavigator()
+        Results.DataGridView1.CurrentCell = Results.DataGridView1.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("Symbol").Value = "INFY").Cells(0)
+        Results.btnBackData.PerformClick()
+        Dim Back As frmApplyToChart = Application.OpenForms.OfType(Of frmApplyToChart).Single
+        Raise(Back, "OnActivated", EventArgs.Empty)
+        Assert.True(Back.Visible And Back.DataGridView1.Visible And Back.Left >= 0)
+        Assert.Equal(" INFOSYS LIMITED (Daily) - [Scanner : Check]", Back.Text)
+
+        ' By hand: one row a day of INFY's, with its close.
+        Dim DB As TA_Database = PriceDataTests.LoadSample("NSE", "INFY", "D")
+        Dim Grid As DataGridView = Back.DataGridView1
+        Assert.Equal(DB.getRecordCount, Grid.RowCount)
+        Dim Latest As Date = CDate(DB.getRecordset.getField("Date").getStrValue(DB.getRecordCount))
+        Dim LastClose As String = FormatNumber(DB.getRecordset.getValue("Close", DB.getRecordCount), 2, TriState.True, TriState.False, TriState.False)
+        Assert.Equal({"Date", "Close", "MA"}, Grid.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible And c.Name <> "Filler").Select(Function(c) c.HeaderText))
+        Assert.Equal(LastClose, Grid.Rows(Grid.RowCount - 1).Cells("COL1").Value)
+        ' The Date header sorts the latest first, then the earliest.
+        Dim ByDate As New DataGridViewCellMouseEventArgs(Grid.Columns("DT").Index, -1, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+        Raise(Grid, "OnColumnHeaderMouseClick", ByDate)
+        Assert.Equal(Latest, Grid.Rows(0).Cells("DTDT").Value)
+        Raise(Grid, "OnColumnHeaderMouseClick", ByDate)
+        Assert.Equal(Latest, Grid.Rows(Grid.RowCount - 1).Cells("DTDT").Value)
+
+        Dim Target As String = Path.Combine(Sys, "export")
+        Directory.CreateDirectory(Target)
+        Back.FolderBrowserDialog1.SelectedPath = Target
+        Answering(Sub() Back.btnExportToCSV.PerformClick(), Sub(F As Form) F.DialogResult = DialogResult.OK, "OK")
+        Dim FileName As String = "INFOSYS LIMITED - Check - Daily.csv"
+        Assert.Equal({" '" & FileName & "' Saved at '" & Target & "'       "}, Messages)
+        Dim Lines As String() = File.ReadAllLines(Path.Combine(Target, FileName))
+        Assert.Equal(DB.getRecordCount + 2, Lines.Length)
+        Assert.StartsWith("Date,Close,MA", Lines(0))
+        Assert.StartsWith(Grid.Rows(Grid.RowCount - 1).Cells("DT").Value & "," & LastClose & ",", Lines(Lines.Length - 2))
+        Assert.True(Back.Visible)
+        Back.cmdCancel.PerformClick()
+        Assert.False(Back.Visible)
+    End Sub
+
+    <Fact>
     Public Sub UpAndDownColumnsColourTheBarsOfTheChartOpenedFromTheResults()
         SaveScanner("", {"UP", "CLOSE > MA[ CLOSE, 20, S ]", "DOWN", "CLOSE < MA[ CLOSE, 20, S ]"}, "No")
         Dim Results As frmScanResults = ScanFromNavigator()

@@ -323,7 +323,9 @@ Namespace AxSTOCKCHARTXLib
                     Case Kind.Study
                         Dim box As New RectangleF(Math.Min(x1, x2), Math.Min(y1, y2), Math.Abs(x2 - x1), Math.Abs(y2 - y1))
                         Select Case CType(o.SubType, StudyType)
-                            Case StudyType.scRectangle : g.DrawRectangle(pen, box.X, box.Y, box.Width, box.Height)
+                            Case StudyType.scRectangle
+                                If o.Filled Then g.FillRectangle(b, box)
+                                g.DrawRectangle(pen, box.X, box.Y, box.Width, box.Height)
                             Case StudyType.scEllipse : g.DrawEllipse(pen, box)
                             Case StudyType.StudyType_DOWNARROW : PaintSymbol(g, b, SymbolType.SymbolType_DOWNARROW, x1, y1)
                             Case StudyType.scFibonacciRet

@@ -113,6 +113,7 @@ Namespace AxSTOCKCHARTXLib
             Public Style As Integer
             Public ZOrder As Integer = 1
             Public Selectable As Boolean = True
+            Public Filled As Boolean                        ' a rectangle painted solid
             Public Text As String = ""
             Public X, Y As Integer                          ' pixels, for static text
             Public ReadOnly Params As New Dictionary(Of Integer, Double)
@@ -733,6 +734,13 @@ Namespace AxSTOCKCHARTXLib
             Invalidate()
         End Sub
 
+        ''' <summary>A rectangle filled with its own colour, or hollow again.</summary>
+        Public Sub set_ObjectFilled(ByVal type As ObjectType, ByVal key As String, ByVal filled As Boolean)
+            Dim o As DrawnObject = FindObject(key)
+            If o IsNot Nothing Then o.Filled = filled
+            Invalidate()
+        End Sub
+
         ''' <summary>ObjectZOrder(key, type) = z; the name comes first.</summary>
         Public Function ObjectZOrder() As ChartIndexer
             Return New ChartIndexer(Function(key, type) CType(If(FindObject(CStr(key))?.ZOrder, 1), ZOrder),
@@ -753,7 +761,7 @@ Namespace AxSTOCKCHARTXLib
                     Dim params As String = String.Join(";", o.Params.Select(Function(p) p.Key.ToString(ci) & "=" & p.Value.ToString("R", ci)))
                     w.WriteLine(String.Join(vbTab, CInt(o.Kind), o.ObjectType, o.SubType, o.Panel, o.Rec1, o.Val1.ToString("R", ci), o.Rec2,
                                             o.Val2.ToString("R", ci), o.Color, o.Weight, o.Style, o.ZOrder, If(o.Selectable, 1, 0), o.X, o.Y,
-                                            params, Uri.EscapeDataString(o.Key), Uri.EscapeDataString(o.Text)))
+                                            params, Uri.EscapeDataString(o.Key), Uri.EscapeDataString(o.Text), If(o.Filled, 1, 0)))
                 Next
             End Using
         End Sub
@@ -769,7 +777,8 @@ Namespace AxSTOCKCHARTXLib
                     .Val1 = Double.Parse(f(5), ci), .Rec2 = Integer.Parse(f(6), ci), .Val2 = Double.Parse(f(7), ci),
                     .Color = Integer.Parse(f(8), ci), .Weight = Integer.Parse(f(9), ci), .Style = Integer.Parse(f(10), ci),
                     .ZOrder = Integer.Parse(f(11), ci), .Selectable = f(12) = "1", .X = Integer.Parse(f(13), ci),
-                    .Y = Integer.Parse(f(14), ci), .Key = Uri.UnescapeDataString(f(16)), .Text = Uri.UnescapeDataString(f(17))}
+                    .Y = Integer.Parse(f(14), ci), .Key = Uri.UnescapeDataString(f(16)), .Text = Uri.UnescapeDataString(f(17)),
+                    .Filled = f.Length > 18 AndAlso f(18) = "1"}
                 For Each p As String In f(15).Split(";"c)
                     Dim kv As String() = p.Split("="c)
                     If kv.Length = 2 Then o.Params(Integer.Parse(kv(0), ci)) = Double.Parse(kv(1), ci)
