@@ -83,7 +83,6 @@ Public Class frmApplyToChart
         Me.MaximizeBox = True
         My.Application.DoEvents()
         If ShowBackData Then
-            Me.Text = " " & sName & " (" & PeriodicityForScanning & ") - [Scanner : " & Trim(ScannerName) & "]"
             Me.ClientSize = New Size(800, 500)
             Me.CenterToScreen()
             DataGridView1.Visible = True
@@ -104,8 +103,13 @@ Public Class frmApplyToChart
         Me.Close()
     End Sub
     Private Sub frmBackData_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' Keeps the form off screen while it works, since it closes itself when done.
-        If Not ShowBackData Then Me.Left = -2000
+        ' Keeps the form off screen while it works, since it closes itself when done; the back
+        ' data is worked out on screen, under the security's and the scanner's names.
+        If ShowBackData Then
+            Me.Text = " " & sName & " (" & PeriodicityForScanning & ") - [Scanner : " & Trim(ScannerName) & "]"
+        Else
+            Me.Left = -2000
+        End If
         Me.Owner = My.Forms.MDIParent
         Me.BackColor = FormBackColorAsPerTheme
 
@@ -437,8 +441,8 @@ Public Class frmApplyToChart
                 End If
             Next j
             ' Filler takes the width left by the visible columns, so the grid shows no blank area
-            ' on the right.
-            If (totalWidth < .Width) Then
+            ' on the right; where that is less than a column's minimum width it is hidden.
+            If .Width - totalWidth - 3 >= .Columns("Filler").MinimumWidth Then
                 .Columns("Filler").Width = CInt(.Width - totalWidth - 3)
                 .Columns("Filler").Visible = True
             Else
@@ -450,7 +454,7 @@ Public Class frmApplyToChart
                 ' vertical scroll bar appears. Filler shrinks by its width so no horizontal bar
                 ' follows. With 10 rows of 22 pixels, this happens at a height of 244 or less.
                 If .Height <= .Rows.Count * .Rows(0).Height + .Rows(0).Height + 2 Then
-                    .Columns("Filler").Width = .Columns("Filler").Width - scrollBarWidth
+                    .Columns("Filler").Width = Math.Max(.Columns("Filler").MinimumWidth, .Columns("Filler").Width - scrollBarWidth)
                 End If
             End If
         End With

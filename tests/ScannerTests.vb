@@ -205,7 +205,7 @@ Public Class ScannerTests
 
     <Fact>
     Public Sub BackDataListsTheSecuritysBarsWithTheColumnsUntilClosedAndExportsThem()
-        SaveScanner("", {"Close", "CLOSE", "MA", "MA[ CLOSE, 20, S ]"}, "No")
+        SaveScanner("", {"Close", "CLOSE", "MA", "MA[ CLOSE, 20, S ]", "RSI", "RSI[ CLOSE, 14 ]"}, "No")
         Dim Results As frmScanResults = ScanFromNavigator()
         Results.DataGridView1.CurrentCell = Results.DataGridView1.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("Symbol").Value = "INFY").Cells(0)
         Results.btnBackData.PerformClick()
@@ -220,7 +220,7 @@ Public Class ScannerTests
         Assert.Equal(DB.getRecordCount, Grid.RowCount)
         Dim Latest As Date = CDate(DB.getRecordset.getField("Date").getStrValue(DB.getRecordCount))
         Dim LastClose As String = FormatNumber(DB.getRecordset.getValue("Close", DB.getRecordCount), 2, TriState.True, TriState.False, TriState.False)
-        Assert.Equal({"Date", "Close", "MA"}, Grid.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible And c.Name <> "Filler").Select(Function(c) c.HeaderText))
+        Assert.Equal({"Date", "Close", "MA", "RSI"}, Grid.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible And c.Name <> "Filler").Select(Function(c) c.HeaderText))
         Assert.Equal(LastClose, Grid.Rows(Grid.RowCount - 1).Cells("COL1").Value)
         ' The Date header sorts the latest first, then the earliest.
         Dim ByDate As New DataGridViewCellMouseEventArgs(Grid.Columns("DT").Index, -1, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
@@ -237,7 +237,7 @@ Public Class ScannerTests
         Assert.Equal({" '" & FileName & "' Saved at '" & Target & "'       "}, Messages)
         Dim Lines As String() = File.ReadAllLines(Path.Combine(Target, FileName))
         Assert.Equal(DB.getRecordCount + 2, Lines.Length)
-        Assert.StartsWith("Date,Close,MA", Lines(0))
+        Assert.StartsWith("Date,Close,MA,RSI", Lines(0))
         Assert.StartsWith(Grid.Rows(Grid.RowCount - 1).Cells("DT").Value & "," & LastClose & ",", Lines(Lines.Length - 2))
         Assert.True(Back.Visible)
         Back.cmdCancel.PerformClick()
