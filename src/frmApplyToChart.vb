@@ -72,6 +72,8 @@ Public Class frmApplyToChart
         ' Recomputes the Filler width now that column visibility has come from the scanner file.
         frmBackData_Resize(Nothing, Nothing)
 
+        ' The back data is shown, with room for its rows, before the grid goes to the last of them.
+        If ShowBackData Then Me.ClientSize = New Size(800, 500) : Me.CenterToScreen() : DataGridView1.Visible = True
         ' Assumes the grid holds at least one row.
         DataGridView1.CurrentCell = DataGridView1.Rows(DataGridView1.RowCount - 1).Cells("DT")
         DataGridView1.AlternatingRowsDefaultCellStyle.BackColor = Color.White
@@ -83,9 +85,6 @@ Public Class frmApplyToChart
         Me.MaximizeBox = True
         My.Application.DoEvents()
         If ShowBackData Then
-            Me.ClientSize = New Size(800, 500)
-            Me.CenterToScreen()
-            DataGridView1.Visible = True
             btnExportToCSV.Visible = True
             FRMMSG.Close()
             Exit Sub
