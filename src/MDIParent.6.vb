@@ -44,7 +44,9 @@ Partial Public Class MDIParent
         Dim refresh As frmStickyNotes2
         Dim cntr As Integer
         Dim key As String
-        For Each foundFile As String In My.Computer.FileSystem.GetFiles(sb.ToString & "\mcsn")
+        ' In name order, so that each note gets its own number (and place) back: Mono lists a
+        ' folder in its own order.
+        For Each foundFile As String In My.Computer.FileSystem.GetFiles(sb.ToString & "\mcsn").OrderBy(Function(f) f, StringComparer.Ordinal)
             TMP = foundFile
 
             cntr = NewStickyNoteNumber()

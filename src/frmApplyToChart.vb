@@ -49,9 +49,10 @@ Public Class frmApplyToChart
     Private ParaFileName As String = ""
     Private file As System.IO.StreamWriter
 
-    Private Sub frmBackData_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub frmBackData_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated, Me.Shown
         ' Activated fires each time the form gains focus, so FSTTIME limits the run to the first
-        ' activation.
+        ' activation. Shown starts it too: under a window manager Mono does not activate a form
+        ' whose Load shows the box.
         If FSTTIME = True Then
             FSTTIME = False
         Else
@@ -99,7 +100,8 @@ Public Class frmApplyToChart
         End With
         FRMMSG.Close()
         My.Forms.MDIParent.Focus()
-        Me.Close()
+        ' Disposed, not closed: Mono drops Close() while the modal Navigator is the active form.
+        Me.Dispose()
     End Sub
     Private Sub frmBackData_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Keeps the form off screen while it works, since it closes itself when done; the back

@@ -4,4 +4,13 @@
 ''' </summary>
 Public Class frmConnectingToWebServer
 
+    ''' <summary>
+    ''' Closes the box for good. Mono drops Close() on a modeless form while another form is modal
+    ''' and active (as the Navigator is), which left the box on screen; Dispose is what Close does
+    ''' to a modeless form on Windows.
+    ''' </summary>
+    Public Shadows Sub Close()
+        Dispose()
+    End Sub
+
 End Class

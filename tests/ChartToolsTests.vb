@@ -304,17 +304,20 @@ Public Class ChartToolsTests
 
     <Fact>
     Public Sub AStickyNoteIsSavedWhenItClosesAndBackWhereItWasAtTheNextStart()
-        BarItem("Sticky Note").PerformClick()
-        Dim note As frmStickyNotes2 = Application.OpenForms.OfType(Of frmStickyNotes2).Single
-        note.RichTextBox1.Text = "remember the milk"
-        note.Bounds = New Rectangle(40, 50, 300, 200)
-        note.Close()
-        Assert.True(File.Exists(Path.Combine(Sys, "mcsn", note.Name)))
-        ' The start loads every saved note and takes its file back.
+        Dim Places As New Dictionary(Of String, Rectangle) From {{"call broker at 10", New Rectangle(40, 50, 300, 200)}, {"check RELIANCE results", New Rectangle(640, 420, 260, 180)}}
+        For Each Place As KeyValuePair(Of String, Rectangle) In Places
+            BarItem("Sticky Note").PerformClick()
+            Dim note As frmStickyNotes2 = Application.OpenForms.OfType(Of frmStickyNotes2).Last
+            note.RichTextBox1.Text = Place.Key
+            note.Bounds = Place.Value
+        Next
+        For Each note As frmStickyNotes2 In Application.OpenForms.OfType(Of frmStickyNotes2).Reverse.ToList
+            note.Close()
+            Assert.True(File.Exists(Path.Combine(Sys, "mcsn", note.Name)))
+        Next
+        ' The start loads every saved note, whatever order the folder lists them in, and takes its file back.
         GetType(MDIParent).GetMethod("LoadStickyNotes", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Main, Nothing)
-        note = Application.OpenForms.OfType(Of frmStickyNotes2).Single
-        Assert.Equal("remember the milk", note.RichTextBox1.Text.TrimEnd)
-        Assert.Equal(New Rectangle(40, 50, 300, 200), note.Bounds)
+        Assert.Equal(Places, Application.OpenForms.OfType(Of frmStickyNotes2).ToDictionary(Function(n) n.RichTextBox1.Text.TrimEnd, Function(n) n.Bounds))
         Assert.Empty(Directory.GetFiles(Path.Combine(Sys, "mcsn")))
     End Sub
 

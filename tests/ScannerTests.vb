@@ -209,8 +209,8 @@ Public Class ScannerTests
         Dim Results As frmScanResults = ScanFromNavigator()
         Results.DataGridView1.CurrentCell = Results.DataGridView1.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells("Symbol").Value = "INFY").Cells(0)
         Results.btnBackData.PerformClick()
+        ' It works as it is shown, with no activation (which a window manager may never give it).
         Dim Back As frmApplyToChart = Application.OpenForms.OfType(Of frmApplyToChart).Single
-        Raise(Back, "OnActivated", EventArgs.Empty)
         Assert.True(Back.Visible And Back.DataGridView1.Visible And Back.Left >= 0)
         Assert.Equal(" INFOSYS LIMITED (Daily) - [Scanner : Check]", Back.Text)
 
@@ -255,7 +255,7 @@ Public Class ScannerTests
         Assert.Equal("INFOSYS LIMITED (Daily) - [Scanner : Check]", Chart.Text)
 
         Answering(Sub() Navigator.btnApplyToChart.PerformClick(), Sub(F As frmApplyToChartColours) F.cmdOK.PerformClick())
-        Raise(Application.OpenForms.OfType(Of frmApplyToChart).Single, "OnActivated", EventArgs.Empty)
+        Assert.Empty(Application.OpenForms.OfType(Of frmApplyToChart))
 
         ' By hand: the chart's bars are the last of INFY's days; Up (lime) above the 20-day average,
         ' Down (red) below it.
