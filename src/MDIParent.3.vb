@@ -9,9 +9,10 @@ Partial Public Class MDIParent
     Inherits System.Windows.Forms.Form
 
     Public Sub ZOOMIN_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ZOOMIN.Click
-        ' The active MDI child must be a frmShowChart. Any other form makes CType throw, and with
-        ' no child open the With block dereferences Nothing.
-        Dim ChildChart As Global.VelriVia.frmShowChart = CType(Me.ActiveMdiChild, Global.VelriVia.frmShowChart)
+        ' The active MDI child must be a frmShowChart. With any other form, or no child open,
+        ' the handler does nothing.
+        Dim ChildChart As Global.VelriVia.frmShowChart = TryCast(Me.ActiveMdiChild, Global.VelriVia.frmShowChart)
+        If ChildChart Is Nothing Then Exit Sub
         Dim iLastVisibleRecord As Integer
         With ChildChart.VelriVia
 
@@ -190,13 +191,14 @@ Partial Public Class MDIParent
     Public Sub LineToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LineToolStripMenuItem.Click
         Dim ChildChart As Global.VelriVia.frmShowChart = CType(Me.ActiveMdiChild, Global.VelriVia.frmShowChart)
 
-        ' Here the check marks are cleared before UnableToLoadChart is tested, unlike the other
-        ' chart type handlers.
+        ' As in the other chart type handlers, the check marks are cleared only after
+        ' UnableToLoadChart is tested.
         My.Application.DoEvents()
-        ResetChartTypeCheckedStatus()
         If UnableToLoadChart = True Then
             Exit Sub
         End If
+
+        ResetChartTypeCheckedStatus()
 
         LineToolStripMenuItem.Checked = True
         CType(BarManager1.Commands("ViewChartType.Line"), ActiproSoftware.UIStudio.Bar.BarButtonCommand).Checked = True
@@ -294,6 +296,7 @@ Partial Public Class MDIParent
             ' periodicity and check marks in place but skips the indicators, template, title and
             ' saved view.
             If UnableToLoadChart = True Then
+                ChildChart.Cursor = Cursors.Default
                 Exit Sub
             End If
 
@@ -369,6 +372,7 @@ Partial Public Class MDIParent
             DoNotUpdateChartColours = False
 
             If UnableToLoadChart = True Then
+                ChildChart.Cursor = Cursors.Default
                 Exit Sub
             End If
 
@@ -437,6 +441,7 @@ Partial Public Class MDIParent
             DoNotUpdateChartColours = False
 
             If UnableToLoadChart = True Then
+                ChildChart.Cursor = Cursors.Default
                 Exit Sub
             End If
 
@@ -503,6 +508,7 @@ Partial Public Class MDIParent
             DoNotUpdateChartColours = False
 
             If UnableToLoadChart = True Then
+                ChildChart.Cursor = Cursors.Default
                 Exit Sub
             End If
 
@@ -569,6 +575,7 @@ Partial Public Class MDIParent
             DoNotUpdateChartColours = False
 
             If UnableToLoadChart = True Then
+                ChildChart.Cursor = Cursors.Default
                 Exit Sub
             End If
 
