@@ -217,7 +217,7 @@ Partial Public Class MDIParent
                 My.Computer.FileSystem.DeleteFile(TmpFileName)
             End If
             If Not My.Computer.FileSystem.FileExists(TmpFileName) Then
-                My.Computer.FileSystem.OpenTextFileWriter(TmpFileName, True)
+                My.Computer.FileSystem.OpenTextFileWriter(TmpFileName, True).Close()
             End If
             LoadMyFavorites()
         End If
