@@ -78,6 +78,7 @@ Partial Public Class MDIParent
                 Exit For
             End If
         Next
+        If cnt > 5000 Then Return 0
         Return cnt
     End Function
 
@@ -160,7 +161,7 @@ Partial Public Class MDIParent
             On Error Resume Next
             Shell(VelriViaProg)
             My.Application.DoEvents()
-            End
+            If Err.Number = 0 Then End
             My.Application.DoEvents()
 
         Else
@@ -283,6 +284,8 @@ Partial Public Class MDIParent
         Dim dy As Integer = pt.Y - Me.Top
         Dim gr As Graphics = Graphics.FromImage(client_form_bm)
         gr.DrawImage(full_form_bm, 0, 0, New Rectangle(dx, dy, wid, hgt), GraphicsUnit.Pixel)
+        gr.Dispose()
+        full_form_bm.Dispose()
 
         Return client_form_bm
     End Function
