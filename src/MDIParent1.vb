@@ -7,7 +7,7 @@ Partial Public Class MDIParent
 
     Private Sub ShowNewForm(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim ChildForm As New frmShowChart
-        ChildForm.MdiParent = MdiParent
+        ChildForm.MdiParent = Me
         m_ChildFormNumber += 1
 
         ChildForm.Text = "Window " & m_ChildFormNumber
