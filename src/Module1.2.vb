@@ -180,9 +180,9 @@ Partial Module Module1
                     Case "Comparative Relative Strength"
                         INDParaStr1 = lTempparameter1
                         INDParaStr2 = lTempparameter2
-                        ' Exit Sub leaves the whole load, not just this row. Rows after this one
-                        ' are not drawn.
-                        If INDParaStr1 = INDParaStr2 Then Exit Sub
+                        ' Continue Do skips just this row. Rows after this one
+                        ' are still drawn.
+                        If INDParaStr1 = INDParaStr2 Then Continue Do
                         ComparativeRelativeStrength()
                     Case "Detrended Price Oscillator"
                         INDParaInt1 = CInt(lTempparameter1)
