@@ -271,15 +271,18 @@ Partial Module Module1
                 End If
             End While
         End Using
-        ' From here on, errors are ignored. If no row was kept, the temp file was never created
-        ' and the copy fails. The saved list then stays deleted.
-        On Error Resume Next
-        ' CopyFile without the overwrite flag throws when the target exists, so the old list is
-        ' deleted first.
-        If My.Computer.FileSystem.FileExists(MDIChildForm.FileMCI2) = True Then My.Computer.FileSystem.DeleteFile(MDIChildForm.FileMCI2)
-        My.Computer.FileSystem.CopyFile(My.Computer.FileSystem.SpecialDirectories.Temp & "\MCItemp.dat", MDIChildForm.FileMCI2)
-        ' Deleting the temp file makes the next call's appends start from an empty file.
-        My.Computer.FileSystem.DeleteFile(My.Computer.FileSystem.SpecialDirectories.Temp & "\MCItemp.dat")
+        ' If no row was kept, the temp file was never created and the saved list is deleted.
+        Try
+            ' CopyFile overwrites the old list, so the old list stays in place if the copy fails.
+            If My.Computer.FileSystem.FileExists(My.Computer.FileSystem.SpecialDirectories.Temp & "\MCItemp.dat") = True Then
+                My.Computer.FileSystem.CopyFile(My.Computer.FileSystem.SpecialDirectories.Temp & "\MCItemp.dat", MDIChildForm.FileMCI2, True)
+            ElseIf My.Computer.FileSystem.FileExists(MDIChildForm.FileMCI2) = True Then
+                My.Computer.FileSystem.DeleteFile(MDIChildForm.FileMCI2)
+            End If
+        Finally
+            ' Deleting the temp file makes the next call's appends start from an empty file.
+            If My.Computer.FileSystem.FileExists(My.Computer.FileSystem.SpecialDirectories.Temp & "\MCItemp.dat") = True Then My.Computer.FileSystem.DeleteFile(My.Computer.FileSystem.SpecialDirectories.Temp & "\MCItemp.dat")
+        End Try
     End Sub
 
     ''' <summary>
@@ -316,7 +319,7 @@ Partial Module Module1
             Exit Sub
         End If
         My.Application.DoEvents()
-        Using MyReader As Microsoft.VisualBasic.FileIO.TextFieldParser = New Microsoft.VisualBasic.FileIO.TextFieldParser(MDIChildForm.FileMCI2)
+        Using MyReader As Microsoft.VisualBasic.FileIO.TextFieldParser = New Microsoft.VisualBasic.FileIO.TextFieldParser(New System.IO.StringReader(My.Computer.FileSystem.ReadAllText(MDIChildForm.FileMCI2)))
             Dim currentRow As String()
             Dim currentField As String
             MyReader.TextFieldType = FileIO.FieldType.Delimited
