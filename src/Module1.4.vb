@@ -71,6 +71,7 @@ Partial Module Module1
                         CurrentColumn = CurrentColumn + 1
                     Next
                     frmShowChart2 = MDIParent.ActiveMdiChild
+                    If frmShowChart2 Is Nothing Then Exit Do
                     With frmShowChart2
                         If Trim(tmpDesc2) = Trim(.MFsSelectedName) _
                         And Trim(tmpFileName2) = Trim(.MFsSelectedFile) _
@@ -173,10 +174,10 @@ Partial Module Module1
                         If Not xFLD1 = "" Then
 
 
-                            If xFLD1 = "Trim(.SecurityName)" _
-                            And xFLD2 = "Trim(.sSelectedSymbol)" _
-                            And xFLD3 = "Trim(.MFsSelectedSymbol)" _
-                            And xFLD4 = "Trim(.SecurityName)" Then
+                            If xFLD1 = Trim(.SecurityName) _
+                            And xFLD2 = Trim(.sSelectedSymbol) _
+                            And xFLD3 = Trim(.MFsSelectedSymbol) _
+                            And xFLD4 = Trim(.SecurityName) Then
 
 
                             Else
@@ -275,11 +276,11 @@ Partial Module Module1
                     With MDIParent
                         ' Rows with a blank description add nothing to the grid.
                         If Not Trim(tmpDesc2) = "" Then
-                            .DGRecentSecurities.Rows.Add()
-                            .DGRecentSecurities.Rows(LineCounter).Cells(0).Value = tmpDesc2
-                            .DGRecentSecurities.Rows(LineCounter).Cells(1).Value = tmpFileName2
-                            .DGRecentSecurities.Rows(LineCounter).Cells(2).Value = tmpSymbol2
-                            .DGRecentSecurities.Rows(LineCounter).Cells(3).Value = tmpName2
+                            Dim RowIdx As Integer = .DGRecentSecurities.Rows.Add()
+                            .DGRecentSecurities.Rows(RowIdx).Cells(0).Value = tmpDesc2
+                            .DGRecentSecurities.Rows(RowIdx).Cells(1).Value = tmpFileName2
+                            .DGRecentSecurities.Rows(RowIdx).Cells(2).Value = tmpSymbol2
+                            .DGRecentSecurities.Rows(RowIdx).Cells(3).Value = tmpName2
                         End If
                     End With
 
