@@ -39,6 +39,7 @@ Partial Module Module1
 
 
         '------- READ FILE -------------------------------------------
+        Try
         With ChartForm
             StatusStreamReader = New TextFieldParser(ChartForm.FileMCI3)
             Using StatusStreamReader
@@ -242,8 +243,9 @@ Partial Module Module1
                 Loop
             End Using
         End With
-
-        CalledFromLoadViewStatus = False
+        Finally
+            CalledFromLoadViewStatus = False
+        End Try
     End Sub
 
     Public Sub LoadChartTemplateViewStatus(ByVal TMPLTNM As String)
@@ -743,6 +745,7 @@ ExitFalse:
 
                     Dim currentField3 As String
                     Dim currentCol3 As Integer = 1
+                    strArrayVal = ""
 
                     For Each currentField3 In currentRow3
 
