@@ -36,7 +36,7 @@ Partial Module Module1
         sOutPutFileNmTemp = My.Computer.FileSystem.SpecialDirectories.Temp & "\winmfTemp.dat"
         LC = 1
         ' This makes sure the favourites file exists before the parsers below open it.
-        If Not My.Computer.FileSystem.FileExists(sOutPutFileNmp1) Then My.Computer.FileSystem.OpenTextFileWriter(sOutPutFileNmp1, True)
+        If Not My.Computer.FileSystem.FileExists(sOutPutFileNmp1) Then My.Computer.FileSystem.OpenTextFileWriter(sOutPutFileNmp1, True).Close()
         If RemoveFromList Then
             ' Removal skips the duplicate check and goes straight to the rewrite.
             GoTo FixSaveMyFavoritesAtEnd
@@ -204,11 +204,11 @@ ReplaceFavoritesFile:
                     Next
                     With MDIParent
                         If Trim(xFLD1) <> "" Then
-                            MDIParent.DGFavoriteSecurities.Rows.Add()
-                            MDIParent.DGFavoriteSecurities.Rows(mm).Cells(0).Value = xFLD1
-                            MDIParent.DGFavoriteSecurities.Rows(mm).Cells(1).Value = xFLD2
-                            MDIParent.DGFavoriteSecurities.Rows(mm).Cells(2).Value = xFLD3
-                            MDIParent.DGFavoriteSecurities.Rows(mm).Cells(3).Value = xFLD4
+                            Dim NewRow As Integer = MDIParent.DGFavoriteSecurities.Rows.Add()
+                            MDIParent.DGFavoriteSecurities.Rows(NewRow).Cells(0).Value = xFLD1
+                            MDIParent.DGFavoriteSecurities.Rows(NewRow).Cells(1).Value = xFLD2
+                            MDIParent.DGFavoriteSecurities.Rows(NewRow).Cells(2).Value = xFLD3
+                            MDIParent.DGFavoriteSecurities.Rows(NewRow).Cells(3).Value = xFLD4
                         End If
                     End With
                     mm = mm + 1
