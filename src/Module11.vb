@@ -33,8 +33,10 @@ Module Module11
                 Dim currentField As String
                 Dim fnum As Integer = 1
                 ' Fields are taken by position, and any past the 15th are ignored. The holders are
-                ' declared outside the loop, so a row with fewer fields keeps the previous row's
-                ' values for the missing ones.
+                ' cleared at the start of each row, so a row with fewer fields leaves the missing
+                ' ones empty.
+                bSymbol = "" : bSymLen = "" : bp = "" : bpLen = "" : bv = "" : bvLen = "" : sSymbol = "" : sSymLen = ""
+                sp = "" : spLen = "" : sv = "" : svLen = "" : Id1 = "" : Id2 = "" : Id3 = ""
                 For Each currentField In currentRow
 
 
