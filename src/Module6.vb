@@ -315,9 +315,9 @@ Errorhandler:
                 '----PARAMETERS
                 '--------------------------------------------
                 .IndPropStr(strIndicatorName, 1) = frmChart.sSymbol
-                ' Both double properties, 2 and 3, receive INDParaDbl1.
+                ' Double property 2 receives INDParaDbl1 and property 3 receives INDParaDbl2.
                 .IndPropDbl(strIndicatorName, 2) = INDParaDbl1
-                .IndPropDbl(strIndicatorName, 3) = INDParaDbl1
+                .IndPropDbl(strIndicatorName, 3) = INDParaDbl2
                 '--------------------------------------------
 
                 '----SERIES & COLOUR
