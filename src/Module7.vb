@@ -344,9 +344,9 @@ ErrExit:
             ' Both ends share the y value VL, so the line is flat. The x range runs from record
             ' -10 to RecordCount + 10000, so it extends past both ends of the loaded data.
             .DrawTrendLine(.GetPanelBySeriesName(KY), VL, -10, VL, .RecordCount + 10000, key)
-            .ObjectSelectable(STOCKCHARTXLib.ObjectType.objHorizLine, key) = False
+            .ObjectSelectable(STOCKCHARTXLib.ObjectType.objTrendLine, key) = False
             ' Sending the line to the bottom keeps it behind the indicator series.
-            .ObjectZOrder(key, STOCKCHARTXLib.ObjectType.objHorizLine) = STOCKCHARTXLib.ZOrder.zBottom
+            .ObjectZOrder(key, STOCKCHARTXLib.ObjectType.objTrendLine) = STOCKCHARTXLib.ZOrder.zBottom
             .Update()
         End With
     End Sub
