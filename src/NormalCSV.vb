@@ -27,6 +27,10 @@ Public Class NormalCSV
             End If
         End Try
     End Sub
+    Private Function FindEntry(ByVal name As String) As Integer
+        If Me.Data Is Nothing Then Return -1
+        Return ("," & Me.Data.Replace(Chr(10), ",")).IndexOf("," & name & "=")
+    End Function
     Sub Close()
         Me.FileN = Nothing
         Me.Data = Nothing
@@ -39,7 +43,7 @@ Public Class NormalCSV
         If Me.Data Is Nothing Then
             i1 = -1
         Else
-            i1 = Me.Data.IndexOf(Name)
+            i1 = FindEntry(Name)
         End If
         If i1 < 0 Then
             ' The trailing comma is what Read and Delete use to find where a value ends.
@@ -48,8 +52,7 @@ Public Class NormalCSV
             Return 1 '</NOTFOUND>
         End If
         Dim Index As Integer
-        Index = Me.Data.IndexOf(Name) + _
-            Me.Data.Substring(Me.Data.IndexOf(Name)).IndexOf("=") + 1
+        Index = i1 + Name.Length + 1
         ' Removes the old value up to, but not including, its comma, then inserts the new one.
         Me.Data = Me.Data.Remove(Index, Me.Data.Substring(Index).IndexOf(","))
         Me.Data = Me.Data.Insert(Index, value)
@@ -65,14 +68,13 @@ Public Class NormalCSV
     Function Read(ByVal name As String) As String
         Dim temp, Return_Value As String
         If Me.state = 0 Then Throw New Exception("CSV file not loaded")
-        If Me.Data.IndexOf(name & "=") < 0 Then '</NOTFOUND>
+        If FindEntry(name) < 0 Then '</NOTFOUND>
             Throw New Exception("Name not found")
         End If
         Dim Index As Integer
         ' Example: in "a=1,b=2,", reading "b" gives 4 + 1 + 1 = 6, and the text up to the next
         ' comma is "2".
-        Index = Me.Data.IndexOf(name & "=") + _
-                Me.Data.Substring(Me.Data.IndexOf(name & "=")).IndexOf("=") + 1
+        Index = FindEntry(name) + name.Length + 1
         temp = Me.Data.Substring(Index)
         Return_Value = Me.Data.Substring(Index, temp.IndexOf(","))
         Return Return_Value
@@ -91,24 +93,23 @@ Public Class NormalCSV
     Function ReadIgnore(ByVal name As String) As String ' <returns a null string "" if not found </Returns>
         If Me.state = 0 Then Throw New Exception("File not loaded")
         Dim temp, Return_Value As String
-        If Me.Data.IndexOf(name & "=") < 0 Then '</NOTFOUND>
+        If FindEntry(name) < 0 Then '</NOTFOUND>
             Return ""
         End If
         Dim Index As Integer
-        Index = Me.Data.IndexOf(name & "=") + _
-                Me.Data.Substring(Me.Data.IndexOf(name & "=")).IndexOf("=") + 1
+        Index = FindEntry(name) + name.Length + 1
         temp = Me.Data.Substring(Index)
         Return_Value = Me.Data.Substring(Index, temp.IndexOf(","))
         Return Return_Value
     End Function
     Function Delete(ByVal name As String) As Integer
         If Me.state = 0 Then Throw New Exception("CSV file not loaded")
-        If Me.Data.IndexOf(name) < 0 Then
+        If FindEntry(name) < 0 Then
             Throw New Exception("Name not found")
         End If
         Dim position As Integer
         Dim take As Integer
-        position = Me.Data.IndexOf(name)
+        position = FindEntry(name)
         take = Me.Data.Substring(position).IndexOf(",")
         ' Adding 1 also removes the entry's trailing comma.
         Me.Data = Me.Data.Remove(position, take + 1)
