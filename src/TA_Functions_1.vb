@@ -149,8 +149,8 @@ Module TA_Functions_1
 
         Dim bln As Boolean = False
 
-        ' Bars below PRD + 2 are left as initialized.
-        For I = PRD + 2 To ARSIZE
+        ' Bars below PRD + 1 are left as initialized.
+        For I = PRD + 1 To ARSIZE
             seletaField = FLD.getField("Result")
 
             ' A source marked "STRVAL" is copied as text, and the result field gets the same mark.
