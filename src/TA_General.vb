@@ -350,9 +350,9 @@ ErrHandler:
         On Error GoTo ErrHandler
         If StartPeriod > EndPeriod Then Err.Raise(1010, "MaxValue", "Invalid period")
         For Index = StartPeriod To EndPeriod
-            ' Value starts at zero, so only values above zero can be picked. If none are, the
-            ' result has period 0, value 0 and an empty note. A tie keeps the earliest bar.
-            If Source.getValue(Index) > Value Then
+            ' The first bar of the range seeds the search, so any value, negative included, can
+            ' be the maximum. A tie keeps the earliest bar.
+            If Index = StartPeriod OrElse Source.getValue(Index) > Value Then
                 Value = Source.getValue(Index)
                 StoreAtPeriod = Index
                 Dim Date_Value As Date
@@ -435,7 +435,7 @@ ErrHandler:
         ' Output is filled from the last bar backwards, newest signal first. With 10 bars and
         ' signals at 3 and 7, bar 10 gets 3 and bar 9 gets 7.
         Position = RecordCount
-        For Index2 = t To 0 Step -1
+        For Index2 = t To 1 Step -1
             Output.setValue(Position, RecordCount - Result.getValue(Index2))
             Position = Position - 1
         Next Index2
@@ -455,8 +455,8 @@ ErrHandler:
         BarSinceDate = Constant
         RecordCount = Source.getRecordCount
         ' Scans from the newest bar back and returns the date of the latest bar with a value of 1
-        ' or more. Bar 1 is never examined, and "¨NA¨" is returned when nothing matches.
-        For Index = RecordCount To 2 Step -1
+        ' or more. "¨NA¨" is returned when nothing matches.
+        For Index = RecordCount To 1 Step -1
             If Source.getValue(Index) >= 1 Then
                 FieldDates = ScanrsOHLCV.getField("Date")
                 Date_Value = FieldDates.getStrValue(FieldDates.getRecordCount - (Source.getRecordCount - Index))
