@@ -59,10 +59,10 @@ Public Class TA_Oscillator
             If iTrend = 1 Then
                 If HighPrice.getValue(iCount) > nHP Then
                     nHP = HighPrice.getValue(iCount)
-                    ' The factor grows while it is below MaxAF, so the last step can end up to one
-                    ' MinAF past MaxAF when MinAF does not divide MaxAF evenly.
+                    ' The factor grows while it is below MaxAF, and the last step is capped at
+                    ' MaxAF when MinAF does not divide MaxAF evenly.
                     If nPrevAF < MaxAF Then
-                        nPrevAF = nPrevAF + MinAF
+                        nPrevAF = Min(nPrevAF + MinAF, MaxAF)
                     End If
                 End If
                 ' The SAR moves toward the previous bar's extreme using the previous bar's factor.
@@ -84,7 +84,7 @@ Public Class TA_Oscillator
                 If LowPrice.getValue(iCount) < nLP Then
                     nLP = LowPrice.getValue(iCount)
                     If nPrevAF < MaxAF Then
-                        nPrevAF = nPrevAF + MinAF
+                        nPrevAF = Min(nPrevAF + MinAF, MaxAF)
                     End If
                 End If
                 lBar = nSAR + AF * (nPrevLP - nSAR)
@@ -363,9 +363,9 @@ ErrorHandler:
         Output.initialize(nRecordCount, FieldAliasName)
         Data.setPosition(Periods + 2)
         For j = Periods + 2 To nRecordCount + 1
-            HCP = 0
-            LCP = Source.getValue(Data.getPosition)
             Data.setPosition(j - Periods)
+            HCP = Source.getValue(Data.getPosition)
+            LCP = Source.getValue(Data.getPosition)
             For i = 1 To Periods
                 If (Source.getValue(Data.getPosition) < LCP) Then LCP = Source.getValue(Data.getPosition) Else If (Source.getValue(Data.getPosition) > HCP) Then HCP = Source.getValue(Data.getPosition)
                 Data.MoveNext()
@@ -407,8 +407,8 @@ ErrorHandler:
         Data.setPosition(Periods + 2)
         For k = Periods + 2 To nRecordCount + 1
             HH = 0
-            LL = OHLCV.getField("Low").getValue(Data.getPosition)
             Data.setPosition(k - Periods)
+            LL = OHLCV.getField("Low").getValue(Data.getPosition)
             For i = 1 To Periods
                 If OHLCV.getField("High").getValue(Data.getPosition) > HH Then HH = OHLCV.getField("High").getValue(Data.getPosition)
                 If OHLCV.getField("Low").getValue(Data.getPosition) < LL Then LL = OHLCV.getField("Low").getValue(Data.getPosition)
@@ -687,9 +687,8 @@ ErrorHandler:
     End Function
 
     ''' <summary>
-    ''' Works by index, not by cursor. Computes (RSI − lowest RSI) / (highest RSI − RSI) × 100 over
-    ''' KPeriods. Example: RSI 60 with low 40 and high 70 gives 200, so results are not capped at
-    ''' 100.
+    ''' Works by index, not by cursor. Computes (RSI − lowest RSI) / (highest RSI − lowest RSI) × 100
+    ''' over KPeriods. Example: RSI 60 with low 40 and high 70 gives about 66.67.
     ''' </summary>
     Public Function StochasticRSI(ByRef Data As TA_Database, ByRef OHLCV As TA_RecordSet, ByVal RSIPeriods As Integer, ByVal KPeriods As Integer) As TA_RecordSet
         Dim RSI As TA_Field
@@ -713,8 +712,8 @@ ErrorHandler:
             Dim ll_ As Double = LL.getValue("LLV", i)
 
             Dim m_ As Double = tempDS.getValue("RSI", i) - LL.getValue("LLV", i)
-            Dim n_ As Double = HH.getValue("HHV", i) - tempDS.getValue("RSI", i)
-            ' RSI at either extreme stores 0 instead of dividing.
+            Dim n_ As Double = HH.getValue("HHV", i) - LL.getValue("LLV", i)
+            ' RSI at the lowest value or a flat window stores 0 instead of dividing.
             If Not m_ = 0 And Not n_ = 0 Then
                 RSI.setValue(i, (m_ / n_) * 100)
             Else
@@ -730,7 +729,7 @@ ErrorHandler:
     End Function
 
     ''' <summary>
-    ''' Places Source within its own Periods-bar low-to-high window as a fraction from 0 to 1, not
+    ''' Places the RSI of Source within its own Periods-bar low-to-high window as a fraction from 0 to 1, not
     ''' scaled by 100. Example: low 10, high 20 and value 15 give 0.5.
     ''' </summary>
     Public Function StochRSI(ByRef Data As TA_Database, ByRef Source As TA_Field, ByVal Periods As Integer, Optional ByVal FieldAliasName As String = "StochRSI") As TA_RecordSet
@@ -747,20 +746,21 @@ ErrorHandler:
         oIndex = New TA_Index
         On Error GoTo ErrorHandler
         Dim RSI_ As TA_RecordSet = oIndex.RelativeStrengthIndex(Data, Source, Periods, "RSI")
+        Dim RSIField As TA_Field = RSI_.getField("RSI")
         nRecordCount = Data.getRecordCount
         Output.initialize(nRecordCount, FieldAliasName)
         Data.setPosition(Periods + 2)
         For j = Periods + 2 To nRecordCount + 1
             Data.setPosition(j - Periods)
-            HighestHigh = Source.getValue(Data.getPosition)
-            LowestLow = Source.getValue(Data.getPosition)
+            HighestHigh = RSIField.getValue(Data.getPosition)
+            LowestLow = RSIField.getValue(Data.getPosition)
             For i = 1 To Periods
-                If Source.getValue(Data.getPosition) > HighestHigh Then HighestHigh = Source.getValue(Data.getPosition)
-                If Source.getValue(Data.getPosition) < LowestLow Then LowestLow = Source.getValue(Data.getPosition)
+                If RSIField.getValue(Data.getPosition) > HighestHigh Then HighestHigh = RSIField.getValue(Data.getPosition)
+                If RSIField.getValue(Data.getPosition) < LowestLow Then LowestLow = RSIField.getValue(Data.getPosition)
                 Data.MoveNext()
             Next
             Data.MovePrevious()
-            Num = (Source.getValue(Data.getPosition) - LowestLow) / (HighestHigh - LowestLow)
+            Num = (RSIField.getValue(Data.getPosition) - LowestLow) / (HighestHigh - LowestLow)
             Output.setValue(Data.getPosition(), Num)
             Data.MoveNext()
         Next
@@ -964,11 +964,10 @@ ErrorHandler:
         End Select
         Data.setPosition(Periods + 1)
         For i = Periods + 1 To nRecordCount
-            ' Periods / 2 is a floating-point division and CInt rounds halves to even, so an odd
-            ' Periods makes the offset alternate between bars. Example: with Periods 21 the index
-            ' is position − 11.5, so position 22 reads bar 10 and position 23 reads bar 12. With
-            ' Periods 20 the offset is a fixed 11.
-            Output.setValue(Data.getPosition, Source.getValue(Data.getPosition) - MovingAverage.getValue("MA", CInt(Data.getPosition - ((Periods / 2) + 1))))
+            ' Periods \ 2 is an integer division, so the offset is the same on every bar.
+            ' Example: with Periods 21 the offset is a fixed 11, and with Periods 20 it is also
+            ' a fixed 11.
+            Output.setValue(Data.getPosition, Source.getValue(Data.getPosition) - MovingAverage.getValue("MA", CInt(Data.getPosition - ((Periods \ 2) + 1))))
             Data.MoveNext()
             Application.DoEvents()
         Next
@@ -1382,19 +1381,19 @@ ErrorHandler:
         For j = 2 To Levels
             Select Case MAType
                 Case 1
-                    tempDS = MA.SimpleMovingAverage(Data, Source, Levels, "MA")
+                    tempDS = MA.SimpleMovingAverage(Data, Source, j, "MA")
                 Case 2
-                    tempDS = MA.ExponentialMovingAverage(Data, Source, Levels, "MA")
+                    tempDS = MA.ExponentialMovingAverage(Data, Source, j, "MA")
                 Case 3
-                    tempDS = MA.TimeSeriesMovingAverage(Data, Source, Levels, "MA")
+                    tempDS = MA.TimeSeriesMovingAverage(Data, Source, j, "MA")
                 Case 5
-                    tempDS = MA.TriangularMovingAverage(Data, Source, Levels, "MA")
+                    tempDS = MA.TriangularMovingAverage(Data, Source, j, "MA")
                 Case 4
-                    tempDS = MA.VariableMovingAverage(Data, Source, Levels, "MA")
+                    tempDS = MA.VariableMovingAverage(Data, Source, j, "MA")
                 Case 6
-                    tempDS = MA.WeightedMovingAverage(Data, Source, Levels, "MA")
+                    tempDS = MA.WeightedMovingAverage(Data, Source, j, "MA")
                 Case 7
-                    ' Only this case uses j as the length; the other types use Levels on every
+                    ' Like the other types, this case uses j as the length on each
                     ' pass.
                     tempDS = MA.VIDYA(Data, Source, j, 0.65, "MA")
             End Select

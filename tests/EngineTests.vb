@@ -55,6 +55,13 @@ Public Class EngineTests
     End Sub
 
     <Fact>
+    Public Sub WilliamsPctRTakesTheRangeOfItsOwnWindow()
+        ' Bars 2 and 3: highs 13 and 12, lows 11 and 10, close 11; bar 4's low of 7 lies outside.
+        Dim Dip As TA_Database = OpenBars("10;11;9;10", "12;13;11;12", "11;12;10;11", "8;9;7;8")
+        Assert.Equal(-200 / 3, New TA_Oscillator().WilliamsPctR(Dip, Dip.getRecordset, 2, "W").getValue("W", 3), 6)
+    End Sub
+
+    <Fact>
     Public Sub RegressionGivesSlopeAndLineEndPoint()
         ' Closes 10, 12, 11, 14 against 1 to 4: slope 5.5 / 5, end point 11.75 + 1.5 x 1.1.
         Assert.Equal(1.1, New TA_LinearRegression().Regression(Db, Close, 4, "Slope").getValue("Slope", 4), 6)
