@@ -282,15 +282,16 @@ xNext1:
 
             ' Filler takes up the leftover width so the columns span the grid. It is hidden when
             ' the visible columns already fill the grid.
-            If TotalColumnsWidth < .Width Then
+            If TotalColumnsWidth + 3 + .Columns("Filler").MinimumWidth <= .Width Then
                 .Columns("Filler").Width = .Width - TotalColumnsWidth - 3
                 .Columns("Filler").Visible = True
             Else
                 .Columns("Filler").Visible = False
             End If
-            If .Rows.Count <= 0 Then Exit Sub
-            If .Height <= ((.Rows.Count * .Rows(0).Height) + .Rows(0).Height + 2) Then
-                .Columns("Filler").Width = .Columns("Filler").Width
+            If .Rows.Count > 0 Then
+                If .Height <= ((.Rows.Count * .Rows(0).Height) + .Rows(0).Height + 2) Then
+                    .Columns("Filler").Width = Math.Max(.Columns("Filler").MinimumWidth, .Columns("Filler").Width - SystemVerticalScrollBarWidth)
+                End If
             End If
         End With
         ' DataGridView2's single column is kept as wide as the empty-state label it sits over.
