@@ -44,10 +44,12 @@ Public Class frmColorSchemes
         ' On cancel, the scheme that was current before the dialog opened is re-applied.
         If xForm.CancelButtonclicked = True Then
             cmbColorScheme.Text = xForm.OriginalScheme
+            xForm.Dispose()
             cmdApply_Click(Nothing, Nothing)
             Exit Sub
         End If
 
+        xForm.Dispose()
         xForm = Nothing
         LoadColorScheme()
 
@@ -83,8 +85,8 @@ Public Class frmColorSchemes
 
         LoadColorScheme()
 
-        ' Needs at least one scheme left after the delete; index 0 on an empty list throws.
-        cmbColorScheme.SelectedIndex = 0
+        ' Selects the first scheme left after the delete, if any remain.
+        If cmbColorScheme.Items.Count > 0 Then cmbColorScheme.SelectedIndex = 0
         cmdDelete.Visible = False
 
         cmdApply_Click(Nothing, Nothing)
@@ -127,6 +129,7 @@ Public Class frmColorSchemes
 
         cmdApply_Click(Nothing, Nothing)
 
+        xForm.Dispose()
         xForm = Nothing
 
     End Sub
