@@ -120,6 +120,7 @@ Public Class frmMessageLog
             strPath = sysPath2.ToString & "\winmcm.dat"
             cn.CursorLocation = ADODB.CursorLocationEnum.adUseServer
             cn.Open("Driver={Microsoft Access Driver (*.mdb)};PWD=YOUR_DB_PASSWORD;" & "DBQ=" & strPath)
+            Try
             Dim cmdUpdate As New ADODB.Command
             cmdUpdate.ActiveConnection = cn
             cmdUpdate.CommandType = ADODB.CommandTypeEnum.adCmdText
@@ -136,7 +137,7 @@ Public Class frmMessageLog
             ' Picture and RTF files are removed for soft-deleted rows dated on or before llDate.
             ' The row delete below uses a strict "<", so rows dated exactly llDate keep their
             ' record.
-            rs.Open("select * from MESSAGES where [IsDeleted] = TRUE and [Date] <= #" & Format(Convert.ToDateTime(llDate), "dd-MMM-yyyy") & "# ", cn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
+            rs.Open("select * from MESSAGES where [IsDeleted] = TRUE and [Date] <= #" & Format(Convert.ToDateTime(llDate), "yyyy-MM-dd") & "# ", cn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             If rs.EOF = False Then
                 rs.MoveFirst()
             End If
@@ -157,9 +158,11 @@ Public Class frmMessageLog
             End While
             rs.Close()
             rs = Nothing
-            cn.Execute("delete from MESSAGES where [IsDeleted] = TRUE and [Date] < #" & Format(Convert.ToDateTime(llDate), "dd-MMM-yyyy") & "# ")
+            cn.Execute("delete from MESSAGES where [IsDeleted] = TRUE and [Date] < #" & Format(Convert.ToDateTime(llDate), "yyyy-MM-dd") & "# ")
+            Finally
             cn.Close()
             cn = Nothing
+            End Try
 
             ' The grid row is removed only after the database update, so CurrentRow still points
             ' at the deleted message during the update.
@@ -239,6 +242,7 @@ Public Class frmMessageLog
         Else
             MsgBox(" Message File is Missing     ", MsgBoxStyle.Critical, "VelriVia®")
         End If
+        frmMessage.Dispose()
         ' This runs whether or not the dialog was shown, so a message whose file is missing is
         ' still marked read.
         DataGridView1.Rows(DataGridView1.CurrentRow.Index).Cells(0).Value = pctMailSeen.BackgroundImage

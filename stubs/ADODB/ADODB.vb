@@ -144,8 +144,8 @@ Namespace ADODB
         End Function
 
         ''' <summary>
-        ''' Rewrites the Jet idioms outside quoted text and [names]: #dd-MMM-yyyy# and #MM/dd/yyyy#
-        ''' become 'yyyy-MM-dd HH:mm:ss' text (how the DATETIME columns hold dates), TRUE and yes
+        ''' Rewrites the Jet idioms outside quoted text and [names]: #dd-MMM-yyyy#, #MM/dd/yyyy#
+        ''' and #yyyy-MM-dd# become 'yyyy-MM-dd HH:mm:ss' text (how the DATETIME columns hold dates), TRUE and yes
         ''' become 1, FALSE and No become 0.
         ''' </summary>
         Friend Shared Function JetToSqlite(ByVal Sql As String) As String
@@ -185,7 +185,7 @@ Namespace ADODB
 
         ' The program formats these dates with the current culture (month names, date separator).
         Private Shared Function ParseJetDate(ByVal Text As String) As Date
-            Dim formats() As String = {"dd-MMM-yyyy", "MM/dd/yyyy", "M/d/yyyy"}
+            Dim formats() As String = {"dd-MMM-yyyy", "MM/dd/yyyy", "M/d/yyyy", "yyyy-MM-dd"}
             Dim d As Date
             If Date.TryParseExact(Text.Trim, formats, CultureInfo.CurrentCulture, DateTimeStyles.None, d) Then Return d
             Return Date.ParseExact(Text.Trim, formats, CultureInfo.InvariantCulture, DateTimeStyles.None)
