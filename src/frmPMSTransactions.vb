@@ -138,7 +138,7 @@ Public Class frmPMSTransactions
         txtTransactions.Text = "Total : " & DataGridView1.Rows.Count & "  [ Buy : " & CountBuy.ToString & "  Sell : " & CountSell.ToString & " ]"
         txtQuantity.Text = Quantity
         ' When the grid is empty, the block below replaces this value with "0.00".
-        txtAvgRate.Text = FormatNumber(Amount / Quantity, 2, True, False, False)
+        txtAvgRate.Text = FormatNumber(IIf(Quantity = 0, 0, Amount / Quantity), 2, True, False, False)
         txtInvestment.Text = FormatNumber(Amount, 2, True, False, False)
         ' Rows 0 and 1 of DataGridView3, rows 0 to 2 of DataGridView4 and row 0 of DataGridView5
         ' are the ones added in frmPMSTransactions_Load. The writes below depend on them existing.
