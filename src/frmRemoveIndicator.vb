@@ -131,6 +131,7 @@ Public Class frmRemoveIndicator
             ListBox1.Visible = False
             Panel1.Visible = True
             cmdRemove.Enabled = False
+            cmdRemoveAll.Enabled = False
             Exit Sub
         End If
 
