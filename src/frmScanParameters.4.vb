@@ -192,7 +192,7 @@ Partial Public Class frmScanParameters
         If FileToSave = "" Or SaveAsCopy = True Then
 
             If My.Computer.FileSystem.FileExists(sb.ToString & "\mcnr\" & GetNavFileNMNM(FileToSave) & ".nr") Then
-                My.Computer.FileSystem.RenameFile(sb.ToString & "\mcnr\" & GetNavFileNMNM(FileToSave) & ".nr", NavFile & ".nr")
+                My.Computer.FileSystem.CopyFile(sb.ToString & "\mcnr\" & GetNavFileNMNM(FileToSave) & ".nr", sb.ToString & "\mcnr\" & NavFile & ".nr")
             End If
 
             ObjWriteN = My.Computer.FileSystem.OpenTextFileWriter(sb.ToString & "\mcn\" & Trim(NavFile) & ".n", False)
