@@ -180,7 +180,7 @@ Public Class frmSearchSecurity
                         If My.Computer.FileSystem.FileExists(GetLastMetaDataSecurityFolderPath() & "\Meta-Data™ - © ELDELIN Solutions Private Limited") Then
                             conn.CursorLocation = CursorLocationEnum.adUseClient
                             conn.Open("Driver={Microsoft Access Driver (*.mdb)};PWD=YOUR_DB_PASSWORD;DBQ=" & GetSystemDir() & "\winmd.dat", "", "", -1)
-                            UseMSDB = True
+                            UseMSDB = (conn.State = ObjectStateEnum.adStateOpen)
                         End If
                     End If
                 End If
@@ -195,7 +195,7 @@ Public Class frmSearchSecurity
 
             ' Apostrophes are doubled for the SQL literal. For example, O'B becomes O''B.
             mapped_rs.Open("select SYMBOL, NAME from MAPPING where SYMBOL = '" & Replace(SM, "'", "''") & "' order by SYMBOL", conn, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockReadOnly, -1)
-            If Not mapped_rs.EOF Then
+            If mapped_rs.State = ObjectStateEnum.adStateOpen AndAlso Not mapped_rs.EOF Then
                 ' Backticks stored in names are turned back into apostrophes. For example, A`B
                 ' becomes A'B.
                 STRNM = Replace(CStr(mapped_rs.Fields("NAME").Value), "`", "'")
@@ -511,6 +511,9 @@ Public Class frmSearchSecurity
         Dim s As New Simple3Des("147852")
         Dim i As Integer
         For i = 0 To DataGridView1.Rows.Count - 1
+            If Not DataGridView1.Rows(i).Visible Then
+                Continue For
+            End If
             c8 = ""
             s1 = ""
             i1 = ""

@@ -199,6 +199,7 @@ Namespace ADODB
         Friend Rows As New List(Of Object())
         Friend Position As Integer
         Private ReadOnly m_Fields As Fields
+        Private IsOpen As Boolean
 
         Public Sub New()
             m_Fields = New Fields(Me)
@@ -218,7 +219,14 @@ Namespace ADODB
                     Rows.Add(row)
                 End While
             End Using
+            IsOpen = True
         End Sub
+
+        Public ReadOnly Property State As Integer
+            Get
+                Return If(IsOpen, ObjectStateEnum.adStateOpen, ObjectStateEnum.adStateClosed)
+            End Get
+        End Property
 
         Public ReadOnly Property EOF As Boolean
             Get
@@ -244,6 +252,7 @@ Namespace ADODB
             Names.Clear()
             Rows.Clear()
             Position = 0
+            IsOpen = False
         End Sub
     End Class
 
