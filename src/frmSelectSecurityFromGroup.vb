@@ -411,6 +411,7 @@ Public Class frmSelectSecurityFromGroup
 
             My.Application.DoEvents()
             .ShowDialog()
+            .Dispose()
         End With
     End Sub
 
