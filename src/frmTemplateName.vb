@@ -25,7 +25,7 @@ Public Class frmTemplateName
             Exit Sub
         End If
 
-        If txtTemplateName.Text = "" Then
+        If Trim(txtTemplateName.Text) = "" Then
             MsgBox(" Please enter Chart Template Name      ", MsgBoxStyle.Information, "VelriVia®")
             txtTemplateName.Focus()
             Exit Sub
