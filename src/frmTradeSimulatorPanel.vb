@@ -23,6 +23,9 @@ Public Class frmTradeSimulatorPanel
         Dim folder As New DirectoryInfo(lastsecuritypath)
         SearchInDirectories(folder.GetDirectories())
         Dim rndNumber As Integer
+        If DataGridView1.Rows.Count = 0 Then
+            Exit Sub
+        End If
         Randomize()
         ' Rnd returns a value in [0, 1), so the index runs from 0 to Count - 1; with 40 rows it is
         ' 0 to 39.
