@@ -228,13 +228,14 @@ Public Class frmViewData
 
         PfG.add(ChartPortfolio)
         Index = PfG.Portfolio(SelectedPortfolioPath).FindSecurityBySymbol(SelectedPortfolioSymbol)
+        If Index = -1 Then Index = PfG.Portfolio(SelectedPortfolioPath).FindSecurityBySymbol(Trim(ActiveChart.MFsSelectedSymbol))
         Security = PfG.Portfolio(SelectedPortfolioPath).Security(Index)
 
         Security.LoadQuotes()
         PfG.Portfolio(SelectedPortfolioPath).Security(Index).Sort(True)
         Do While Security.QuotesAreLoaded = False : My.Application.DoEvents() : Loop
 
-        ' The file is written and the quotes unloaded only when the folder dialog returned OK.
+        ' The file is written only when the folder dialog returned OK.
         If returnValue = DialogResult.OK Then
 
             If XportSingle(Path, ActiveChart.MFsSelectedName, Security) = True Then
@@ -242,8 +243,8 @@ Public Class frmViewData
             Else
                 MsgBox(" '" & ActiveChart.MFsSelectedName & ".csv' Could NOT be Saved at '" & Path & "'       ", MsgBoxStyle.Critical, "VelriVia®")
             End If
-            Security.UnloadQuotes()
         End If
+        Security.UnloadQuotes()
 
     End Sub
 
