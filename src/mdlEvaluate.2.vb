@@ -20,7 +20,7 @@ Partial Module mdlEvaluate
         i = InStr(1, t, "--")
         If i > 0 Then
             t = Left(t, i - 1) & "+" & Right(t, Len(t) - i - 1)
-            If InStr(1, t, "--") > 0 Then
+            If InStr(1, t, "--") > 0 Or InStr(1, t, "+-") > 0 Then
                 t = RemPlusMinus(t)
             End If
             endstr = t
