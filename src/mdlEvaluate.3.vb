@@ -68,14 +68,14 @@ Partial Module mdlEvaluate
                 If Mid(Exp, j, 1) = "[" Then Exit Do
             Loop
             Started = ""
-            If j > 0 Then
+            If j > 5 Then
                 ' Every token is exactly five characters ending just before "[", so the text
-                ' before it is j-6 long. A "[" at a position below 6 gives a negative length or
-                ' start here, and Mid throws instead of returning the error text.
+                ' before it is j-6 long. A "[" at a position below 6 leaves no room for a token,
+                ' so Check stays unassigned and falls to Case Else.
                 Started = Mid(Exp, 1, j - 6) ' caclulate start of formatted string
             End If
 
-            If j > 0 Then Check = Mid(Exp, j - 5, 5) ' <- the 5 chars preceding "["
+            If j > 5 Then Check = Mid(Exp, j - 5, 5) ' <- the 5 chars preceding "["
 
             ' Tokens are padded to five characters with "°". A new token must be a five-character
             ' literal, or it can never match.
