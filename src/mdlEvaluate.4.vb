@@ -156,7 +156,7 @@ Partial Module mdlEvaluate
             Else
                 NoteOfField = ColArray(10).getField("Result")
                 If NoteOfField.getNote.getNote = "STRVAL" Then
-                    Clean = Replace(Clean, "CLMN10", NoteOfField.getStrValue((ScanDB.getPosition())), , , CompareMethod.Text)
+                    Clean = Replace(Clean, "CLMN10", String.Concat("¨", NoteOfField.getStrValue((ScanDB.getPosition())), "¨"), , , CompareMethod.Text)
                 Else
                     Clean = Replace(Clean, "CLMN10", NoteOfField.getValue((ScanDB.getPosition())), , , CompareMethod.Text)
                 End If
@@ -351,6 +351,7 @@ HandleErrorIsFound:
             Do
                 CNTR = CNTR + 1
                 I = I + 1
+                If I > Len(Exp) Then Err.Raise(vbObjectError + 555, "mdlParse", "Specified Text Sequence Not Allowed")
                 If Mid(Exp, I, 1) <> "!" Then
                     B = Mid$(Exp, CInt(S) + 1, CNTR)
                 End If
