@@ -31,8 +31,7 @@ Partial Module mdlEvaluate
                 End If
 
             Case "="
-                ' Quoted operands compare case-insensitively here, while ± below compares them as
-                ' written.
+                ' Quoted operands compare case-insensitively here, as they do for ± below.
                 If ExP1.StartsWith("¨") And Exp2.EndsWith("¨") Then
                     v1 = ExP1.ToUpper
                     v2 = Exp2.ToUpper
@@ -47,8 +46,8 @@ Partial Module mdlEvaluate
 
             Case "±"
                 If ExP1.StartsWith("¨") And Exp2.EndsWith("¨") Then
-                    v1 = ExP1
-                    v2 = Exp2
+                    v1 = ExP1.ToUpper
+                    v2 = Exp2.ToUpper
                 Else
                     v1 = Parse(ExP1)
                     v2 = Parse(Exp2)
