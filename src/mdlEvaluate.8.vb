@@ -67,7 +67,7 @@ Partial Module mdlEvaluate
         ' date, and these line up with the V, P (173) and D (164) codes.
         DSSNavigatorFunctionsStringsShow(19) = "CHAIKINMF : Chaikin Money Flow" & vbCrLf & "Syntax : ChaikinMF[ <Period> ]" & vbCrLf & "CMF may also be used in place of ChaikinMF" & vbCrLf & "Default Value : ChaikinMF[ 21 ]"
         
-        DSSNavigatorFunctionsStringsShow(20) = "CHAIKINVOSC : Chaikin Volatility Oscillator" & vbCrLf & "Syntax : ChaikinVOsc[ <Period>, <MAType>, <ROC> ]" & vbCrLf & "CVO may also be used in place of ChaikinVOsc" & vbCrLf & "ChaikinVOsc[ 10, S, 10 ]"
+        DSSNavigatorFunctionsStringsShow(20) = "CHAIKINVOSC : Chaikin Volatility Oscillator" & vbCrLf & "Syntax : ChaikinVOsc[ <Period>, <MAType>, <ROC> ]" & vbCrLf & "CVO may also be used in place of ChaikinVOsc" & vbCrLf & "Default Value : ChaikinVOsc[ 10, S, 10 ]"
         
         DSSNavigatorFunctionsStringsShow(21) = "CHANDEMOSC : Chande Momentum Oscillator" & vbCrLf & "Syntax : ChandeMOSc[ <DataArray>, <Period> ]" & vbCrLf & "CMO may also be used in place of ChandeMOSc" & vbCrLf & "Default Value : ChandeMOSc[ CLOSE, 20 ]"
         
@@ -88,7 +88,7 @@ Partial Module mdlEvaluate
         
         DSSNavigatorFunctionsStringsShow(29) = "CRSTRENGTH : Comparative Relative Strength " & vbCrLf & "Syntax : CRStrength[ <DataArray1>, <DataArray2> ]" & vbCrLf & "CRS may also be used in place of CRStrength" & vbCrLf & "Default Value : CRStrength[ CLOSE, HIGH ]"
         
-        DSSNavigatorFunctionsStringsShow(30) = "CVO : Chaikin Volatility Oscillator" & vbCrLf & "Syntax : CVO[ <Period>, <MAType>, <ROC> ]" & vbCrLf & "ChaikinVOsc may also be used in place of CVO" & vbCrLf & "CVO[ 10, S, 10 ]"
+        DSSNavigatorFunctionsStringsShow(30) = "CVO : Chaikin Volatility Oscillator" & vbCrLf & "Syntax : CVO[ <Period>, <MAType>, <ROC> ]" & vbCrLf & "ChaikinVOsc may also be used in place of CVO" & vbCrLf & "Default Value : CVO[ 10, S, 10 ]"
         
         DSSNavigatorFunctionsStringsShow(31) = "DARKCLOUDCOVER : Dark Cloud Cover" & vbCrLf & "Syntax : DarkCloudCover[ <NoParameter> ]" & vbCrLf & "Default Value : DARKCLOUDCOVER[]"
         
@@ -133,7 +133,7 @@ Partial Module mdlEvaluate
         ' <MAF> is a plain number, so the default 0.13 is not one of the codes at 162 to 182.
         DSSNavigatorFunctionsStringsShow(51) = "HLB : High Low Bands" & vbCrLf & "Syntax : HLB[ <RetType>, <Period> ]" & vbCrLf & "HighLowBands may also be used in place of HLB" & vbCrLf & "Default Value : HLB[ T, 14 ]"
         
-        DSSNavigatorFunctionsStringsShow(52) = "HML : High Minus Low" & vbCrLf & "Syntax : HML[ <NoParameter> ]" & vbCrLf & "HighMinusLow may also be used in place of HighMinusLow" & vbCrLf & "Default Value : HML[]"
+        DSSNavigatorFunctionsStringsShow(52) = "HML : High Minus Low" & vbCrLf & "Syntax : HML[ <NoParameter> ]" & vbCrLf & "HighMinusLow may also be used in place of HML" & vbCrLf & "Default Value : HML[]"
         
         DSSNavigatorFunctionsStringsShow(53) = "HVI : Historical Volatility Index" & vbCrLf & "Syntax : HVI[ <DataArray>, <Period>, <StdDev>, <BH> ]" & vbCrLf & "HVIndex may also be used in place of HVI" & vbCrLf & "Default Value : HVI[ CLOSE, 25, 2, 365 ]"
         
@@ -147,7 +147,7 @@ Partial Module mdlEvaluate
         
         DSSNavigatorFunctionsStringsShow(58) = "LOWEST" & vbCrLf & "Syntax : Lowest[ <RetType>, <DataArray>, <Period> ]" & vbCrLf & "Default Value : LOWEST[ V, CLOSE, 14 ]" & vbCrLf & "Return Value : Either Value or Period or Date  of the Lowest Value, found during the last <Period>s, in <DataArray>"
         
-        DSSNavigatorFunctionsStringsShow(59) = "LRG : Linear Regression" & vbCrLf & "Syntax : LRG[ <DataArray>, <Period>, <Type> ]" & vbCrLf & "LinearRegr may also be used in place of LinearRegr" & vbCrLf & "Default Value : LRG[ CLOSE, 14, F ]"
+        DSSNavigatorFunctionsStringsShow(59) = "LRG : Linear Regression" & vbCrLf & "Syntax : LRG[ <DataArray>, <Period>, <Type> ]" & vbCrLf & "LinearRegr may also be used in place of LRG" & vbCrLf & "Default Value : LRG[ CLOSE, 14, F ]"
         
         DSSNavigatorFunctionsStringsShow(60) = "MA : Moving Average" & vbCrLf & "Syntax : MA[ <DataArray>, <Period>, <MAType> ]" & vbCrLf & "MovingAvrg may also be used in place of MA" & vbCrLf & "Default Value : MA[ CLOSE, 25, S ]"
         
@@ -172,7 +172,7 @@ Partial Module mdlEvaluate
         
         DSSNavigatorFunctionsStringsShow(69) = "MINIMUM" & vbCrLf & "Syntax : Minimum[ <DataArray1>, <DataArray2> ]" & vbCrLf & "MIN may also be used in place of Minimum" & vbCrLf & "Return Value : Minimum Value, between <DataArray1> and <DataArray2>"
         
-        DSSNavigatorFunctionsStringsShow(70) = "MOM : Momentum Oscillator" & vbCrLf & "Syntax : MOM[ <DataArray>, <Period> ]" & vbCrLf & "MomentumOsc may also be used in place of MomentumOsc" & vbCrLf & "Default Value : MOM[ CLOSE, 25 ]"
+        DSSNavigatorFunctionsStringsShow(70) = "MOM : Momentum Oscillator" & vbCrLf & "Syntax : MOM[ <DataArray>, <Period> ]" & vbCrLf & "MomentumOsc may also be used in place of MOM" & vbCrLf & "Default Value : MOM[ CLOSE, 25 ]"
         
         DSSNavigatorFunctionsStringsShow(71) = "MOMENTUMOSC : Momentum Oscillator" & vbCrLf & "Syntax : MomentumOsc[ <DataArray>, <Period> ]" & vbCrLf & "MOM may also be used in place of MomentumOsc" & vbCrLf & "Default Value : MomentumOsc[ CLOSE, 25 ]"
         
@@ -261,7 +261,7 @@ Partial Module mdlEvaluate
         
         DSSNavigatorFunctionsStringsShow(107) = "SUMMATION" & vbCrLf & "Syntax : Summation[ <DataArray>, <Period> ]" & vbCrLf & "SUM may also be used in place of Summation" & vbCrLf & "Return Value : Total of <DataArray>, for the last <Period>s"
         
-        DSSNavigatorFunctionsStringsShow(108) = "SWI : Swing Index" & vbCrLf & "Syntax : SWI[ <LMTMove> ]" & vbCrLf & "SIndex may also be used in place of SWI" & vbCrLf & "Default Value : SWI[ 3 ]"
+        DSSNavigatorFunctionsStringsShow(108) = "SWI : Swing Index" & vbCrLf & "Syntax : SWI[ <LMTMove> ]" & vbCrLf & "SWIndex may also be used in place of SWI" & vbCrLf & "Default Value : SWI[ 3 ]"
         
         DSSNavigatorFunctionsStringsShow(109) = "SWINDEX : Swing Index" & vbCrLf & "Syntax : SWIndex[ <LMTMove> ]" & vbCrLf & "SWI may also be used in place of SWIndex" & vbCrLf & "Default Value : SWIndex[ 3 ]"
         
@@ -277,7 +277,7 @@ Partial Module mdlEvaluate
         
         DSSNavigatorFunctionsStringsShow(115) = "ULTIMATEOSC : Ultimate Oscillator" & vbCrLf & "Syntax : UltimateOsc[ <C1>, <C2>, <C3> ]" & vbCrLf & "UO may also be used in place of UltimateOsc" & vbCrLf & "Default Value : UltimateOsc[ 7, 14, 28 ]"
         
-        DSSNavigatorFunctionsStringsShow(116) = "UO : Ultimate Oscillator" & vbCrLf & "Syntax : UO[ <C1>, <C2>, <C3> ]" & vbCrLf & "UltimateOsc may also be used in place of UltimateOsc" & vbCrLf & "Default Value : UO[ 7, 14, 28 ]"
+        DSSNavigatorFunctionsStringsShow(116) = "UO : Ultimate Oscillator" & vbCrLf & "Syntax : UO[ <C1>, <C2>, <C3> ]" & vbCrLf & "UltimateOsc may also be used in place of UO" & vbCrLf & "Default Value : UO[ 7, 14, 28 ]"
         
         DSSNavigatorFunctionsStringsShow(117) = "VHF : Vertical Horizontal Filter" & vbCrLf & "Syntax : VHF[ <DataArray>, <Period> ]" & vbCrLf & "VHFilter may also be used in place of VHF" & vbCrLf & "Default Value : VHF[ CLOSE, 28 ]"
         
