@@ -110,12 +110,12 @@ Partial Module mdlEvaluate
 
         If InStr(1, Exp, "|") > 0 Then Exp = Abso(Exp)
         If InStr(1, Exp, "^") > 0 Then Exp = Power(Exp)
-        If InStr(1, Exp, "*") > 0 Then Exp = Mul(Exp)
         If InStr(1, Exp, "/") > 0 Then Exp = Div(Exp)
-        If InStr(1, Exp, "+") > 0 Then Exp = Add(Exp)
+        If InStr(1, Exp, "*") > 0 Then Exp = Mul(Exp)
         ' The search starts at position 2 so a lone leading minus, as in "-4", is read as a sign
         ' and not as subtraction.
         If InStr(2, Exp, "-") > 0 Then Exp = Subt(Exp)
+        If InStr(1, Exp, "+") > 0 Then Exp = Add(Exp)
 
         Exp = RemPlusMinus(Exp)
         ' An expression reduced to nothing evaluates to 0.
@@ -332,7 +332,7 @@ L1:
     End Function
 
     Public Function Div(ByVal Exp As String) As String
-        ' Errors raised inside Div do not reach Parse's handler. Only error 11 is acted on below.
+        ' Errors raised inside Div do not reach Parse's handler. Any error is acted on below.
         On Error Resume Next
         Exp = RemPlusMinus(Exp)
 
@@ -378,12 +378,13 @@ L1:
             Else
                 Dim Ans As Double
                 Ans = s2 / Second
-                result = First & Ans & Mid(Exp, z)
+                result = First & CDec(Ans) & Mid(Exp, z)
             End If
 
-            ' Error 11 is the runtime division-by-zero error. The non-numeric "Impossible" then
-            ' fails Parse's final conversion to Double, which sets ErrorFoundInExpression.
-            If Err.Number = 11 Then
+            ' Any runtime error, such as an operand that does not convert to a number, gives the
+            ' non-numeric "Impossible", which then fails Parse's final conversion to Double, which
+            ' sets ErrorFoundInExpression.
+            If Err.Number <> 0 Then
                 Div = "Impossible"
                 Exit Function
             End If
@@ -428,11 +429,11 @@ L1:
             y = 0 : z = x1
             Do
                 y = y + 1 : z = z + 1
-                If Mid(Exp, z, 1) <> "+" And Mid(Exp, z, 1) <> "-" And Mid(Exp, z, 1) <> "*" And Mid(Exp, z, 1) <> "/" Then
+                If Mid(Exp, z, 1) <> "+" And (Mid(Exp, z, 1) <> "-" Or y = 1) And Mid(Exp, z, 1) <> "*" And Mid(Exp, z, 1) <> "/" Then
                     Second = Mid(Exp, x1 + 1, y)
                 End If
 
-            Loop Until Mid(Exp, z, 1) = "+" Or Mid(Exp, z, 1) = "-" Or Mid(Exp, z, 1) = "*" Or Mid(Exp, z, 1) = "/" Or _
+            Loop Until Mid(Exp, z, 1) = "+" Or (Mid(Exp, z, 1) = "-" And y <> 1) Or Mid(Exp, z, 1) = "*" Or Mid(Exp, z, 1) = "/" Or _
             z > Len(Exp)
 
             Dim Ans As Double

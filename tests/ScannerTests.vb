@@ -142,6 +142,18 @@ Public Class ScannerTests
     End Sub
 
     <Fact>
+    Public Sub ArithmeticIsWorkedLeftToRight()
+        ' A division before a multiplication, a subtraction before an addition, a negative
+        ' exponent, and a quotient too small to be written without an exponent.
+        ErrorFoundInExpression = False
+        Assert.Equal(8.0, Parse("8/2*2"), 9)
+        Assert.Equal(9.0, Parse("10-3+2"), 9)
+        Assert.Equal(0.5, Parse("2^-1"), 9)
+        Assert.Equal(3.0, Parse("1/100000*300000"), 9)
+        Assert.False(ErrorFoundInExpression)
+    End Sub
+
+    <Fact>
     Public Sub AScanReportsExactlyTheSecuritiesThatPassTheFilter()
         SaveScanner("RSI[ CLOSE, 14 ] > 40", {"RSI", "RSI[ CLOSE, 14 ]"}, "No")
         Dim Results As frmScanResults = ScanFromNavigator()
