@@ -552,7 +552,7 @@ OUTAhere:
         Dim sMAPeriods As String = "25"
         Dim sMATp As String = "SIMPLE"
         Dim sFLD As String = "CLOSE"
-        Dim nDevation As String = "2"
+        Dim nDevation As String = "0.02"
         Dim sOTPTTyp As String = "Top"
 
         If PARAMTRS Is Nothing Then GoTo OUTAhere
@@ -568,8 +568,8 @@ OUTAhere:
                 Case 3 : sMAPeriods = CInt(Sct.Section)
                 Case 4 : sMATp = Sct.Section
                 ' Only a supplied fifth value is divided by 100: "5" gives 0.05, and "2.5" gives
-                ' CInt 2 and then 0.02. When no fifth value is given, the default "2" is not
-                ' divided and reaches CDbl as 2.0.
+                ' CInt 2 and then 0.02. When no fifth value is given, the default "0.02" already
+                ' holds that scaled value and reaches CDbl as 0.02.
                 Case 5 : nDevation = CInt(Sct.Section) : nDevation = nDevation / 100
             End Select
         Next
