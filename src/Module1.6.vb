@@ -198,7 +198,7 @@ Partial Module Module1
         While Not rst.EOF
             rst2 = New ADODB.Recordset
             SomeDate = rst.Fields("Date").value
-            rst2.Open("select * from MESSAGES where [Date] = #" & Format(SomeDate, "dd-MMM-yyyy") & "# and [Subject] = '" & SqlEscape(rst.Fields("Subject").value) & "'", oldcn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
+            rst2.Open("select * from MESSAGES where [Date] = #" & Format(SomeDate, "yyyy-MM-dd") & "# and [Subject] = '" & SqlEscape(rst.Fields("Subject").value) & "'", oldcn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             If rst2.EOF Then
                 rst2.Close()
                 PicFile = ""
@@ -226,7 +226,7 @@ Partial Module Module1
                 SomeDate = rst.Fields("Date").value
                 ' The local store keeps full local paths, not the server's file names. An empty
                 ' string means no attachment.
-                SQLInsert = "insert into MESSAGES ([Date], [Subject], [MSGText], [VisitURL], [PictureName], [RTFName]) values ( #" & Format(SomeDate, "dd-MMM-yyyy") & "#, '" & SqlEscape(rst.Fields("Subject").value) & "', '" & SqlEscape(rst.Fields("MSGText").value) & "', '" & SqlEscape(rst.Fields("VisitURL").value) & "', '" & SqlEscape(PicFile) & "', '" & SqlEscape(RTFFile) & "')"
+                SQLInsert = "insert into MESSAGES ([Date], [Subject], [MSGText], [VisitURL], [PictureName], [RTFName]) values ( #" & Format(SomeDate, "yyyy-MM-dd") & "#, '" & SqlEscape(rst.Fields("Subject").value) & "', '" & SqlEscape(rst.Fields("MSGText").value) & "', '" & SqlEscape(rst.Fields("VisitURL").value) & "', '" & SqlEscape(PicFile) & "', '" & SqlEscape(RTFFile) & "')"
                 oldcn.Execute(SQLInsert)
                 NewMessageArrived = True
             Else
@@ -249,7 +249,7 @@ Partial Module Module1
                 SomeDate = rst.Fields("Date").value
                 ' This lookup ignores UID, so a user message with the same date and subject as a
                 ' stored one is skipped.
-                rst2.Open("select * from MESSAGES where [Date] = #" & Format(SomeDate, "dd-MMM-yyyy") & "# and [Subject] = '" & SqlEscape(rst.Fields("Subject").value) & "'", oldcn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
+                rst2.Open("select * from MESSAGES where [Date] = #" & Format(SomeDate, "yyyy-MM-dd") & "# and [Subject] = '" & SqlEscape(rst.Fields("Subject").value) & "'", oldcn, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
                 If rst2.EOF Then
                     rst2.Close()
                     PicFile = ""
@@ -272,7 +272,7 @@ Partial Module Module1
                         End If
                     End If
                     SomeDate = rst.Fields("Date").value
-                    SQLInsert = "insert into MESSAGES ([Date], [Subject], [MSGText], [VisitURL], [PictureName], [RTFName]) values ( #" & Format(SomeDate, "dd-MMM-yyyy") & "#, '" & SqlEscape(rst.Fields("Subject").value) & "', '" & SqlEscape(rst.Fields("MSGText").value) & "', '" & SqlEscape(rst.Fields("VisitURL").value) & "', '" & SqlEscape(PicFile) & "', '" & SqlEscape(RTFFile) & "')"
+                    SQLInsert = "insert into MESSAGES ([Date], [Subject], [MSGText], [VisitURL], [PictureName], [RTFName]) values ( #" & Format(SomeDate, "yyyy-MM-dd") & "#, '" & SqlEscape(rst.Fields("Subject").value) & "', '" & SqlEscape(rst.Fields("MSGText").value) & "', '" & SqlEscape(rst.Fields("VisitURL").value) & "', '" & SqlEscape(PicFile) & "', '" & SqlEscape(RTFFile) & "')"
                     oldcn.Execute(SQLInsert)
                     NewMessageArrived = True
                 Else
