@@ -229,9 +229,9 @@ L0:
 
         Application.DoEvents()
 
-        Dim sValue As New StringBuilder(256)
+        Dim sValue As New StringBuilder(MAX_PATH)
         ' Layout files are kept in the system directory. The buffer holds up to 256 characters.
-        GetSystemDirectory(sValue, 256)
+        GetSystemDirectory(sValue, MAX_PATH)
 
         ApplicationRestart = False
 

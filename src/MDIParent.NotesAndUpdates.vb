@@ -36,8 +36,8 @@ Partial Public Class MDIParent
     End Sub
     Private Sub LoadStickyNotes()
         ReDim StickuNotesCounter(5000)
-        Dim sb As New System.Text.StringBuilder(256)
-        GetSystemDirectory(sb, 256)
+        Dim sb As New System.Text.StringBuilder(MAX_PATH)
+        GetSystemDirectory(sb, MAX_PATH)
         If Not My.Computer.FileSystem.DirectoryExists(sb.ToString & "\mcsn") Then Exit Sub
  
         Dim TMP As String
@@ -195,8 +195,8 @@ Partial Public Class MDIParent
         My.Application.DoEvents()
         If DGSecurityGroups.Rows.Count = 0 Then Exit Sub
         Dim MainFLR As String
-        Dim sb As New System.Text.StringBuilder(256)
-        GetSystemDirectory(sb, 256)
+        Dim sb As New System.Text.StringBuilder(MAX_PATH)
+        GetSystemDirectory(sb, MAX_PATH)
         MainFLR = (sb.ToString & "\mcg\" & DGSecurityGroups.Rows(Me.DGSecurityGroups.CurrentRow.Index).Cells(0).Value & ".g")
         With frmSelectSecurityFromGroup
             .GRPNameForViewing = DGSecurityGroups.Rows(Me.DGSecurityGroups.CurrentRow.Index).Cells(0).Value
@@ -207,8 +207,8 @@ Partial Public Class MDIParent
     Private Sub ScanGroupWithDSSNavigator()
         If DGSecurityGroups.Rows.Count = 0 Then Exit Sub
         Dim MainFLR As String
-        Dim sb As New System.Text.StringBuilder(256)
-        GetSystemDirectory(sb, 256)
+        Dim sb As New System.Text.StringBuilder(MAX_PATH)
+        GetSystemDirectory(sb, MAX_PATH)
         MainFLR = (sb.ToString & "\mcg\" & DGSecurityGroups.Rows(Me.DGSecurityGroups.CurrentRow.Index).Cells(0).Value & ".g")
         Dim FRM As New frmScanSecuritySettings
         With FRM

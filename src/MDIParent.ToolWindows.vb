@@ -209,9 +209,9 @@ Partial Public Class MDIParent
         My.Application.DoEvents()
         Dim rval As MsgBoxResult = MsgBox(" Do you want to Clear Favorite Securities List ?     ", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "VelriVia®")
         If rval = MsgBoxResult.Yes Then
-            Dim SystemDir As New StringBuilder(256)
+            Dim SystemDir As New StringBuilder(MAX_PATH)
             ' The buffer holds 256 characters, and the same length is passed to the call.
-            GetSystemDirectory(SystemDir, 256)
+            GetSystemDirectory(SystemDir, MAX_PATH)
             Dim TmpFileName As String = SystemDir.ToString & "\winmf.dat"
             If My.Computer.FileSystem.FileExists(TmpFileName) Then
                 My.Computer.FileSystem.DeleteFile(TmpFileName)
@@ -228,8 +228,8 @@ Partial Public Class MDIParent
         SendKeys.Send("{ESC}")
         My.Application.DoEvents()
 
-        Dim sSystemFolder As New StringBuilder(256)
-        GetSystemDirectory(sSystemFolder, 256)
+        Dim sSystemFolder As New StringBuilder(MAX_PATH)
+        GetSystemDirectory(sSystemFolder, MAX_PATH)
 
         Dim frmActive As frmShowChart = ActiveMdiChild
 
@@ -443,8 +443,8 @@ Partial Public Class MDIParent
         ' Set first, so code run during the steps below can tell that the application is shutting
         ' down.
         ApplicationIsClosing = True
-        Dim SystemDir As New StringBuilder(256)
-        GetSystemDirectory(SystemDir, 256)
+        Dim SystemDir As New StringBuilder(MAX_PATH)
+        GetSystemDirectory(SystemDir, MAX_PATH)
         ' When ApplicationRestart is set, the saved bar and tool-window layout files are neither
         ' deleted nor rewritten.
         If ApplicationRestart = False Then
@@ -507,8 +507,8 @@ Partial Public Class MDIParent
     End Sub
 
     Private Sub StatusBar1_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StatusBar1.DoubleClick
-        Dim SystemDir As New StringBuilder(256)
-        GetSystemDirectory(SystemDir, 256)
+        Dim SystemDir As New StringBuilder(MAX_PATH)
+        GetSystemDirectory(SystemDir, MAX_PATH)
         Dim TmpFileName As String = ""
 
         ' Deletes both sets of layout files, so the next start finds no saved bar or tool-window

@@ -102,9 +102,9 @@ Public Class frmAlert
 #End Region
 #Region "Save Alerts"
     Private Sub SaveAlerts()
-        Dim FilePath As New StringBuilder(256)
+        Dim FilePath As New StringBuilder(MAX_PATH)
         ' GetSystemDirectory fills the buffer up to its 256-character capacity.
-        GetSystemDirectory(FilePath, 256)
+        GetSystemDirectory(FilePath, MAX_PATH)
         Dim AlertsFileName As String = FilePath.ToString & "\winaltrs.dat"
 
         ' The file is rewritten from the grid on every save. An empty grid leaves an empty file.
@@ -162,8 +162,8 @@ Public Class frmAlert
         Me.BackColor = FormBackColorAsPerTheme
         My.Application.DoEvents()
         Me.DataGridView1.Rows.Clear()
-        Dim FilePath As New StringBuilder(256)
-        GetSystemDirectory(FilePath, 256)
+        Dim FilePath As New StringBuilder(MAX_PATH)
+        GetSystemDirectory(FilePath, MAX_PATH)
         Dim AlertsFileName As String = FilePath.ToString & "\winaltrs.dat"
 
         Dim dtenc As New Simple3Des("147852")

@@ -135,8 +135,8 @@ Public Class frmApplyToChart
     Private Sub ProcessEachRow()
         Dim DP As New Simple3Des("147852")
 
-        Dim pth As New System.Text.StringBuilder(256)
-        GetSystemDirectory(pth, 256)
+        Dim pth As New System.Text.StringBuilder(MAX_PATH)
+        GetSystemDirectory(pth, MAX_PATH)
 
         DataGridView1.Rows.Clear()
 
@@ -295,8 +295,8 @@ Public Class frmApplyToChart
 
         Dim Ctr As Integer
 
-        Dim pth As New System.Text.StringBuilder(256)
-        GetSystemDirectory(pth, 256)
+        Dim pth As New System.Text.StringBuilder(MAX_PATH)
+        GetSystemDirectory(pth, MAX_PATH)
 
         If My.Computer.FileSystem.DirectoryExists(pth.ToString & "\mcn") = False Then
             My.Computer.FileSystem.CreateDirectory(pth.ToString & "\mcn")

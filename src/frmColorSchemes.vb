@@ -19,8 +19,8 @@ Public Class frmColorSchemes
     Private Sub LoadColorScheme()
         cmbColorScheme.Items.Clear()
         Dim STemp As String, Path As String, sb As System.Text.StringBuilder
-        sb = New System.Text.StringBuilder(256)
-        Call GetSystemDirectory(sb, 256)  'getting sys dir to MCCS folder
+        sb = New System.Text.StringBuilder(MAX_PATH)
+        Call GetSystemDirectory(sb, MAX_PATH)  'getting sys dir to MCCS folder
         STemp = sb.ToString()
         Path = STemp & "\mccs"
 
@@ -75,8 +75,8 @@ Public Class frmColorSchemes
         If MsgBox(" Do you want to Delete Colour Scheme '" & cmbColorScheme.Text & "' ?     ", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "VelriVia®") = MsgBoxResult.No Then Exit Sub
 
         Dim Path As String, sb As System.Text.StringBuilder
-        sb = New System.Text.StringBuilder(256)
-        Call GetSystemDirectory(sb, 256)  'getting sys dir to MCCS folder
+        sb = New System.Text.StringBuilder(MAX_PATH)
+        Call GetSystemDirectory(sb, MAX_PATH)  'getting sys dir to MCCS folder
         ' Path must match the folder + name + ".cs" layout the list is built from.
         Path = sb.ToString() & "\mccs\" & cmbColorScheme.Text & ".cs"
 
@@ -97,8 +97,8 @@ Public Class frmColorSchemes
         SetColorScheme(cmbColorScheme.Text)
 
         Dim Path As String, sb As System.Text.StringBuilder
-        sb = New System.Text.StringBuilder(256)
-        Call GetSystemDirectory(sb, 256)  'getting sys dir to MCCS folder
+        sb = New System.Text.StringBuilder(MAX_PATH)
+        Call GetSystemDirectory(sb, MAX_PATH)  'getting sys dir to MCCS folder
         Path = sb.ToString() & "\mccs\" & cmbColorScheme.Text & ".cs"
         Call LoadColourScheme(Path)
 

@@ -37,10 +37,10 @@ Public Class frmColours
             Dim CurrentForm As frmShowChart
 
             txtName.ReadOnly = True
-            Dim ThisForm As New System.Text.StringBuilder(256)
+            Dim ThisForm As New System.Text.StringBuilder(MAX_PATH)
             Dim MCIsPath As String
 
-            GetSystemDirectory(ThisForm, 256)
+            GetSystemDirectory(ThisForm, MAX_PATH)
             MCIsPath = ThisForm.ToString & "\mccs\" & txtName.Text & ".cs"
 
             LoadColourScheme(MCIsPath)
@@ -237,7 +237,7 @@ Public Class frmColours
 
         Dim NewScheme As String
         Dim MCIsPath As String
-        Dim ThisForm As New System.Text.StringBuilder(256)
+        Dim ThisForm As New System.Text.StringBuilder(MAX_PATH)
 
         Dim colUp As Integer
         Dim colBarUp As Integer
@@ -252,7 +252,7 @@ Public Class frmColours
         Dim HorizontalSeparatorColour As Integer
 
 
-        GetSystemDirectory(ThisForm, 256)
+        GetSystemDirectory(ThisForm, MAX_PATH)
         MCIsPath = ThisForm.ToString & "\mccs"
 
         ' The mccs folder is created on first save so the scheme file has somewhere to go.

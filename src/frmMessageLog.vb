@@ -17,12 +17,12 @@ Public Class frmMessageLog
         cmdDelete.Visible = True
         cmdCheckForNew.Location = New Point(200, 223)
 
-        Dim sysPath As New StringBuilder(256)
+        Dim sysPath As New StringBuilder(MAX_PATH)
         Dim cn As ADODB.Connection
         Dim rs As ADODB.Recordset
         Dim strPath As String
         Dim MFolder As Integer
-        GetSystemDirectory(sysPath, 256)
+        GetSystemDirectory(sysPath, MAX_PATH)
         cn = New ADODB.Connection
         strPath = sysPath.ToString & "\winmcm.dat"
         ' If the database file is absent, the grid stays empty and the empty-state panel is shown.
@@ -110,12 +110,12 @@ Public Class frmMessageLog
         If MsgBox(" Do you really want to Delete this Message ?        ", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "VelriVia®") = MsgBoxResult.No Then
             Exit Sub
         Else
-            Dim sysPath2 As New StringBuilder(256)
+            Dim sysPath2 As New StringBuilder(MAX_PATH)
             Dim rs As ADODB.Recordset
             Dim cn As ADODB.Connection
             Dim strPath As String
             Dim llDate As String
-            GetSystemDirectory(sysPath2, 256)
+            GetSystemDirectory(sysPath2, MAX_PATH)
             cn = New ADODB.Connection
             strPath = sysPath2.ToString & "\winmcm.dat"
             cn.CursorLocation = ADODB.CursorLocationEnum.adUseServer
@@ -248,8 +248,8 @@ Public Class frmMessageLog
         DataGridView1.Rows(DataGridView1.CurrentRow.Index).Cells(0).Value = pctMailSeen.BackgroundImage
         DataGridView1.Rows(DataGridView1.CurrentRow.Index).Cells("IsRead").Value = True
         cmdDelete.Visible = True
-        Dim sysPath As New StringBuilder(256)
-        GetSystemDirectory(sysPath, 256)
+        Dim sysPath As New StringBuilder(MAX_PATH)
+        GetSystemDirectory(sysPath, MAX_PATH)
         Dim cn As ADODB.Connection
         cn = New ADODB.Connection
         Dim strPath As String

@@ -168,8 +168,8 @@ Partial Public Class frmScanParameters
 
         Dim IsQTW As Boolean = False
 
-        Dim sb As StringBuilder = New StringBuilder(256)
-        Call GetSystemDirectory(sb, 256)
+        Dim sb As StringBuilder = New StringBuilder(MAX_PATH)
+        Call GetSystemDirectory(sb, MAX_PATH)
         If Not My.Computer.FileSystem.DirectoryExists(sb.ToString & "\mcn") Then
             My.Computer.FileSystem.CreateDirectory(sb.ToString & "\mcn")
         End If

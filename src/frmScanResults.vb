@@ -56,9 +56,9 @@ Public Class frmScanResults
 
             Dim sds As Simple3Des
 
-            Dim SystemPath As New Text.StringBuilder(256)
+            Dim SystemPath As New Text.StringBuilder(MAX_PATH)
 
-            GetSystemDirectory(SystemPath, 256)
+            GetSystemDirectory(SystemPath, MAX_PATH)
 
             ' GetFiles throws on a missing folder, so the folder is created first.
             If Not My.Computer.FileSystem.DirectoryExists(SystemPath.ToString & "\mcn") Then
@@ -794,9 +794,9 @@ err1:
             Symbol = ""
             FILE = ""
 
-            SystemPath = New Text.StringBuilder(256)
+            SystemPath = New Text.StringBuilder(MAX_PATH)
 
-            GetSystemDirectory(SystemPath, 256)
+            GetSystemDirectory(SystemPath, MAX_PATH)
 
             FLFLNM = SystemPath.ToString & "\mcg"
 

@@ -476,9 +476,9 @@ Public Class frmSearchSecurity
             i1 = ""
 
 
-            sb1 = New System.Text.StringBuilder(256)
+            sb1 = New System.Text.StringBuilder(MAX_PATH)
 
-            GetSystemDirectory(sb1, 256)
+            GetSystemDirectory(sb1, MAX_PATH)
 
             commonfolder = sb1.ToString + "\mcg"
 

@@ -60,8 +60,8 @@ Public Class frmSecurityOpenOptions
 
     End Sub
     Private Sub LoadColorScheme()
-        Dim build As New StringBuilder(256)
-        GetSystemDirectory(build, 256)
+        Dim build As New StringBuilder(MAX_PATH)
+        GetSystemDirectory(build, MAX_PATH)
         Dim path As String = build.ToString() & "\mccs"
         If Not My.Computer.FileSystem.DirectoryExists(path) Then My.Computer.FileSystem.CreateDirectory(path)
         Dim a As String

@@ -58,8 +58,8 @@ Public Class frmSelectSecurityFromGroup
         Dim secName, secSymbol, FileName, MCG As String
         Dim myDES As Simple3Des
 
-        Dim TXTVAL As New System.Text.StringBuilder(256)
-        GetSystemDirectory(TXTVAL, 256)
+        Dim TXTVAL As New System.Text.StringBuilder(MAX_PATH)
+        GetSystemDirectory(TXTVAL, MAX_PATH)
         ' The group file is <system directory>\mcg\<group name>.g. For example, a system directory
         ' of C:\Windows\system32 and the group Banks give C:\Windows\system32\mcg\Banks.g.
         ' cmdDSSNavigatorScanner_Click builds the same path, so keep the two in step.
@@ -389,8 +389,8 @@ Public Class frmSelectSecurityFromGroup
 
     Private Sub cmdDSSNavigatorScanner_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDSSNavigatorScanner.Click
         Dim MCG As String
-        Dim TXTVAL As New System.Text.StringBuilder(256)
-        GetSystemDirectory(TXTVAL, 256)
+        Dim TXTVAL As New System.Text.StringBuilder(MAX_PATH)
+        GetSystemDirectory(TXTVAL, MAX_PATH)
         MCG = TXTVAL.ToString & "\mcg\" & cmbGroup.Text & ".g"
 
         Dim newScanderMDIChild As New frmScanSecuritySettings

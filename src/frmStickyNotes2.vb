@@ -17,8 +17,8 @@ Public Class frmStickyNotes2
     End Sub
 
     Private Sub SaveNote(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim sb As New System.Text.StringBuilder(256)
-        GetSystemDirectory(sb, 256)
+        Dim sb As New System.Text.StringBuilder(MAX_PATH)
+        GetSystemDirectory(sb, MAX_PATH)
         If Trim(RichTextBox1.Text) <> "" Then
             My.Computer.FileSystem.CreateDirectory(sb.ToString & "\mcsn")
             RichTextBox1.SaveFile(sb.ToString & "\mcsn\" & Me.Name, RichTextBoxStreamType.RichText)

@@ -32,11 +32,11 @@ Public Class frmTemplateName
         Else
             Dim box4 As frmShowChart
             Dim PulseFileSizeBlank As Boolean = False
-            Dim SysPathN As New System.Text.StringBuilder(256)
+            Dim SysPathN As New System.Text.StringBuilder(MAX_PATH)
 
             ' Templates live in an "mct" folder under the Windows system directory, which is read
             ' into a 256-character buffer.
-            GetSystemDirectory(SysPathN, 256)  'Get the System Path
+            GetSystemDirectory(SysPathN, MAX_PATH)  'Get the System Path
 
             If My.Computer.FileSystem.DirectoryExists(SysPathN.ToString & "\mct") = False Then
                 My.Computer.FileSystem.CreateDirectory(SysPathN.ToString & "\mct")

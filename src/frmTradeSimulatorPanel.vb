@@ -40,8 +40,8 @@ Public Class frmTradeSimulatorPanel
     Private Sub SearchInDirectories(ByVal subDirs As DirectoryInfo())
         Dim subDir As DirectoryInfo
         Dim childDirs As DirectoryInfo()
-        Dim srrB As New System.Text.StringBuilder(256)
-        GetSystemDirectory(srrB, 256)
+        Dim srrB As New System.Text.StringBuilder(MAX_PATH)
+        GetSystemDirectory(srrB, MAX_PATH)
 
         ' Child folders are searched before their parent, and the three excluded names skip only
         ' that folder, not its subfolders.

@@ -53,9 +53,9 @@ Public Class frmUpdateSecurities
             ReDim ColShowYN(10)
             ReDim ColArray(10)
 
-            Dim pu As System.Text.StringBuilder = New System.Text.StringBuilder(256)
+            Dim pu As System.Text.StringBuilder = New System.Text.StringBuilder(MAX_PATH)
             ' The mcn, mcnr and mcns folders all sit under the system directory returned here.
-            GetSystemDirectory(pu, 256)
+            GetSystemDirectory(pu, MAX_PATH)
             If My.Computer.FileSystem.DirectoryExists(pu.ToString & "\mcn") = False Then
                 My.Computer.FileSystem.CreateDirectory(pu.ToString & "\mcn")
             End If
@@ -237,8 +237,8 @@ Public Class frmUpdateSecurities
     ''' processed themselves, but their subfolders still are.
     ''' </summary>
     Private Sub SearchInDirectories(ByVal subDirs() As System.IO.DirectoryInfo)
-        Dim pu As System.Text.StringBuilder = New System.Text.StringBuilder(256)
-        GetSystemDirectory(pu, 256)
+        Dim pu As System.Text.StringBuilder = New System.Text.StringBuilder(MAX_PATH)
+        GetSystemDirectory(pu, MAX_PATH)
 
         For Each subDir As System.IO.DirectoryInfo In subDirs
             Dim subD As System.IO.DirectoryInfo() = subDir.GetDirectories()
@@ -411,8 +411,8 @@ Public Class frmUpdateSecurities
     ''' </summary>
     Private Sub ProcessEachRow()
         Dim D3 As New Simple3Des("147852")
-        Dim pu As System.Text.StringBuilder = New System.Text.StringBuilder(256)
-        GetSystemDirectory(pu, 256)
+        Dim pu As System.Text.StringBuilder = New System.Text.StringBuilder(MAX_PATH)
+        GetSystemDirectory(pu, MAX_PATH)
 
         frmScanSecuritiesSelected.DataGridView1.Rows.Clear()
 
