@@ -199,7 +199,6 @@ Namespace ADODB
         Friend Rows As New List(Of Object())
         Friend Position As Integer
         Private ReadOnly m_Fields As Fields
-        Private IsOpen As Boolean
 
         Public Sub New()
             m_Fields = New Fields(Me)
@@ -219,12 +218,12 @@ Namespace ADODB
                     Rows.Add(row)
                 End While
             End Using
-            IsOpen = True
         End Sub
 
+        ''' <summary>Open while it holds the columns of a query; a command that returns no rows leaves it closed, as in ADO.</summary>
         Public ReadOnly Property State As Integer
             Get
-                Return If(IsOpen, ObjectStateEnum.adStateOpen, ObjectStateEnum.adStateClosed)
+                Return If(Names.Count > 0, ObjectStateEnum.adStateOpen, ObjectStateEnum.adStateClosed)
             End Get
         End Property
 
@@ -252,7 +251,6 @@ Namespace ADODB
             Names.Clear()
             Rows.Clear()
             Position = 0
-            IsOpen = False
         End Sub
     End Class
 
