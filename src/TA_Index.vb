@@ -86,9 +86,9 @@
       
       Data.MovePrevious()
       
-      ' If a window has no rising bar or no falling bar, nothing is written. That bar keeps its
-      ' initialized value rather than 100 or 0.
-      If (m_PositiveMoneyFlow <> 0 And m_NegativeMoneyFlow <> 0) Then
+      ' A window with no falling bar divides by 0, giving an infinite ratio and an index of 100;
+      ' one with no rising bar gives 0. A window with neither writes nothing.
+      If (m_PositiveMoneyFlow <> 0 Or m_NegativeMoneyFlow <> 0) Then
       
         m_MoneyFlowRatio = m_PositiveMoneyFlow / m_NegativeMoneyFlow
         ' Example: a positive flow of 300 and a negative flow of 100 give a ratio of 3, so the
@@ -415,10 +415,8 @@ ErrorHandler:
     m_LossAvgTotal = m_LossAvgTotal / Periods
     m_AD.setValue(Data.getPosition, m_LossAvgTotal)
 
-    ' With no losses the divisor becomes the gain average, so the ratio is 1 and RSI is 50. With
-    ' no gains the ratio is 0 and RSI is 0.
-    If m_LossAvgTotal = 0 Then m_LossAvgTotal = m_GainAvgTotal
-
+    ' With no losses the ratio is infinite and RSI is 100. With no gains the ratio is 0 and RSI
+    ' is 0.
     If m_GainAvgTotal = 0 Then
       m_Relative = 0
     Else
@@ -463,8 +461,6 @@ ErrorHandler:
       m_LossAvgTotal = ((m_AD.getValue(Data.getPosition - 1) * (Periods - 1)) + m_Loss) / Periods
       m_AU.setValue(Data.getPosition, m_GainAvgTotal)
       m_AD.setValue(Data.getPosition, m_LossAvgTotal)
-
-      If m_LossAvgTotal = 0 Then m_LossAvgTotal = m_GainAvgTotal
 
       If m_GainAvgTotal = 0 Then
         m_Relative = 0
@@ -1156,8 +1152,9 @@ ErrorHandler:
     
     For i = Periods * 2 To m_RecordCount
       m_TotalDeviation = 0.0
-      For j = i - Periods To i
-        m_MeanDeviation = Math.Abs(TypicalPriceResult.getField("TP").getValue(j) - TypicalPriceSMAResult.getField("TPMA").getValue(j))
+      ' The mean deviation takes the Periods bars of the window from this bar's average.
+      For j = i - Periods + 1 To i
+        m_MeanDeviation = Math.Abs(TypicalPriceResult.getField("TP").getValue(j) - TypicalPriceSMAResult.getField("TPMA").getValue(i))
         m_TotalDeviation = m_TotalDeviation + m_MeanDeviation
       Next
       m_TotalDeviation = m_TotalDeviation / Periods
@@ -1204,10 +1201,9 @@ ErrorHandler:
   ' Need to standardize the data
    For iCounter = 2 To m_RecordCount
     
-     ' Dividing the natural log by 2.30258509299405, which is ln 10, gives the base-10 log of the
-     ' price ratio. Example: 110 over 100 gives about 0.0414. A zero or negative price gives
-     ' -infinity or NaN rather than an error. Bar 1 gets no change.
-     m_PriceChange = Math.Log(Source.getValue(iCounter) / Source.getValue(iCounter - 1)) / 2.30258509299405
+     ' The natural log of the price ratio. Example: 110 over 100 gives about 0.0953. A zero or
+     ' negative price gives -infinity or NaN rather than an error. Bar 1 gets no change.
+     m_PriceChange = Math.Log(Source.getValue(iCounter) / Source.getValue(iCounter - 1))
      m_HistoricalVolatility.setValue(iCounter, m_PriceChange)
 
    Next

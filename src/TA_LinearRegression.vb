@@ -50,8 +50,8 @@ Public Class TA_LinearRegression
             For i = 1 To PeriodCount
                 SumX += i
                 SumY += vals(i)
-                ' i * i is Short arithmetic, so Periods above 181 overflows (182 * 182 = 33124).
-                SumX2 += i * i
+                ' Squared as a Double: Short arithmetic would overflow from 182 (182 * 182 = 33124).
+                SumX2 += CDbl(i) * i
                 SumY2 += vals(i) * vals(i)
                 SumXY += vals(i) * i
             Next i

@@ -47,6 +47,26 @@ Public Class EngineTests
     End Sub
 
     <Fact>
+    Public Sub AWindowThatOnlyRisesReadsOneHundred()
+        Dim Rising As TA_Database = OpenBars("10;11;9;10", "11;12;10;11", "12;13;11;12", "13;14;12;13")
+        Assert.Equal(100, New TA_Index().RelativeStrengthIndex(Rising, Rising.getRecordset.getField("Close"), 2, "RSI").getValue("RSI", 4), 6)
+        Assert.Equal(100, New TA_Index().MoneyFlowIndex(Rising, Rising.getRecordset, 2, "MFI").getValue("MFI", 4), 6)
+    End Sub
+
+    <Fact>
+    Public Sub CommodityChannelIndexMeasuresTheWindowFromItsOwnAverage()
+        ' Bar 6: typical prices 14, 13, 16 average 14.33 with a mean deviation of 1.11.
+        Assert.Equal(100, New TA_Index().CommodityChannelIndex(Db, Db.getRecordset, 3, "CCI").getValue("CCI", 6), 6)
+    End Sub
+
+    <Fact>
+    Public Sub HistoricalVolatilityTakesNaturalLogChanges()
+        ' Closes 100, 110, 100: the changes ln 1.1 and -ln 1.1 have a deviation of ln 1.1.
+        Dim Swing As TA_Database = OpenBars("100;101;99;100", "110;111;109;110", "100;101;99;100")
+        Assert.Equal(Math.Log(1.1), New TA_Index().HistoricalVolatility(Swing, Swing.getRecordset.getField("Close"), 2, 1, 1, "HV").getValue("HV", 3), 6)
+    End Sub
+
+    <Fact>
     Public Sub MacdIsTheShortEmaLessTheLongEma()
         ' EMA(2) runs 11, 11, 13, 13, 15 from bar 2; EMA(5) is 12 and then 13.33.
         Dim macd As TA_RecordSet = New TA_Oscillator().MACD(Db, Db.getRecordset, 4, 2, 5, "MA")
@@ -66,6 +86,9 @@ Public Class EngineTests
         ' Closes 10, 12, 11, 14 against 1 to 4: slope 5.5 / 5, end point 11.75 + 1.5 x 1.1.
         Assert.Equal(1.1, New TA_LinearRegression().Regression(Db, Close, 4, "Slope").getValue("Slope", 4), 6)
         Assert.Equal(13.4, New TA_MovingAverage().TimeSeriesMovingAverage(Db, Close, 4, "TS").getValue("TS", 4), 6)
+        ' A 200-bar window of closes 1 to 200.
+        Dim Line As TA_Database = OpenBars(Enumerable.Range(1, 200).Select(Function(i) i & ";" & i + 1 & ";" & i - 1 & ";" & i).ToArray)
+        Assert.Equal(1, New TA_LinearRegression().Regression(Line, Line.getRecordset.getField("Close"), 200, "Slope").getValue("Slope", 200), 6)
     End Sub
 
     <Fact>
