@@ -15,13 +15,13 @@ Public Class frmGroupName
     End Sub
 
     Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSave.Click
-        ' Set before the check, so a rejected empty name still leaves "S".
-        SaveCancel = "S"
+        ' Set after the check, so a rejected empty name leaves SaveCancel unchanged.
         If txtGroupName.Text = "" Then
             MsgBox(" Security Group Name Required     ", vbExclamation, "VelriVia®")
             txtGroupName.Focus()
             Exit Sub
         End If
+        SaveCancel = "S"
         Me.Close()
         My.Application.DoEvents()
     End Sub

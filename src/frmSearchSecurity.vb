@@ -468,7 +468,7 @@ Public Class frmSearchSecurity
                 StrSaveCancel = .SaveCancel
                 .Close()
             End With
-            If StrSaveCancel = "C" Then
+            If StrSaveCancel <> "S" Then
                 Exit Sub
             End If
             c8 = ""

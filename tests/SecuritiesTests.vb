@@ -168,6 +168,10 @@ Public Class SecuritiesTests
 
     ''' <summary>Every sample security found by the search and saved as the group Name.</summary>
     Private Sub SaveAsGroup(ByVal Name As String, ParamArray Answers() As Object)
+        SaveAsGroup(Sub(f As Form) GroupName(f, Name, "Save"), Answers)
+    End Sub
+
+    Private Sub SaveAsGroup(ByVal NameStep As Action(Of Form), ParamArray Answers() As Object)
         Answering(Sub() Main.SearchToolStripMenuItem.PerformClick(),
                   New Object() {CType(Sub(f As Form)
                              Dim search As frmSearchSecurity = CType(f, frmSearchSecurity)
@@ -175,8 +179,7 @@ Public Class SecuritiesTests
                              search.cmdSearch.PerformClick()
                              search.btnSaveAsGroup.PerformClick()
                              search.cmdCancel.PerformClick()
-                         End Sub, Action(Of Form)),
-                   CType(Sub(f As Form) GroupName(f, Name, "Save"), Action(Of Form))}.Concat(Answers).ToArray)
+                         End Sub, Action(Of Form)), NameStep}.Concat(Answers).ToArray)
     End Sub
 
     Private Sub GroupName(ByVal f As Form, ByVal Name As String, ByVal Button As String)
@@ -209,6 +212,14 @@ Public Class SecuritiesTests
     <Fact>
     Public Sub AnExistingGroupNameIsAskedToBeOverwritten()
         SaveAsGroup("All")
+        ' An empty name is refused; the window then closed by its title bar saves nothing.
+        SaveAsGroup(Sub(f As Form)
+                        GroupName(f, "", "Save")
+                        f.Close()
+                    End Sub, "OK")
+        Assert.Equal({" Security Group Name Required     "}, Messages)
+        Assert.Equal({"All.g"}, Directory.GetFiles(Path.Combine(Sys, "mcg")).Select(Function(f) Path.GetFileName(f)))
+
         File.WriteAllText(Path.Combine(Sys, "mcg\All.g"), "kept" & vbCrLf)
         SaveAsGroup("All", "No", Sub(f As Form) GroupName(f, "", "Cancel"))
 
