@@ -545,9 +545,11 @@ UpdateChart_Error:
             TemporalMinValue = .GetValue(sSymbol & ".low", .RecordCount)
             TemporalStopLoss = .GetObjectEndValue(STOCKCHARTXLib.ObjectType.ObjectType_Trendline, "SLLvl")
             Application.DoEvents()
-            ' The stop-loss fires only when its level lies strictly between the new candle's low
-            ' and high; a level exactly equal to the low or high does not trigger it.
-            If TemporalStopLoss > TemporalMinValue And TemporalStopLoss < TemporalMaxValue Then
+            ' A buy's stop-loss fires when the new candle's low goes below it and a short's when
+            ' its high goes above it, so a candle that opens beyond the level triggers it too; a
+            ' level exactly equal to the low or high does not. With no stop-loss line the level
+            ' reads 0.
+            If (GameStatus = "BUY" And TemporalStopLoss > TemporalMinValue) Or (GameStatus = "SHORT" And TemporalStopLoss > 0 And TemporalStopLoss < TemporalMaxValue) Then
                 ' The flag is True only for the duration of this exit call, so btnExit_Click
                 ' closes the trade at the stop-loss level instead of the typical price.
                 GameStopLossTriggered = True
@@ -570,7 +572,7 @@ UpdateChart_Error:
         Dim ASL As String
         Dim SDT, EDT As Long
         Dim XPixel, YPixel As Single
-        Dim BULvl As Integer
+        Dim BULvl As Double
 
         With VelriVia
             'Add buy indicator
@@ -580,8 +582,9 @@ UpdateChart_Error:
 
 
             '************************************************
+            ' The entry is the typical price rounded to 2 decimals.
             BULvl = Math.Round((.GetValue(sSymbol & ".high", .RecordCount) + .GetValue(sSymbol & ".low", _
-               .RecordCount) + .GetValue(sSymbol & ".close", .RecordCount)) / 3)
+               .RecordCount) + .GetValue(sSymbol & ".close", .RecordCount)) / 3, 2)
 
             ASL = "BLvl" & System.DateTime.Now
 
@@ -625,7 +628,7 @@ UpdateChart_Error:
         Dim ASL As String
         Dim SDT, EDT As Long
         Dim XPixel, YPixel As Single
-        Dim SHRlvl As Integer
+        Dim SHRlvl As Double
 
         Application.DoEvents()
         If GameLastRecord = False Then
@@ -654,7 +657,7 @@ UpdateChart_Error:
 
                 '****
                 SHRlvl = Math.Round((.GetValue(sSymbol & ".high", .RecordCount) + .GetValue(sSymbol & ".low", _
-                   .RecordCount) + .GetValue(sSymbol & ".close", .RecordCount)) / 3)
+                   .RecordCount) + .GetValue(sSymbol & ".close", .RecordCount)) / 3, 2)
                 ASL = "SLvl" & System.DateTime.Now
                 Application.DoEvents()
                 .DrawTrendLine(SDT, SHRlvl, -50, SHRlvl, .RecordCount + 500, ASL)

@@ -64,11 +64,12 @@ Public Class RemainingJobsTests
         Assert.Equal("TRADE-SIMULATOR (Daily)", chart.Text)
 
         With chart.VelriVia
-            ' BUY opens on the next bar, at its typical price rounded.
+            ' BUY opens on the next bar, at its typical price rounded to 2 decimals.
             Dim bars As Integer = .RecordCount
             chart.btnBuy.PerformClick()
             Assert.Equal(bars + 1, .RecordCount)
-            Dim entry As Double = Math.Round((.GetValue("TS.high", .RecordCount) + .GetValue("TS.low", .RecordCount) + .GetValue("TS.close", .RecordCount)) / 3)
+            Dim typical = Function() Math.Round((.GetValue("TS.high", .RecordCount) + .GetValue("TS.low", .RecordCount) + .GetValue("TS.close", .RecordCount)) / 3, 2)
+            Dim entry As Double = typical()
             Assert.Equal(entry, .GetObjectEndValue(ObjectType.ObjectType_Trendline, chart.GameLineName))
             chart.btnNextCandle.PerformClick()
             Assert.Equal(FormatNumber(.GetValue("TS.close", .RecordCount) - entry, 2, TriState.False, TriState.False, TriState.False), panel.lblProfitLoss.Text)
@@ -94,6 +95,14 @@ Public Class RemainingJobsTests
             Assert.Equal("", chart.GameStatus)
             Assert.Equal(0, .GetObjectEndValue(ObjectType.ObjectType_Trendline, "SLLvl"))
             Assert.True(chart.btnBuy.Visible)
+
+            ' SHORT opens the same way; a next candle wholly beyond its stop-loss closes it.
+            chart.btnShort.PerformClick()
+            Assert.Equal(typical(), .GetObjectEndValue(ObjectType.ObjectType_Trendline, chart.GameLineName))
+            chart.btnStopLoss.PerformClick()
+            .SetObjectPosition(ObjectType.ObjectType_Trendline, "SLLvl", -50, 0.01, .RecordCount + 500, 0.01)
+            chart.btnNextCandle.PerformClick()
+            Assert.Equal("", chart.GameStatus)
         End With
     End Sub
 
