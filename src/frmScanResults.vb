@@ -664,6 +664,15 @@ Public Class frmScanResults
         End If
 
     End Sub
+    ''' <summary>
+    ''' A value as one CSV field: in quotes, with its quotes doubled, when it holds a comma or a
+    ''' quote, so "Tata Motors, DVR" stays one column.
+    ''' </summary>
+    Private Shared Function CSVField(ByVal Value As Object) As String
+        Dim Text As String = "" & Value
+        If InStr(Text, ",") = 0 And InStr(Text, """") = 0 Then Return Text
+        Return """" & Replace(Text, """", """""") & """"
+    End Function
     Private Function XportSingle(ByRef FLNM As String) As Boolean
 
         ' Any earlier export with the same name is replaced.
@@ -702,11 +711,11 @@ Public Class frmScanResults
             If DataGridView1.Columns(i).Visible Then
                 If strDTA = "" Then
 
-                    strDTA = (DataGridView1.Columns(i).HeaderText)
+                    strDTA = CSVField(DataGridView1.Columns(i).HeaderText)
 
                 Else
 
-                    strDTA = (strDTA & "," & DataGridView1.Columns(i).HeaderText)
+                    strDTA = (strDTA & "," & CSVField(DataGridView1.Columns(i).HeaderText))
 
                 End If
             End If
@@ -725,11 +734,11 @@ Public Class frmScanResults
                 If DataGridView1.Columns(i).Visible Then
                     If strDTA = "" Then
 
-                        strDTA = (DataGridView1.Rows(j).Cells(i).Value)
+                        strDTA = CSVField(DataGridView1.Rows(j).Cells(i).Value)
 
                     Else
 
-                        strDTA = (strDTA & "," & DataGridView1.Rows(j).Cells(i).Value)
+                        strDTA = (strDTA & "," & CSVField(DataGridView1.Rows(j).Cells(i).Value))
 
                     End If
                 End If
@@ -784,7 +793,7 @@ err1:
 
                 oldColHeader = .txtGroupName.Text
 
-                If .SaveCancel = "C" Then .Close() : Exit Sub
+                If .SaveCancel <> "S" Then .Close() : Exit Sub
 
                 .Close()
 

@@ -34,10 +34,18 @@ Partial Module mdlEvaluate
         i = InStr(1, Exp, "|")
         If i = 0 Then Exit Function
         j = InStr(i + 1, Exp, "|")
-        t = Mid(Exp, i + 1, j - i - 1)
+        ' A bar after an operator, "(" or another bar opens a nested pair. The first bar after a
+        ' value closes the innermost pair, which opens at the last bar before it.
+        Do While j > 0 AndAlso InStr("+-*/^(|", Mid(Exp, j - 1, 1)) > 0
+            j = InStr(j + 1, Exp, "|")
+        Loop
+        Dim k As Integer = InStrRev(Exp, "|", j - 1)
+        t = Mid(Exp, k + 1, j - k - 1)
         t = Parse(t)
-        ' Only the first bar pair is replaced; "2*|-3|" gives "2*3".
-        Abso = Mid(Exp, 1, i - 1) & Math.Abs(CDbl(t)) & Mid(Exp, j + 1)
+        ' Only the first bar pair is replaced; "2*|-3|" gives "2*3". An outer pair left around a
+        ' nested one is then worked the same way, so "||-2|-5|" gives 3.
+        Abso = Mid(Exp, 1, k - 1) & Math.Abs(CDbl(t)) & Mid(Exp, j + 1)
+        If k > i Then Abso = mdlEvaluate.Abso(Abso)
     End Function
 
 End Module

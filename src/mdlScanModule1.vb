@@ -731,7 +731,9 @@ OUTAhere:
 OUTAhere:
         Dim rsCA As TA_RecordSet = mdlEvaluate.CreateArray(sFLD)
         Dim MAType As Integer = GetMAType(sMATp)
-        rs = ind.RainbowOscillator(ScanDB, ScanrsOHLCV, CInt(Periods), MAType, "Result")
+        ' RainbowOscillator reads the series from a field named Close.
+        rsCA.getField("Result").setName("Close")
+        rs = ind.RainbowOscillator(ScanDB, rsCA, CInt(Periods), MAType, "Result")
         Return rs
     End Function
     Public Function f_RSI(ByVal PARAMTRS As String) As TA_RecordSet

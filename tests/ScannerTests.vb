@@ -124,21 +124,36 @@ Public Class ScannerTests
         Assert.Empty(ScannerFiles)
     End Sub
 
-    <Fact>
-    Public Sub AnIndicatorWithTinyValuesIsEvaluatedOnEveryBar()
-        ' INFY's money flow passes close to zero (about -1.75E-05 on bar 233).
+    ' Sets the formula engine up on INFY's daily bars, as a scan does for each security.
+    Private Shared Sub EvaluateOnInfy()
         ScanDB = PriceDataTests.LoadSample("NSE", "INFY", "D")
         ScanrsOHLCV = ScanDB.getRecordset
         ColArray = New TA_RecordSet(10) {}
         FRSTTM = True
         ARRNumber = 0
         ErrorFoundInExpression = False
+    End Sub
+
+    <Fact>
+    Public Sub AnIndicatorWithTinyValuesIsEvaluatedOnEveryBar()
+        ' INFY's money flow passes close to zero (about -1.75E-05 on bar 233).
+        EvaluateOnInfy()
         Parse("°°ARR[CMF[ 21 ] * 100]")
         Assert.False(ErrorFoundInExpression)
         Dim CMF As TA_RecordSet = New TA_Index().ChaikinMoneyFlow(ScanDB, ScanrsOHLCV, 21, "CMF")
         For Each Bar As Integer In {233, 1575}
             Assert.Equal(CMF.getValue("CMF", Bar) * 100, ReturnArray.getValue("Result", Bar), 9)
         Next
+    End Sub
+
+    <Fact>
+    Public Sub TheRainbowOscillatorWorksOnTheFieldItIsGiven()
+        EvaluateOnInfy()
+        Parse("°°ARR[RAINBOWOSC[ OPEN, SIMPLE, 2 ]]")
+        Assert.False(ErrorFoundInExpression)
+        ' With 2 levels, one 2-bar average: (open - average) / 2, a quarter of the change in the open.
+        Dim Open As TA_Field = ScanrsOHLCV.getField("Open")
+        Assert.Equal((Open.getValue(1575) - Open.getValue(1574)) / 4, ReturnArray.getValue("Result", 1575), 9)
     End Sub
 
     <Fact>
@@ -150,6 +165,8 @@ Public Class ScannerTests
         Assert.Equal(9.0, Parse("10-3+2"), 9)
         Assert.Equal(0.5, Parse("2^-1"), 9)
         Assert.Equal(3.0, Parse("1/100000*300000"), 9)
+        ' An absolute value nested in another.
+        Assert.Equal(3.0, Parse("||-2|-5|"), 9)
         Assert.False(ErrorFoundInExpression)
     End Sub
 
@@ -183,7 +200,7 @@ Public Class ScannerTests
 
     <Fact>
     Public Sub TheResultsAreExportedToCsvWithTheirHeading()
-        SaveScanner("RSI[ CLOSE, 14 ] < 30", {"RSI", "RSI[ CLOSE, 14 ]"}, "No")
+        SaveScanner("RSI[ CLOSE, 14 ] < 30", {"RSI, 14", "RSI[ CLOSE, 14 ]"}, "No")
         Dim Results As frmScanResults = ScanFromNavigator()
         Dim Target As String = Path.Combine(Sys, "export")
         Directory.CreateDirectory(Target)
@@ -194,8 +211,9 @@ Public Class ScannerTests
         Dim FileName As String = "Check - Daily - " & Results.txtCreatedOn.Text.Replace("/", "-").Replace(":", "-") & ".csv"
         Assert.Equal(FileName, Path.GetFileName(CSV))
         Assert.Equal({" '" & FileName & "' Saved at '" & Target & "'       "}, Messages)
-        ' The heading, a blank line, the visible columns (the Filler column last) and one row each.
-        Assert.Equal({"Name,Check", "Periodicity,Daily", "Created On," & Results.txtCreatedOn.Text, "", "Name,Symbol,RSI,", "TATA STEEL LIMITED,TATASTEEL,27.86,", ""}, File.ReadAllLines(CSV))
+        ' The heading, a blank line, the visible columns (the Filler column last) and one row each;
+        ' a title with a comma is quoted, so that it stays one column.
+        Assert.Equal({"Name,Check", "Periodicity,Daily", "Created On," & Results.txtCreatedOn.Text, "", "Name,Symbol,""RSI, 14"",", "TATA STEEL LIMITED,TATASTEEL,27.86,", ""}, File.ReadAllLines(CSV))
     End Sub
 
     <Fact>
