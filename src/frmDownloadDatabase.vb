@@ -43,7 +43,7 @@ Public Class frmDownloadDatabase
         VelriViaProgDownloadComplete = False
         My.Application.DoEvents()
         VelriViaProg = My.Computer.FileSystem.SpecialDirectories.Desktop & "\VelriVia_Pro_setup.exe"
-        If DNLD.DownloadFile(VelriViaProg, "http://www.downloads.example/download/VelriVia_Pro_setup.exe", _
+        If DNLD.DownloadFile(VelriViaProg, "https://www.downloads.example/download/VelriVia_Pro_setup.exe", _
         True, 100000, 0, "", "") = True Then
             My.Application.DoEvents()
             VelriViaProgDownloadComplete = True
