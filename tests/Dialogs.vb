@@ -7,6 +7,8 @@ Imports System.Windows.Forms
 Friend Module Dialogs
     ''' <summary>The texts of the message boxes answered during the last Answering.</summary>
     Friend ReadOnly Messages As New List(Of String)
+    ''' <summary>Mono's mark that a form has raised Shown, after its Load.</summary>
+    Private ReadOnly Shown As FieldInfo = GetType(Form).GetField("shown_raised", BindingFlags.NonPublic Or BindingFlags.Instance)
 
     Friend Sub Answering(ByVal Job As Action, ParamArray Answers() As Object)
         Dim pending As New Queue(Of Object)(Answers)
@@ -18,7 +20,8 @@ Friend Module Dialogs
         AddHandler timer.Tick,
             Sub()
                 answered.RemoveWhere(Function(f) Not f.Visible)
-                Dim top As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Visible AndAlso f.Modal AndAlso Not answered.Contains(f))
+                ' A window is answered once shown: its Load may run events (DoEvents) before it ends.
+                Dim top As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Visible AndAlso f.Modal AndAlso CBool(Shown.GetValue(f)) AndAlso Not answered.Contains(f))
                 If top Is Nothing Then Exit Sub
                 answered.Add(top)
                 Dim answer As Object = If(pending.Count = 0, Nothing, pending.Dequeue())
