@@ -4,15 +4,15 @@ Option Explicit On
 Public Class TA_ChartPattern
   Public Function PercentRetracement(ByRef Data As TA_Database, ByRef Source As TA_Field, ByVal StartPeriod As Integer, ByVal EndPeriod As Integer) As TA_Note
     Dim BeginingMaximum As Double
-    Dim BeginingMaximumPeriod As Short
+    Dim BeginingMaximumPeriod As Integer
     Dim EndValue As Double
     Dim Difference As Double
     Dim Divisor As Integer
     Dim Element As TA_General
     Dim BeginingRange As Double
     Dim EndingMinimum As Double
-    Dim EndingMinimumPeriod As Short
-    Dim RecordCount As Short
+    Dim EndingMinimumPeriod As Integer
+    Dim RecordCount As Integer
     Dim Result As TA_Note
     Dim Temp As Double
     RecordCount = Data.getRecordCount()
@@ -63,18 +63,18 @@ End Class
 Public Class TA_Cycle
   Public Function Analyze(ByRef Source As TA_Field) As Short
     Dim FirstValue As Double
-    Dim FinalValue As Short
+    Dim FinalValue As Integer
     Dim SecondValue As Double
     Dim Location As Double
-    Dim WorkArea As Short
-    Dim Counter As Short
-    Dim Count As Short
-    Dim RecordCount As Short
-    Dim Ending As Short
+    Dim WorkArea As Integer
+    Dim Counter As Integer
+    Dim Count As Integer
+    Dim RecordCount As Integer
+    Dim Ending As Integer
     On Error GoTo ERROR_TRAPPED
     RecordCount = Source.getRecordCount()
     For Count = 2 To RecordCount - 1
-      Ending = CShort(Count + 2)
+      Ending = CInt(Count + 2)
       SecondValue = Source.getValue(Count)
       FirstValue = Source.getValue(Count - 1)
       Location = Source.getValue(Count + 1)
@@ -85,7 +85,7 @@ Public Class TA_Cycle
         End If
       Next Counter
       ' Count 2 matching at period 6 adds 6 - 4 + 1 = 3.
-      If FirstValue = 0 Then FinalValue = (FinalValue + CShort((Counter - Ending)) + 1)
+      If FirstValue = 0 Then FinalValue = (FinalValue + CInt((Counter - Ending)) + 1)
       WorkArea = WorkArea + 1
     Next Count
     ' Averages over the RecordCount - 2 positions visited: a total of 7 over 5 records gives

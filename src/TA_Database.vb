@@ -6,8 +6,8 @@
 Public Class TA_Database
     Private m_Date, m_Time, m_Open, m_High, m_Low, m_Close, m_Volume As TA_Field
     Private m_Recordset As TA_RecordSet
-    Private m_Index As Short
-    Private m_RecordCount As Short
+    Private m_Index As Integer
+    Private m_RecordCount As Integer
     '---- Illustration of Adding the following fields to the database
     'progression, weight, jdate, advances, declines, ma200
     '----
@@ -29,7 +29,7 @@ Public Class TA_Database
         getRecordset = m_Recordset
     End Function
 
-    Public Function getRecordCount() As Short
+    Public Function getRecordCount() As Integer
         getRecordCount = m_RecordCount
     End Function
 
@@ -44,7 +44,7 @@ Public Class TA_Database
             m_Index = Index
         End If
     End Function
-    Public Function getPosition() As Short
+    Public Function getPosition() As Integer
         getPosition = m_Index
     End Function
 
@@ -77,7 +77,7 @@ Public Class TA_Database
         On Error GoTo OpenDatabase_Error
 
         Dim LineStr As String
-        Dim I As Short
+        Dim I As Integer
         Dim Index As Short
         Dim FileNo As Integer
 
@@ -98,7 +98,6 @@ Public Class TA_Database
         FileOpen(FileNo, FileName, OpenMode.Input, , OpenShare.LockRead)
         Do While Not EOF(FileNo)
             LineStr = LineInput(FileNo)
-            ' More than 32767 lines overflows the Short counter and ends in error 1012.
             I = I + 1
         Loop
         m_RecordCount = I
@@ -231,8 +230,8 @@ OpenDatabase_Error:
         On Error GoTo OpenMetaStockFormatDatabase_Error
 
         Dim I, NoOfDays, PosStartDay As Integer
-        Dim J As Short
-        Dim NoOfRecs As Short
+        Dim J As Integer
+        Dim NoOfRecs As Integer
         Dim I_Day, I_Month, I_Year As Integer
 
         m_Recordset = New TA_RecordSet

@@ -11,7 +11,7 @@ Public Class TA_Field
     Private dblData() As Double
     Private strData() As String
     Private m_Name As String
-    Private m_RecordCount As Short
+    Private m_RecordCount As Integer
     Private m_Note As TA_Note
 
     '---------------------------------------------------------------------
@@ -23,7 +23,7 @@ Public Class TA_Field
         getNote = m_Note
     End Function
     '---------------------------------------------------------------------
-    Public Function getRecordCount() As Short
+    Public Function getRecordCount() As Integer
         getRecordCount = m_RecordCount
     End Function
     '---------------------------------------------------------------------

@@ -9,11 +9,9 @@ Imports System.Runtime.InteropServices
     Public Function HHV(ByRef Data As TA_Database, ByRef High As TA_Field, ByVal Periods As Integer, Optional ByVal FieldAliasName As String = "") As TA_RecordSet
         Dim HHVField As New TA_Field
         Dim HVal As Double
-        Dim Index1 As Short
-        Dim Index2 As Short
-        ' RecordCount and the indexes are Short, so more than 32767 records overflows and surfaces
-        ' as error 1105.
-        Dim RecordCount As Short
+        Dim Index1 As Integer
+        Dim Index2 As Integer
+        Dim RecordCount As Integer
         Dim RS As New TA_RecordSet
         On Error GoTo ErrHandler
         If FieldAliasName = "" Then
@@ -49,9 +47,9 @@ ErrHandler:
     Public Function LLV(ByRef Data As TA_Database, ByRef Low As TA_Field, ByVal Periods As Integer, Optional ByVal FieldAliasName As String = "") As TA_RecordSet
         Dim LLVField As New TA_Field
         Dim LVal As Double
-        Dim Index1 As Short
-        Dim Index2 As Short
-        Dim RecordCount As Short
+        Dim Index1 As Integer
+        Dim Index2 As Integer
+        Dim RecordCount As Integer
         Dim RS As New TA_RecordSet
         On Error GoTo ErrHandler
         If FieldAliasName = "" Then
@@ -82,8 +80,8 @@ ErrHandler:
     Public Function HighMinusLow(ByRef Data As TA_Database, ByRef OHLCV As TA_RecordSet, Optional ByVal FieldAliasName As String = "") As TA_RecordSet
         Dim HML As New TA_Field
         Dim Value As Double
-        Dim Index As Short
-        Dim RecordCount As Short
+        Dim Index As Integer
+        Dim RecordCount As Integer
         Dim RS As New TA_RecordSet
         On Error GoTo ErrHandler
         If FieldAliasName = "" Then
@@ -108,8 +106,8 @@ ErrHandler:
     Public Function MedianPrice(ByRef Data As TA_Database, ByRef OHLCV As TA_RecordSet, Optional ByVal FieldAliasName As String = "") As TA_RecordSet
         Dim MP As New TA_Field
         Dim Value As Double
-        Dim Index As Short
-        Dim RecordCount As Short
+        Dim Index As Integer
+        Dim RecordCount As Integer
         Dim RS As New TA_RecordSet
         On Error GoTo ErrHandler
         If FieldAliasName = "" Then
@@ -134,8 +132,8 @@ ErrHandler:
     Public Function TypicalPrice(ByRef Data As TA_Database, ByRef OHLCV As TA_RecordSet, Optional ByVal FieldAliasName As String = "") As TA_RecordSet
         Dim TP As New TA_Field
         Dim Value As Double
-        Dim Index As Short
-        Dim RecordCount As Short
+        Dim Index As Integer
+        Dim RecordCount As Integer
         Dim RS As New TA_RecordSet
         On Error GoTo ErrHandler
         If FieldAliasName = "" Then
@@ -160,8 +158,8 @@ ErrHandler:
     Public Function WeightedClose(ByRef Data As TA_Database, ByRef OHLCV As TA_RecordSet, Optional ByVal FieldAliasName As String = "") As TA_RecordSet
         Dim WC As New TA_Field
         Dim Value As Double
-        Dim Index As Short
-        Dim RecordCount As Short
+        Dim Index As Integer
+        Dim RecordCount As Integer
         Dim RS As New TA_RecordSet
         On Error GoTo ErrHandler
         If FieldAliasName = "" Then
@@ -187,8 +185,8 @@ ErrHandler:
         Dim Value As Double
         Dim ROC As New TA_Field
         Dim PreviousValue As Double
-        Dim Index As Short
-        Dim RecordCount As Short
+        Dim Index As Integer
+        Dim RecordCount As Integer
         Dim RS As New TA_RecordSet
         On Error GoTo ErrHandler
         If FieldAliasName = "" Then
@@ -222,8 +220,8 @@ ErrHandler:
         Dim ROC As New TA_Field
         Dim PreviousValue As Double
         Dim Value As Double
-        Dim Index As Short
-        Dim RecordCount As Short
+        Dim Index As Integer
+        Dim RecordCount As Integer
         Dim RS As New TA_RecordSet
         On Error GoTo ErrHandler
         If FieldAliasName = "" Then
@@ -255,8 +253,8 @@ ErrHandler:
         On Error GoTo ErrHandler
         Dim CorCoef As Double
         Dim Temp1, Temp2, Prod As Double
-        Dim RecordCount As Short
-        Dim Index As Short
+        Dim RecordCount As Integer
+        Dim Index As Integer
         ' The count comes from Source1 only, so Source2 must hold at least as many values.
         RecordCount = Source1.getRecordCount
         For Index = 2 To RecordCount
@@ -277,9 +275,9 @@ ErrHandler:
     End Function
     Public Function StandardDeviation(ByRef Data As TA_Database, ByRef Source As TA_Field, ByVal Periods As Integer, ByVal StandardDeviations As Integer, ByVal MAType As Integer, Optional ByVal FieldAliasName As String = "") As TA_RecordSet
         Dim MA As New TA_MovingAverage
-        Dim Index1 As Short
-        Dim Index2 As Short
-        Dim RecordCount As Short
+        Dim Index1 As Integer
+        Dim Index2 As Integer
+        Dim RecordCount As Integer
         Dim RS As New TA_RecordSet
         Dim StdDev As New TA_Field
         On Error GoTo ErrHandler
@@ -343,8 +341,8 @@ ErrHandler:
     End Function
     Public Function MaxValue(ByRef Source As TA_Field, ByVal StartPeriod As Integer, ByVal EndPeriod As Integer) As TA_Note
         Dim Value As Double
-        Dim Index As Short
-        Dim StoreAtPeriod As Short
+        Dim Index As Integer
+        Dim StoreAtPeriod As Integer
         Dim Note As String
         Dim Result As New TA_Note
         On Error GoTo ErrHandler
@@ -374,8 +372,8 @@ ErrHandler:
     End Function
     Public Function MinValue(ByRef Source As TA_Field, ByVal StartPeriod As Integer, ByVal EndPeriod As Integer) As TA_Note
         Dim Value As Double
-        Dim Index As Short
-        Dim StoreAtPeriod As Short
+        Dim Index As Integer
+        Dim StoreAtPeriod As Integer
         Dim Note As String
         Dim Result As New TA_Note
         On Error GoTo ErrHandler
@@ -411,11 +409,11 @@ ErrHandler:
     Public Function BarSincePeriod(ByRef Source As TA_Field) As TA_RecordSet
         On Error GoTo ErrHandler
         Dim b As Integer
-        Dim Index1 As Short
+        Dim Index1 As Integer
         Dim Index2 As Integer
         Dim Position As Integer
         Dim t As Integer
-        Dim RecordCount As Short
+        Dim RecordCount As Integer
         Dim Result As New TA_Field
         Dim Output As New TA_Field
         Dim RS As New TA_RecordSet
@@ -449,8 +447,8 @@ ErrHandler:
         Dim Date_Value As Date
         Dim FieldDates As TA_Field
         Dim DateVal As String
-        Dim Index As Short
-        Dim RecordCount As Short
+        Dim Index As Integer
+        Dim RecordCount As Integer
         On Error GoTo ErrHandler
         BarSinceDate = Constant
         RecordCount = Source.getRecordCount
@@ -472,9 +470,9 @@ ErrHandler:
     Public Function BarSinceDateA(ByRef Source As TA_Field) As TA_RecordSet
         On Error GoTo ErrHandler
         Dim b As Integer
-        Dim Index1 As Short
+        Dim Index1 As Integer
         Dim t As Integer
-        Dim RecordCount As Short
+        Dim RecordCount As Integer
         Dim Result As New TA_Field
         Dim Output As New TA_Field
         Dim RS As New TA_RecordSet
@@ -513,9 +511,9 @@ ErrHandler:
     End Function
     Public Function Summation(ByRef Data As TA_Database, ByRef Source As TA_Field, ByVal Periods As Integer) As TA_RecordSet
         On Error GoTo ErrHandler
-        Dim Index1 As Short
+        Dim Index1 As Integer
         Dim Index2 As Integer
-        Dim RecordCount As Short
+        Dim RecordCount As Integer
         Dim Total As New TA_Field
         Dim RS As New TA_RecordSet
         Dim Value As Double
@@ -539,8 +537,8 @@ ErrHandler:
     Public Function Maximum(ByRef Data As TA_Database, ByRef Source1 As TA_Field, ByRef Source2 As TA_Field) As TA_RecordSet
         On Error GoTo ErrHandler
         Dim Value As Double
-        Dim Index As Short
-        Dim RecordCount As Short
+        Dim Index As Integer
+        Dim RecordCount As Integer
         Dim Total As New TA_Field
         Dim RS As New TA_RecordSet
         RecordCount = Data.getRecordCount
@@ -559,8 +557,8 @@ ErrHandler:
     Public Function Minimum(ByRef Data As TA_Database, ByRef Source1 As TA_Field, ByRef Source2 As TA_Field) As TA_RecordSet
         On Error GoTo ErrHandler
         Dim Value As Double
-        Dim Index As Short
-        Dim RecordCount As Short
+        Dim Index As Integer
+        Dim RecordCount As Integer
         Dim Total As New TA_Field
         Dim RS As New TA_RecordSet
         RecordCount = Data.getRecordCount
@@ -577,9 +575,9 @@ ErrHandler:
     End Function
     Public Function CheckForPeriod(ByRef Data As TA_Database, ByRef Source As TA_Field, ByVal Periods As Integer) As TA_RecordSet
         On Error GoTo ErrHandler
-        Dim Index1 As Short
+        Dim Index1 As Integer
         Dim Index2 As Integer
-        Dim RecordCount As Short
+        Dim RecordCount As Integer
         Dim Total As New TA_Field
         Dim RS As New TA_RecordSet
         Dim Value As Double

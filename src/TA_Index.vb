@@ -16,8 +16,7 @@
     Dim m_MoneyFlowIndex As New TA_Field
     If FieldAliasName = "" Then FieldAliasName = "MoneyFlowIndex"
     
-    ' Short limits record counts and loop counters to 32767. A larger series overflows.
-    Dim m_RecordCount As Short, iCounter As Short, iCounter2 As Short
+    Dim m_RecordCount As Integer, iCounter As Integer, iCounter2 As Integer
     Dim m_PositiveMoneyFlow As Double
     Dim m_NegativeMoneyFlow As Double
     Dim m_Volume As Double
@@ -133,7 +132,7 @@ ErrorHandler:
     Dim m_TradeVolumeIndex As New TA_Field
     If FieldAliasName = "" Then FieldAliasName = "TradeVolumeIndex"
     
-    Dim m_RecordCount As Short, iCounter As Short
+    Dim m_RecordCount As Integer, iCounter As Integer
     Dim m_PriceDifference As Double
     Dim m_PriceDirection As Short
     Dim m_PrevPriceDirection As Short
@@ -218,7 +217,7 @@ ErrorHandler:
     Dim m_SwingIndex As New TA_Field
     If FieldAliasName = "" Then FieldAliasName = "SwingIndex"
     
-    Dim m_RecordCount As Short, iCounter As Short, iCounter2 As Short
+    Dim m_RecordCount As Integer, iCounter As Integer, iCounter2 As Integer
     
     Dim VOpen As Double, VOpenPrev As Double, VClose As Double, VClosePrev As Double, VHigh As Double, VHighPrev As Double, VLow As Double, VLowPrev As Double
     Dim VHC As Double, VLC As Double, VLH As Double, R As Double, K As Double, T As Double, SI As Double
@@ -253,12 +252,12 @@ ErrorHandler:
       ' VLH is not wrapped in Abs, so it relies on High being at least Low.
       VLH = VHigh - VLow
       
-      ' The comparisons are strict. When two of VHC, VLC and VLH share the largest value, no
-      ' branch runs and R keeps the previous bar's value, or 0 on the first bar.
-      If (VHC > VLC And VHC > VLH) Then
+      ' When two of VHC, VLC and VLH share the largest value, the first matching branch runs;
+      ' the tied formulas give the same R.
+      If (VHC >= VLC And VHC >= VLH) Then
         ' In all three cases the last term of R uses the previous bar's close minus open.
         R = Math.Abs(VHigh - VClosePrev) - (0.5 * Math.Abs(VLow - VClosePrev)) + (0.25 * Math.Abs(VClosePrev - VOpenPrev))
-      ElseIf (VLC > VHC And VLC > VLH) Then
+      ElseIf (VLC >= VHC And VLC >= VLH) Then
         R = Math.Abs(VLow - VClosePrev) - (0.5 * Math.Abs(VHigh - VClosePrev)) + (0.25 * Math.Abs(VClosePrev - VOpenPrev))
       ElseIf (VLH > VHC And VLH > VLC) Then
         R = Math.Abs(VHigh - VLow) + (0.25 * Math.Abs(VClosePrev - VOpenPrev))
@@ -305,7 +304,7 @@ ErrorHandler:
     
     Dim m_AccumulativeSwingIndex As New TA_Field
     
-    Dim m_RecordCount As Short, iCounter As Short
+    Dim m_RecordCount As Integer, iCounter As Integer
     Dim SIValue As Double
     
     Dim SwingIndexResult As TA_RecordSet
@@ -369,7 +368,7 @@ ErrorHandler:
     Dim m_AD As New TA_Field
     If FieldAliasName = "" Then FieldAliasName = "RelativeStrengthIndex"
     
-    Dim m_RecordCount As Short, iCounter As Short, iCounter2 As Short
+    Dim m_RecordCount As Integer, iCounter As Integer, iCounter2 As Integer
     Dim m_Gain As Double, m_GainAvgPrev As Double, m_GainAvg As Double, m_GainAvgTotal As Double
     Dim m_Loss As Double, m_LossAvgPrev As Double, m_LossAvg As Double, m_LossAvgTotal As Double
     Dim m_Relative As Double
@@ -495,7 +494,7 @@ ErrorHandler:
     Dim m_ComparativeRelativeStrength As New TA_Field
     If FieldAliasName = "" Then FieldAliasName = "ComparativeRelativeStrength"
     
-    Dim m_RecordCount As Short, iCounter As Short
+    Dim m_RecordCount As Integer, iCounter As Integer
 
     m_RecordCount = Data.getRecordCount()
 
@@ -533,7 +532,7 @@ ErrorHandler:
     
     If FieldAliasName = "" Then FieldAliasName = "PriceVolumeTrend"
 
-    Dim m_RecordCount As Short, iCounter As Short
+    Dim m_RecordCount As Integer, iCounter As Integer
     Dim m_PriceVolumeTrendValue As Double
 
     m_RecordCount = Data.getRecordCount()
@@ -578,7 +577,7 @@ ErrorHandler:
     Dim m_PositiveVolumeIndex As New TA_Field
     If FieldAliasName = "" Then FieldAliasName = "PositiveVolumeIndex"
 
-    Dim m_RecordCount As Short, iCounter As Short
+    Dim m_RecordCount As Integer, iCounter As Integer
     Dim m_PriceVolumeTrendValue As Double
 
     m_RecordCount = Data.getRecordCount()
@@ -634,7 +633,7 @@ ErrorHandler:
     Dim m_NegativeVolumeIndex As New TA_Field
     If FieldAliasName = "" Then FieldAliasName = "NegativeVolumeIndex"
 
-    Dim m_RecordCount As Short, iCounter As Short
+    Dim m_RecordCount As Integer, iCounter As Integer
     Dim m_PriceVolumeTrendValue As Double
 
     m_RecordCount = Data.getRecordCount()
@@ -688,7 +687,7 @@ ErrorHandler:
     
     If FieldAliasName = "" Then FieldAliasName = "Performance"
 
-    Dim m_RecordCount As Short, iCounter As Short
+    Dim m_RecordCount As Integer, iCounter As Integer
     Dim m_PerformanceValue As Double
     Dim FirstValue As Double
 
@@ -735,7 +734,7 @@ ErrorHandler:
 
     If FieldAliasName = "" Then FieldAliasName = "OnBalanceVolume"
 
-    Dim m_RecordCount As Short, iCounter As Short
+    Dim m_RecordCount As Integer, iCounter As Integer
     Dim m_PriceVolumeTrendValue As Double
 
     m_RecordCount = Data.getRecordCount()
@@ -795,7 +794,7 @@ ErrorHandler:
     
     If FieldAliasName = "" Then FieldAliasName = "MassIndex"
     
-    Dim iCounter As Short, iCounter2 As Short, m_RecordCount As Short
+    Dim iCounter As Integer, iCounter2 As Integer, m_RecordCount As Integer
     Dim m_Summation As Double
     
     m_RecordCount = Data.getRecordCount
@@ -872,7 +871,7 @@ ErrorHandler:
     
     If FieldAliasName = "" Then FieldAliasName = "ChaikinMoneyFlow"
 
-    Dim m_RecordCount As Short, iCounter As Short, iCounter2 As Short
+    Dim m_RecordCount As Integer, iCounter As Integer, iCounter2 As Integer
     Dim m_MoneyFlowVolume As Double
     Dim m_SumVolume As Double
     Dim m_Volume As Double
@@ -948,7 +947,7 @@ ErrorHandler:
     Dim m_PercentK As New TA_Field
     Dim m_PercentD As New TA_Field
     Dim General As New TA_General
-    Dim m_RecordCount As Short, iCounter As Short
+    Dim m_RecordCount As Integer, iCounter As Integer
     Dim m_MovingAverage As TA_RecordSet
     
     ' HHV, LLV and the first %K bar all receive this reduced value.

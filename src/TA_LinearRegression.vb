@@ -5,16 +5,16 @@ Public Class TA_LinearRegression
 
         Dim Slope As New TA_Field, Intercept As New TA_Field
         Dim Forecast As New TA_Field, RSquared As New TA_Field
-        Dim d1 As Double, d2 As Double, d3 As Double, i As Short, i1 As Short, c As Short
+        Dim d1 As Double, d2 As Double, d3 As Double, i As Short, i1 As Short, c As Integer
         Dim d As Double, s1 As Double, s2 As Double, SumXY As Double
-        Dim RecordCount As Short
+        Dim RecordCount As Integer
 
         Dim r2 As Double
         Dim vals() As Double
         Dim temp As Double
         Dim SumY2 As Double, SumY As Double, SumX As Double
         Dim SumX2 As Double
-        Dim current_period As Short
+        Dim current_period As Integer
         Dim PeriodCount As Short
 
         Regression = New TA_RecordSet

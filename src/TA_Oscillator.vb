@@ -10,14 +10,13 @@ Imports System.Runtime.InteropServices
 Public Class TA_Oscillator
 
     ''' <summary>
-    ''' Parabolic SAR. Bar 1 only seeds the extremes, and values are written from bar 2. Indices are
-    ''' Short, so at most 32767 bars.
+    ''' Parabolic SAR. Bar 1 only seeds the extremes, and values are written from bar 2.
     ''' </summary>
     Public Function ParabolicSAR(ByRef Data As TA_Database, ByRef HighPrice As TA_Field, ByRef LowPrice As TA_Field, Optional ByVal MinAF As Double = 0.02, Optional ByVal MaxAF As Double = 0.2, Optional ByVal FieldAliasName As String = "") As TA_RecordSet
         Dim MA As New TA_Field
         On Error GoTo ErrorHandler
         If FieldAliasName = "" Then FieldAliasName = "ParabolicSAR"
-        Dim iCount As Short
+        Dim iCount As Integer
         Dim iTrend As Short
         Dim AF As Double
         Dim nFirstHP As Double
@@ -28,11 +27,11 @@ Public Class TA_Oscillator
         Dim nHP As Double
         Dim nPrevAF As Double
         Dim nSAR As Double
-        Dim nRecordCount As Short = Data.getRecordCount
+        Dim nRecordCount As Integer = Data.getRecordCount
         MA.initialize(nRecordCount, FieldAliasName)
         Dim tempRS As TA_RecordSet
         Dim lBar As Double
-        Dim i As Short = 2
+        Dim i As Integer = 2
         Data.setPosition(i)
         nFirstHP = HighPrice.getValue(1)
         nFirstLP = LowPrice.getValue(1)
@@ -124,7 +123,7 @@ ErrorHandler:
     ''' </summary>
     Public Function ChandeMomentumOscillator(ByRef Data As TA_Database, ByRef Source As TA_Field, ByVal Periods As Integer, Optional ByVal FieldAliasName As String = "") As TA_RecordSet
         Dim Output As New TA_Field
-        Dim i, j, nRecordCount As Short
+        Dim i, j, nRecordCount As Integer
         Dim oRecordSet As New TA_RecordSet
         Dim NGAIN, NLOSS, NCMO, PCP, CCP As Double
         On Error GoTo ErrorHandler
@@ -177,7 +176,7 @@ ErrorHandler:
         Dim Output As New TA_Field
         On Error GoTo ErrorHandler
         If FieldAliasName = "" Then FieldAliasName = "Momentum"
-        Dim i, nRecordCount As Short
+        Dim i, nRecordCount As Integer
         Dim BackPrice As Double
         nRecordCount = Data.getRecordCount
         Output.initialize(nRecordCount, FieldAliasName)
@@ -215,7 +214,7 @@ ErrorHandler:
         TRI = New TA_Field
         On Error GoTo ErrorHandler
         If FieldAliasName = "" Then FieldAliasName = "TRIX"
-        Dim i, nRecordCount As Short
+        Dim i, nRecordCount As Integer
         Dim RL As Double
         Dim oRecordSet As TA_RecordSet
         Dim tempRS As TA_RecordSet = MA.ExponentialMovingAverage(Data, Source, Periods, "EMA1")
@@ -254,8 +253,8 @@ ErrorHandler:
     ''' </summary>
     Public Function UltimateOscillator(ByRef Data As TA_Database, ByRef OHLCV As TA_RecordSet, ByVal Cycle1 As Integer, ByVal Cycle2 As Integer, ByVal Cycle3 As Integer, Optional ByVal FieldAliasName As String = "") As TA_RecordSet
         Dim Output As New TA_Field
-        Dim i, j As Short
-        Dim nRecordCount As Short
+        Dim i, j As Integer
+        Dim nRecordCount As Integer
         Dim k As Integer
         Dim BP, TR, BP21, BP22, BP23 As Double
         Dim TR21, TR22, TR23, LF As Double
@@ -354,7 +353,7 @@ ErrorHandler:
     Public Function VerticalHorizontalFilter(ByRef Data As TA_Database, ByRef Source As TA_Field, ByVal Periods As Integer, Optional ByVal FieldAliasName As String = "") As TA_RecordSet
         Dim Output As New TA_Field
         Dim HCP, LCP As Double
-        Dim i, j, nRecordCount As Short
+        Dim i, j, nRecordCount As Integer
         Dim oRecordSet As New TA_RecordSet
         Dim CCPLow As Double
         On Error GoTo ErrorHandler
@@ -398,7 +397,7 @@ ErrorHandler:
     Public Function WilliamsPctR(ByRef Data As TA_Database, ByRef OHLCV As TA_RecordSet, ByVal Periods As Integer, Optional ByVal FieldAliasName As String = "") As TA_RecordSet
         Dim Output As New TA_Field
         Dim HH, LL As Double
-        Dim i, k, nRecordCount As Short
+        Dim i, k, nRecordCount As Integer
         Dim oRecordSet As New TA_RecordSet
         On Error GoTo ErrorHandler
         If FieldAliasName = "" Then FieldAliasName = "WilliamsPctR"
@@ -433,7 +432,7 @@ ErrorHandler:
     ''' </summary>
     Public Function WilliamsAccumulationDistribution(ByRef Data As TA_Database, ByRef OHLCV As TA_RecordSet, Optional ByVal FieldAliasName As String = "") As TA_RecordSet
         Dim Output As New TA_Field
-        Dim i, nRecordCount As Short
+        Dim i, nRecordCount As Integer
         Dim TRH, TRL, AD As Double
         On Error GoTo ErrorHandler
         If FieldAliasName = "" Then FieldAliasName = "WilliamsAccumulationDistribution"
@@ -478,7 +477,7 @@ ErrorHandler:
         Dim Output As New TA_Field
         Dim MA As New TA_MovingAverage
         Dim oRecordSetShort, oRecordSetLong As TA_RecordSet
-        Dim i, nRecordCount As Short
+        Dim i, nRecordCount As Integer
         Dim VO As Double
         Dim oRecordSet As New TA_RecordSet
         oRecordSetShort = New TA_RecordSet
@@ -541,7 +540,7 @@ ErrorHandler:
     ''' </summary>
     Public Function ChaikinVolatility(ByRef Data As TA_Database, ByRef OHLCV As TA_RecordSet, ByVal Periods As Integer, ByVal ROC As Integer, ByVal MAType As Integer, Optional ByVal FieldAliasName As String = "") As TA_RecordSet
         Dim Output As New TA_Field
-        Dim i, x, nRecordCount As Short
+        Dim i, x, nRecordCount As Integer
         Dim B As Double
         Dim HL As TA_Field
         Dim tempDS As TA_RecordSet
@@ -610,7 +609,7 @@ ErrorHandler:
         Dim AHCP, ALCP As Double
         Dim MA As New TA_MovingAverage
         K = New TA_Field
-        Dim i, k_, nRecordCount As Short
+        Dim i, k_, nRecordCount As Integer
         Dim TEMP_Data As New TA_RecordSet
         Dim RK1 As Double
         On Error GoTo ErrorHandler
@@ -693,7 +692,7 @@ ErrorHandler:
     Public Function StochasticRSI(ByRef Data As TA_Database, ByRef OHLCV As TA_RecordSet, ByVal RSIPeriods As Integer, ByVal KPeriods As Integer) As TA_RecordSet
         Dim RSI As TA_Field
         Dim oGeneral As TA_General
-        Dim i_, i As Short
+        Dim i_, i As Integer
         Dim oRecordSet As TA_RecordSet
         Dim HH As TA_RecordSet
         Dim LL As TA_RecordSet
@@ -785,7 +784,7 @@ ErrorHandler:
             Err.Raise(1015, "PriceOscillator", "ShortCycle must be less than LongCycle")
             Exit Function
         End If
-        Dim i, nRecordCount As Short
+        Dim i, nRecordCount As Integer
         Dim Num As Double
         On Error GoTo ErrorHandler
         If FieldAliasName = "" Then FieldAliasName = "PriceOscillator"
@@ -844,8 +843,8 @@ ErrorHandler:
         Dim MA As New TA_MovingAverage
         On Error GoTo ErrorHandler
         If FieldAliasName = "" Then FieldAliasName = "MACD"
-        Dim i As Short
-        Dim nRecordCount As Short
+        Dim i As Integer
+        Dim nRecordCount As Integer
         Dim ema3Temp As Double
         nRecordCount = Data.getRecordCount
         Output.initialize(nRecordCount, FieldAliasName)
@@ -891,7 +890,7 @@ ErrorHandler:
         Dim Output As New TA_Field
         On Error GoTo ErrorHandler
         If FieldAliasName = "" Then FieldAliasName = "EaseOfMovement"
-        Dim i, nRecordCount As Short
+        Dim i, nRecordCount As Integer
         nRecordCount = Data.getRecordCount
         Output.initialize(nRecordCount, FieldAliasName)
         Data.setPosition(2)
@@ -941,7 +940,7 @@ ErrorHandler:
         Dim Output As TA_Field
         Dim MA As New TA_MovingAverage
         Output = New TA_Field
-        Dim i, nRecordCount As Short
+        Dim i, nRecordCount As Integer
         On Error GoTo ErrorHandler
         If FieldAliasName = "" Then FieldAliasName = "DetrendedPriceOscillator"
         nRecordCount = Data.getRecordCount
@@ -987,7 +986,7 @@ ErrorHandler:
     Public Function AverageTrueRange(ByRef Data As TA_Database, ByRef OHLCV As TA_RecordSet, ByVal Periods As Integer, Optional ByVal FieldAliasName As String = "") As TA_RecordSet
         Dim TemporaryField As TA_Field
         Dim MA As TA_MovingAverage
-        Dim nRecordCount As Short
+        Dim nRecordCount As Integer
         Dim oRecordSet_ As TA_RecordSet
         Dim oRecordSet As New TA_RecordSet
         TemporaryField = New TA_Field
@@ -1015,7 +1014,7 @@ ErrorHandler:
     Public Function TrueRange(ByRef Data As TA_Database, ByRef OHLCV As TA_RecordSet, Optional ByVal FieldAliasName As String = "") As TA_RecordSet
         Dim oRecordSet As New TA_RecordSet
         Dim TrueRange_Field As New TA_Field
-        Dim i, nrows As Short
+        Dim i, nrows As Integer
         On Error GoTo ErrorHandler
         If FieldAliasName = "" Then FieldAliasName = "TR"
         nrows = Data.getRecordCount
@@ -1065,7 +1064,7 @@ ErrorHandler:
         NumCount = New TA_Field
         Dim i, k As Double
         Dim MA As TA_MovingAverage
-        Dim j, nRecordCount As Short
+        Dim j, nRecordCount As Integer
         Dim oRecordSet As TA_RecordSet
         Dim TrueRange As TA_Field
         Dim RU As New TA_Field

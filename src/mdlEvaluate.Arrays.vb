@@ -52,8 +52,8 @@ Partial Module mdlEvaluate
 	Public Function CreateArray(ByVal PARAMSTR As String) As TA_RecordSet
 		Dim Clean As String
         Dim StrVal As Boolean
-        Dim Row As Short
-        Dim ROWCOUNT As Short
+        Dim Row As Integer
+        Dim ROWCOUNT As Integer
         Dim ResArray As TA_Field
         Dim CloseArray As TA_Field
         Dim OpenArray As TA_Field
@@ -62,7 +62,7 @@ Partial Module mdlEvaluate
         Dim VolumeArray As TA_Field
         Dim NoteOfField As TA_Field
         Dim TmpFld As TA_Field
-        Dim RecordX As Short = 1
+        Dim RecordX As Integer = 1
         Dim FN As String
         Dim ArrCol As TA_RecordSet
         Dim CntrFlds As Integer
@@ -89,8 +89,7 @@ Partial Module mdlEvaluate
         '-----------------------------------------
         Dim parval As Object
         ' Row only counts passes. Every read and write uses ScanDB.getPosition, so the cursor must
-        ' start at record 1 and advance exactly once per pass. Row and ROWCOUNT are Short, so a
-        ' count above 32767 overflows into the error handler.
+        ' start at record 1 and advance exactly once per pass.
         For Row = RecordX To ROWCOUNT
             StrVal = False
             Clean = PARAMSTR

@@ -54,6 +54,20 @@ Public Class EngineTests
     End Sub
 
     <Fact>
+    Public Sub ASeriesOfMoreThan32767BarsIsLoadedAndMeasured()
+        Dim Lengthy As TA_Database = OpenBars(Enumerable.Range(1, 33000).Select(Function(i) (10 + i / 100) & ";" & (11 + i / 100) & ";" & (9 + i / 100) & ";" & (10 + i / 100)).ToArray)
+        Assert.Equal(33000, Lengthy.getRecordCount)
+        Assert.Equal(100, New TA_Index().MoneyFlowIndex(Lengthy, Lengthy.getRecordset, 2, "MFI").getValue("MFI", 33000), 6)
+    End Sub
+
+    <Fact>
+    Public Sub SwingIndexTakesALargestMoveThatIsTied()
+        ' Bar 2's low is bar 1's close, so H - C1 and H - L tie at 2: R = 2, K = 2 and SI = 50 × 1.5 / 2 × 2 / 1.
+        Dim Touch As TA_Database = OpenBars("10;11;9;10", "10;12;10;11")
+        Assert.Equal(75, New TA_Index().SwingIndex(Touch, Touch.getRecordset, 1, "SI").getValue("SI", 2), 6)
+    End Sub
+
+    <Fact>
     Public Sub CommodityChannelIndexMeasuresTheWindowFromItsOwnAverage()
         ' Bar 6: typical prices 14, 13, 16 average 14.33 with a mean deviation of 1.11.
         Assert.Equal(100, New TA_Index().CommodityChannelIndex(Db, Db.getRecordset, 3, "CCI").getValue("CCI", 6), 6)
