@@ -718,7 +718,7 @@ UpdateChart_Error:
                 STOCKCHARTXLib.ZOrder.ZTOPMOST)
         End With
         ' Hidden so only one stop-loss is set per position; the exit hides it again. A buy's
-        ' stop-loss is watched (Timer1) so that it is not moved above the buy price.
+        ' stop-loss is watched (Timer1) until the exit, so that it is not moved above the buy price.
         btnStopLoss.Visible = False
         Timer1.Enabled = (GameStatus = "BUY")
     End Sub
@@ -747,6 +747,8 @@ UpdateChart_Error:
         Dim StartValue As Double
         Dim AExitLvl As Double
 
+        ' The buy's stop-loss watch ends here, before its entry line is removed.
+        Timer1.Enabled = False
         Application.DoEvents()
 
         If GameStatus = "BUY" Then

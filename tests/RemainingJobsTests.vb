@@ -91,8 +91,10 @@ Public Class RemainingJobsTests
             Assert.Equal(" This function is Not Available in Virtual Trading Window     ", Messages.Single)
             Assert.Equal(entry * 0.9, .GetObjectEndValue(ObjectType.ObjectType_Trendline, "SLLvl"), 6)
 
-            chart.btnExit.PerformClick()
+            ' The exit tells nothing, and the stop-loss watch ends with the trade.
+            Answering(Sub() chart.btnExit.PerformClick())
             Assert.Equal("", chart.GameStatus)
+            Assert.False(chart.Timer1.Enabled)
             Assert.Equal(0, .GetObjectEndValue(ObjectType.ObjectType_Trendline, "SLLvl"))
             Assert.True(chart.btnBuy.Visible)
 
